@@ -1,0 +1,5 @@
+Namespace Obredex.Enums
+    Public Enum Uygulama
+        Eta_Plus = 1
+    End Enum
+End Namespace
