@@ -2,4 +2,53 @@ Namespace Obredex.Enums
     Public Enum Uygulama
         Eta_Plus = 1
     End Enum
+
+    ''' <summary>Module numbers as the tables store them (BASMODUL, SABITMODUL, ACIKMODUL, the source of a note).</summary>
+    Public Enum Moduller
+        Stok = 1
+        Cari = 2
+        Fatura = 3
+        Muhasebe = 4
+        CekSenet = 5
+        Irsaliye = 6
+        İrsaliye = 6
+        TICARI_IRSALIYE = 6
+        Uretim = 7
+        Siparis = 17
+        Kasa = 38
+        Banka = 39
+    End Enum
+End Namespace
+
+Namespace Obredex.Enums.Eta
+    ''' <summary>Direction of a slip: 1 incoming (purchase), 2 outgoing (sale); 0 means either.</summary>
+    Public Enum Gcflag
+        Hepsi = 0
+        Giris = 1
+        Cikis = 2
+    End Enum
+
+    ''' <summary>What the code of a line is (IRSHARKODTIP).</summary>
+    Public Enum KodTipi
+        Stok = 1
+        Hizmet = 2
+        Aciklama = 3
+    End Enum
+
+    ''' <summary>Kinds of stock details (STKDETTIP).</summary>
+    Public Enum StokDetayTip
+        OzelDetay = 1
+        ÖzdeşÜrün = 1
+        BenzerUrunlerDetayi = 2
+        BenzerÜrün = 2
+    End Enum
+End Namespace
+
+Namespace Obredex.Design
+    ''' <summary>Documents that have print designs.</summary>
+    Public Enum Moduller
+        STOK_FISI = 1
+        TICARI_FATURA = 3
+        TICARI_IRSALIYE = 6
+    End Enum
 End Namespace

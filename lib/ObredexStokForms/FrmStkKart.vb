@@ -1,0 +1,119 @@
+Imports System.Data
+Imports System.Data.SqlClient
+Imports System.Windows.Forms
+Imports ObredexCommon
+
+''' <summary>
+''' The item card: code, name, unit, VAT number (KDVKISIM) of STKKART, its barcodes (STKBARKOD,
+''' separated by commas) and its prices per price type (STKFIYTIP / STKFIYAT).
+''' </summary>
+Public Class FrmStkKart
+    Inherits Form
+
+    Private Yeni As Boolean = True
+    Private ReadOnly Panel As New TableLayoutPanel
+    Private ReadOnly Kart As Dictionary(Of String, TextBox)
+    Private ReadOnly GridFiyat As New DataGridView
+    Private WithEvents btnKaydet As New Button With {.Text = "Kaydet", .AutoSize = True}
+    Private WithEvents btnKapat As New Button With {.Text = "Kapat", .AutoSize = True}
+
+    Public Sub New()
+        Text = "Ürün Kartı"
+        Kart = Alanlar(Panel, "STKKOD|Ürün Kodu", "STKCINSI|Ürün Adı", "STKBIRIM|Birim", "STKGENKDVNO|KDV No", "BARKOD|Barkodlar (virgülle)")
+        Yerlestir(Me, Panel, GridFiyat, btnKapat, btnKaydet)
+        GridFiyat.ReadOnly = False
+    End Sub
+
+    Public Sub Yeni_stok()
+        Yeni = True
+        Goster(Kart, Nothing)
+        Kart("STKGENKDVNO").Text = "0"
+        Kart("STKKOD").ReadOnly = False
+        FiyatGetir("")
+        Text = "Ürün Kartı - Yeni"
+    End Sub
+
+    Public Sub Eski_stok(StkKod As String)
+        Try
+            Dim dt As DataTable = Tablo("SELECT * FROM STKKART WHERE STKKOD=@STKKOD", "@STKKOD", StkKod)
+            If dt.Rows.Count = 0 Then
+                Msg.Mesaj("Kayıt Bulunamadı ...", True)
+                Yeni_stok()
+                Exit Sub
+            End If
+            Yeni = False
+            Goster(Kart, dt.Rows(0))
+            Kart("STKKOD").ReadOnly = True
+            Dim bar As New List(Of String)
+            For Each r As DataRow In Tablo("SELECT STKBARKOD FROM STKBARKOD WHERE STKBARSTKKOD=@STKKOD", "@STKKOD", StkKod).Rows
+                bar.Add(r(0).ToString.Trim)
+            Next
+            Kart("BARKOD").Text = String.Join(", ", bar)
+            FiyatGetir(StkKod)
+            Text = "Ürün Kartı - " & StkKod
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    Private Sub FiyatGetir(StkKod As String)
+        GridFiyat.DataSource = Tablo("SELECT T.STKFTFIYNO, T.STKFTFIYTIPI, T.STKFTFIYADI, ISNULL(F.STKFIYTUTAR,0) AS STKFIYTUTAR " &
+            "FROM STKFIYTIP T LEFT JOIN STKFIYAT F ON F.STKFIYNO=T.STKFTFIYNO AND F.STKFIYSTKKOD=@STKKOD ORDER BY T.STKFTFIYTIPI, T.STKFTFIYNO", "@STKKOD", StkKod)
+        For Each c As DataGridViewColumn In GridFiyat.Columns
+            c.ReadOnly = c.Name <> "STKFIYTUTAR"
+        Next
+    End Sub
+
+    Private Sub btnKaydet_Click(sender As Object, e As EventArgs) Handles btnKaydet.Click
+        Dim kod As String = Kart("STKKOD").Text.Trim.ToUpper
+        Dim kdv As Integer
+        If kod = "" Or Kart("STKCINSI").Text.Trim = "" Or Not Integer.TryParse(Kart("STKGENKDVNO").Text.Trim, kdv) Then
+            Msg.Mesaj("Lütfen Ürün Kodu, Adı ve KDV Numarasını Giriniz ...", True)
+            Exit Sub
+        End If
+        GridFiyat.EndEdit()
+        Dim p() As Object = {"@STKKOD", kod, "@STKCINSI", Kart("STKCINSI").Text.Trim, "@STKBIRIM", Kart("STKBIRIM").Text.Trim, "@STKGENKDVNO", kdv}
+        Using cn As New SqlConnection(Islemler.Command.Connection.ConnectionString)
+            cn.Open()
+            Dim cmd As SqlCommand = cn.CreateCommand
+            cmd.Transaction = cn.BeginTransaction
+            Try
+                If Yeni Then
+                    cmd.CommandText = "SELECT COUNT(*) FROM STKKART WHERE STKKOD=@STKKOD"
+                    Parametre(cmd, p)
+                    If CInt(cmd.ExecuteScalar) > 0 Then
+                        cmd.Transaction.Rollback()
+                        Msg.Mesaj("Bu Ürün Kodu Kullanılıyor ...", True)
+                        Exit Sub
+                    End If
+                    Calistir(cmd, "INSERT INTO STKKART (STKKOD, STKCINSI, STKBIRIM, STKGENKDVNO, STKCALFLAG, STKBRM2CAR, STKBRM2BOL) VALUES (@STKKOD, @STKCINSI, @STKBIRIM, @STKGENKDVNO, 1, 0, 0)", p)
+                Else
+                    Calistir(cmd, "UPDATE STKKART SET STKCINSI=@STKCINSI, STKBIRIM=@STKBIRIM, STKGENKDVNO=@STKGENKDVNO WHERE STKKOD=@STKKOD", p)
+                End If
+                Calistir(cmd, "DELETE FROM STKBARKOD WHERE STKBARSTKKOD=@STKKOD", p)
+                For Each b As String In Kart("BARKOD").Text.Split(","c)
+                    If b.Trim <> "" Then Calistir(cmd, "INSERT INTO STKBARKOD (STKBARKOD, STKBARSTKKOD, STKBARFIYTIP) VALUES (@BARKOD, @STKKOD, '')", "@BARKOD", b.Trim.ToUpper, "@STKKOD", kod)
+                Next
+                Calistir(cmd, "DELETE FROM STKFIYAT WHERE STKFIYSTKKOD=@STKKOD", p)
+                For Each r As DataRow In CType(GridFiyat.DataSource, DataTable).Rows
+                    If Not IsDBNull(r("STKFIYTUTAR")) AndAlso CDec(r("STKFIYTUTAR")) <> 0 Then
+                        Calistir(cmd, "INSERT INTO STKFIYAT (STKFIYSTKKOD, STKFIYNO, STKFIYTUTAR, STKFIYKDVNO, STKFIYISKYUZ1, STKFIYISKYUZ2, STKFIYISKYUZ3, STKFIYISKYUZ4, STKFIYISKYUZ5, STKFIYDOVKOD, STKFIYDOVTUR) " &
+                            "VALUES (@STKKOD, @NO, @TUTAR, @KDV, 0, 0, 0, 0, 0, '', '')", "@STKKOD", kod, "@NO", r("STKFTFIYNO"), "@TUTAR", CDec(r("STKFIYTUTAR")), "@KDV", kdv)
+                    End If
+                Next
+                cmd.Transaction.Commit()
+                Yeni = False
+                Kart("STKKOD").Text = kod
+                Kart("STKKOD").ReadOnly = True
+                Msg.Mesaj(Msg.Saved, False)
+            Catch ex As Exception
+                Try : cmd.Transaction.Rollback() : Catch : End Try
+                Msg.Hata(ex)
+            End Try
+        End Using
+    End Sub
+
+    Private Sub btnKapat_Click(sender As Object, e As EventArgs) Handles btnKapat.Click
+        Close()
+    End Sub
+End Class

@@ -1,0 +1,72 @@
+Imports System.Data
+Imports System.Data.SqlClient
+Imports System.Windows.Forms
+Imports ObredexCommon
+
+''' <summary>Queries on the session's connection and the caption / box rows of the cards.</summary>
+Friend Module KartIslem
+    ''' <summary>Reads sql into a table on a new connection of the session; p holds name, value pairs.</summary>
+    Function Tablo(sql As String, ParamArray p() As Object) As DataTable
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(Islemler.Command.Connection.ConnectionString)
+            Dim da As New SqlDataAdapter(sql, cn)
+            Parametre(da.SelectCommand, p)
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Sub Parametre(cmd As SqlCommand, p() As Object)
+        cmd.Parameters.Clear()
+        For i As Integer = 0 To p.Length - 2 Step 2
+            cmd.Parameters.AddWithValue(CStr(p(i)), If(p(i + 1), DBNull.Value))
+        Next
+    End Sub
+
+    ''' <summary>Runs sql through cmd (its connection and transaction) and gives the rows it touched.</summary>
+    Function Calistir(cmd As SqlCommand, sql As String, ParamArray p() As Object) As Integer
+        cmd.CommandText = sql
+        Parametre(cmd, p)
+        Return cmd.ExecuteNonQuery()
+    End Function
+
+    ''' <summary>A caption and a text box per "COLUMN|Caption" on the panel, keyed by column.</summary>
+    Function Alanlar(panel As TableLayoutPanel, ParamArray alan() As String) As Dictionary(Of String, TextBox)
+        Dim d As New Dictionary(Of String, TextBox)
+        panel.ColumnCount = 2
+        panel.AutoSize = True
+        For Each a As String In alan
+            Dim p() As String = a.Split("|"c)
+            Dim t As New TextBox With {.Name = p(0), .Width = 320}
+            panel.Controls.Add(New Label With {.Text = p(1), .AutoSize = True, .Anchor = AnchorStyles.Left})
+            panel.Controls.Add(t)
+            d.Add(p(0), t)
+        Next
+        Return d
+    End Function
+
+    ''' <summary>Fills the boxes from the row's columns of the same name; no row clears them.</summary>
+    Sub Goster(kutular As Dictionary(Of String, TextBox), row As DataRow)
+        For Each k In kutular
+            k.Value.Text = If(row Is Nothing OrElse Not row.Table.Columns.Contains(k.Key), "", row(k.Key).ToString.Trim)
+        Next
+    End Sub
+
+    ''' <summary>A form with the field panel on top, the grid (if any) below and the buttons at the foot.</summary>
+    Sub Yerlestir(frm As Form, panel As TableLayoutPanel, grid As DataGridView, ParamArray butonlar() As Button)
+        Dim alt As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
+        alt.Controls.AddRange(butonlar)
+        If grid IsNot Nothing Then
+            grid.Dock = DockStyle.Fill
+            grid.ReadOnly = True
+            grid.AllowUserToAddRows = False
+            grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+            frm.Controls.Add(grid)
+        End If
+        panel.Dock = DockStyle.Top
+        frm.Controls.Add(panel)
+        frm.Controls.Add(alt)
+        frm.StartPosition = FormStartPosition.CenterScreen
+        frm.Size = New Drawing.Size(720, If(grid Is Nothing, 420, 560))
+    End Sub
+End Module
