@@ -216,6 +216,11 @@ Namespace DevExpress.XtraEditors.Controls
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
     End Class
+    Partial Public Class EditorButtonImageOptions
+        Inherits XtraEditors.ImageOptions
+        Public Property HAlignment As HorzAlignment
+        Public Property VAlignment As VertAlignment
+    End Class
 End Namespace
 
 Namespace DevExpress.XtraEditors
@@ -236,9 +241,4 @@ Namespace DevExpress.XtraEditors
         Public Property Location As ImageLocation
     End Class
 
-    Partial Public Class EditorButtonImageOptions
-        Inherits ImageOptions
-        Public Property HAlignment As HorzAlignment
-        Public Property VAlignment As VertAlignment
-    End Class
 End Namespace
