@@ -36,13 +36,17 @@ Namespace Obredex.Editors
                     Dim dosya = Path.Combine(Klasor, Ad & "_" & view.Name & ".xml")
                     If File.Exists(dosya) Then view.RestoreLayoutFromXml(dosya)
                     Dim kontrol As System.Windows.Forms.Control = view.GridControl
-                    If kontrol IsNot Nothing Then AddHandler kontrol.VisibleChanged, Sub() If Not kontrol.Visible Then Kaydet(Sub() view.SaveLayoutToXml(dosya))
+                    If kontrol IsNot Nothing Then
+                        AddHandler kontrol.VisibleChanged, Sub() If Not kontrol.Visible Then Kaydet(Sub() view.SaveLayoutToXml(dosya))
+                        AddHandler kontrol.HandleDestroyed, Sub() Kaydet(Sub() view.SaveLayoutToXml(dosya))
+                    End If
                 ElseIf TypeOf Nesne Is DevExpress.XtraEditors.SplitContainerControl Then
                     Dim split = DirectCast(Nesne, DevExpress.XtraEditors.SplitContainerControl)
                     Dim dosya = Path.Combine(Klasor, Ad & "_" & split.Name & ".txt")
                     Dim konum As Integer
                     If File.Exists(dosya) AndAlso Integer.TryParse(File.ReadAllText(dosya), konum) AndAlso konum > 0 Then split.SplitterPosition = konum
                     AddHandler split.VisibleChanged, Sub() If Not split.Visible Then Kaydet(Sub() File.WriteAllText(dosya, split.SplitterPosition.ToString()))
+                    AddHandler split.HandleDestroyed, Sub() Kaydet(Sub() File.WriteAllText(dosya, split.SplitterPosition.ToString()))
                 End If
             Catch ex As Exception
                 ' A damaged layout file leaves the designer's layout in place.

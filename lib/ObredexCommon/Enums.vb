@@ -3,7 +3,7 @@ Namespace Obredex.Enums
         Eta_Plus = 1
     End Enum
 
-    ''' <summary>Module numbers as the tables store them (BASMODUL, SABITMODUL, ACIKMODUL, the source of a note).</summary>
+    ''' <summary>Module numbers as the tables store them (BASMODUL, SABITMODUL, ACIKMODUL, the source of a note). VB reads İrsaliye as Irsaliye.</summary>
     Public Enum Moduller
         Stok = 1
         Cari = 2
@@ -11,7 +11,6 @@ Namespace Obredex.Enums
         Muhasebe = 4
         CekSenet = 5
         Irsaliye = 6
-        İrsaliye = 6
         TICARI_IRSALIYE = 6
         Uretim = 7
         Siparis = 17
@@ -44,8 +43,8 @@ Namespace Obredex.Enums.Eta
     End Enum
 End Namespace
 
-Namespace Obredex.Design
-    ''' <summary>Documents that have print designs.</summary>
+Namespace Obredex.Enums.Design
+    ''' <summary>Documents that have print designs (Design.Moduller where Obredex.Enums is imported).</summary>
     Public Enum Moduller
         STOK_FISI = 1
         TICARI_FATURA = 3

@@ -43,11 +43,10 @@ Namespace Obredex.Views
             View.OptionsView.ColumnAutoWidth = False
         End Sub
 
-        ''' <summary>A read-only list: row numbers, whole-row focus, auto filter row; CokluSecim lets the user select several rows.</summary>
+        ''' <summary>A read-only list: row numbers, whole-row focus; CokluSecim lets the user select several rows.</summary>
         Public Sub ListeAyar(Genislik As Integer, CokluSecim As Boolean)
             Indicator(Genislik)
             View.OptionsBehavior.Editable = False
-            View.OptionsView.ShowAutoFilterRow = True
             View.OptionsSelection.MultiSelect = CokluSecim
             View.FocusRectStyle = DrawFocusRectStyle.RowFullFocus
         End Sub

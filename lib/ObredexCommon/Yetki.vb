@@ -40,7 +40,7 @@ Namespace Obredex.Yetki
                 cmd.Parameters.AddWithValue("@MODUL", CInt(Modul))
                 cmd.Parameters.AddWithValue("@NO", No)
                 Dim sonuc = cmd.ExecuteScalar()
-                izin = sonuc IsNot Nothing AndAlso Not IsDBNull(sonuc) AndAlso CInt(sonuc) = 1
+                izin = sonuc IsNot Nothing AndAlso Not IsDBNull(sonuc) AndAlso CBool(sonuc)
             End Using
             If Not izin AndAlso Mesaj Then
                 Dim Msg As New Editors.Messages(Islemler.ApplicationName)
