@@ -41,8 +41,9 @@ Public Class FrmIrsFisTipList
 where IRSFTONAY=1 and CAST(IRSFTNO AS VARCHAR) + ' ' + IRSFTKOD + ' ' + IRSFTACIKLAMA LIKE '%' + @Ara + '%'
 and IRSGENFTTIP=case when @GcFlag=0 then IRSGENFTTIP ELSE @GcFlag END
 and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
-            ' A typed "*" becomes an SQL wildcard, so "A*B" matches any text with A before B.
-            Cmd.Parameters.AddWithValue("@Ara", Replace(txtara.Text.Trim, "*", "%"))
+            ' A typed "*" becomes an SQL wildcard, so "A*B" matches any text with A before B. Replace
+            ' gives Nothing for an empty text, so "" is appended to send an empty search.
+            Cmd.Parameters.AddWithValue("@Ara", Replace(txtara.Text.Trim, "*", "%") & "")
             Cmd.Parameters.AddWithValue("@GcFlag", CInt(GcFlag))
             Cmd.Parameters.AddWithValue("@Iade", Iade)
             Dim Da As New SqlDataAdapter(Cmd)

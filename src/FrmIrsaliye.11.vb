@@ -161,7 +161,7 @@ Partial Public Class FrmIrsaliye
                 STKHAR.Rows.Clear()
 
                 SQLTran.Commit()
-                yeni_irsaliye(txtIrsFisTipi.Text.Trim)
+                eski_irsaliye(irsrefno)
                 If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
 
                 txtFatFisIptalFlag.Checked = True

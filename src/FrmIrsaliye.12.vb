@@ -315,7 +315,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub btnStokDetay_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnStokDetay.ItemClick
+    Private Sub btnStokDetay_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnStokDetay.ItemClick, BarButtonItem12.ItemClick
         Try
             If GridViewIrsaliyeKalem.FocusedRowHandle >= 0 Then
                 Dim tip As Obredex.Enums.Eta.KodTipi
@@ -425,7 +425,7 @@ Partial Public Class FrmIrsaliye
                     End If
                     val = txtIrsFisAnaDepo.Text.Trim
                     deger = "Depoları"
-                    kod = "IRSFISANADEPO"
+                    kod = "IRSHARDEPOKOD"
                 Case txtIrsFisVadeTar.Name
                     If txtIrsFisVadeTar.EditValue Is Nothing Or txtIrsFisVadeTar.Text = "" Then
                         Msg.Mesaj("Lütfen Termin Tarihi Girişi Sağlayınız ...", True)

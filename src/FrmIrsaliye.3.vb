@@ -329,15 +329,15 @@ cast(0 as numeric(28,9)) AS IRSHARAMBALAJMIK FROM   " + Islemler.SirketName + ".
             If dt2.Rows.Count <> 0 Then
                 ' Rows are applied in order, so if an item number appears twice the last row wins.
                 For i = 0 To dt2.Rows.Count - 1
-                    Select Case dt2(i)("MUHKONTITEMNO").ToString()
+                    Select Case dt2.Rows(i)("MUHKONTITEMNO").ToString()
 
                         Case 3
                             ' MUHKONTSTR must hold a whole number for the delivery type. Other
                             ' text throws, goes to the Catch and is shown by Msg.Hata. Rows after
                             ' it are then not applied.
-                            txtteslimatsekli.EditValue = CInt(dt2(i)("MUHKONTSTR").ToString().Trim()) 'Teslimat Şekli
+                            txtteslimatsekli.EditValue = CInt(dt2.Rows(i)("MUHKONTSTR").ToString().Trim()) 'Teslimat Şekli
                         Case 2
-                            txtodemesekli.Text = dt2(i)("MUHKONTSTR").ToString().Trim() 'Ödeme Şekli
+                            txtodemesekli.Text = dt2.Rows(i)("MUHKONTSTR").ToString().Trim() 'Ödeme Şekli
 
                     End Select
                 Next

@@ -183,12 +183,12 @@ from IRSHAR WITH(NOLOCK) WHERE 1=1 and IRSHARREFNO='" & fisrefno & "' order by I
                 txtEposta.Text = ""
                 For i As Integer = 0 To dt.Rows.Count - 1
 
-                    Dim IFTKONU As String = dt(i).Item("IFTKONU").ToString
-                    Dim IFTACIKLAMA1 As String = dt(i).Item("IFTACIKLAMA1").ToString
-                    Dim IFTTAMSAYI1 As Integer = CInt(dt(i).Item("IFTTAMSAYI1").ToString)
+                    Dim IFTKONU As String = dt.Rows(i).Item("IFTKONU").ToString
+                    Dim IFTACIKLAMA1 As String = dt.Rows(i).Item("IFTACIKLAMA1").ToString
+                    Dim IFTTAMSAYI1 As Integer = CInt(dt.Rows(i).Item("IFTTAMSAYI1").ToString)
                     ' An empty amount or rate is taken as 0.
-                    Dim IFTTUTAR As Decimal = If(dt(i).Item("IFTTUTAR").ToString = "", 0, CDec(dt(i).Item("IFTTUTAR").ToString))
-                    Dim IFTORAN As Decimal = If(dt(i).Item("IFTORAN").ToString = "", 0, CDec(dt(i).Item("IFTORAN").ToString))
+                    Dim IFTTUTAR As Decimal = If(dt.Rows(i).Item("IFTTUTAR").ToString = "", 0, CDec(dt.Rows(i).Item("IFTTUTAR").ToString))
+                    Dim IFTORAN As Decimal = If(dt.Rows(i).Item("IFTORAN").ToString = "", 0, CDec(dt.Rows(i).Item("IFTORAN").ToString))
 
                     ' IFTKONU is compared as untrimmed text against "80", "31" and so on. A value
                     ' stored with padding or leading zeros matches no case. If a code appears
@@ -213,7 +213,7 @@ from IRSHAR WITH(NOLOCK) WHERE 1=1 and IRSHARREFNO='" & fisrefno & "' order by I
                         Case CStr(93) : txtAdrTasYetkili.Text = IFTACIKLAMA1.ToString
                         Case CStr(94) : txtAdrTasVerHNo.Text = IFTACIKLAMA1.ToString
                         ' Code 95 takes its date from IFTVADETAR, not from IFTACIKLAMA1.
-                        Case CStr(95) : txtAdrTasTarih.EditValue = If(CDate(dt(i).Item("IFTVADETAR").ToString.Trim).Year = 1900, "", CDate(dt(i).Item("IFTVADETAR").ToString.Trim))
+                        Case CStr(95) : txtAdrTasTarih.EditValue = If(CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim).Year = 1900, "", CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim))
                         Case CStr(96) : txtAdrTasTakipNo.Text = IFTACIKLAMA1.ToString
                         Case CStr(31)
                             txtIskontoYuzde.EditValue = IFTORAN

@@ -842,6 +842,7 @@ Partial Public Class FrmIrsaliye
                     irshar.IRSHARAMBALAJMIK = TmpIRSHARAMBALAJMIK
 
                     listirshar.Add(irshar)
+                    sirano += 1
 
                 Next
 
@@ -1010,6 +1011,7 @@ Partial Public Class FrmIrsaliye
                 txtIrsFisRefNo.Text = result.Item(0).RefNo
                 txtIrsFisStkRefNo.Text = result.Item(0).StkRefNo
                 Msg.Mesaj(Msg.Saved, False)
+                bekle = False
 
                 ' Both buttons run this handler. Only "Kaydet Yeni" resets the form afterwards,
                 ' keeping the same note type.

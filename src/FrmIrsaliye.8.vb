@@ -186,6 +186,7 @@ Partial Public Class FrmIrsaliye
 
             ' Side totals are recalculated only while YanBekle is set.
             If YanBekle Then
+                bekle = True
                 YanTopla(e)
             End If
 

@@ -156,25 +156,26 @@ WHERE " & RefField & " IN (" & InRef & ") AND " & KarsilasFlagField & "=1 AND ("
                 Msg.Mesaj("İrsaliyeleşecek Kayıt Bulunamadı ...", True)
                 Me.DialogResult = DialogResult.Cancel
                 Me.Dispose()
+                Exit Sub
             Else
                 ' The first order sets the customer and the purchase/sales flag that every other
                 ' order must match.
-                _cariKod = FisTable(0)(CarKodField)
-                _fisTipi = FisTable(0)(GcFlagField)
+                _cariKod = FisTable.Rows(0)(CarKodField)
+                _fisTipi = FisTable.Rows(0)(GcFlagField)
 
                 Dim toplam As Decimal = 0.0
                 ' The loop does not stop at a mismatch. The message appears once for each order
                 ' that differs.
                 For i = 0 To FisTable.Rows.Count - 1
-                    If _cariKod.Trim <> FisTable(i)(CarKodField).ToString.Trim Then
+                    If _cariKod.Trim <> FisTable.Rows(i)(CarKodField).ToString.Trim Then
                         Msg.Mesaj("Carileri Farklı Fiş Seçimi Yapılmış ...", True)
                         Me.DialogResult = DialogResult.Cancel
                     End If
-                    If _fisTipi <> FisTable(i)(GcFlagField).ToString.Trim Then
+                    If _fisTipi <> FisTable.Rows(i)(GcFlagField).ToString.Trim Then
                         Msg.Mesaj("Alış / Satış Fişleri Toplu İrsaliyeştirme Yapılamaz ...", True)
                         Me.DialogResult = DialogResult.Cancel
                     End If
-                    toplam += FisTable(i)(GenToplam)
+                    toplam += FisTable.Rows(i)(GenToplam)
                 Next
 
                 If DefaultFisTip = 0 Then
@@ -185,14 +186,14 @@ WHERE " & RefField & " IN (" & InRef & ") AND " & KarsilasFlagField & "=1 AND ("
                 txtTarih.EditValue = Now()
                 ' The special codes, document numbers, delivery and payment methods and the note
                 ' are taken from the first order only.
-                txtOzKod1.Text = FisTable(0)(OzKod1Field)
-                txtOzKod2.Text = FisTable(0)(OzKod2Field)
-                txtOzKod3.Text = FisTable(0)(OzKod3Field)
-                txtEvrakNo2.Text = FisTable(0)(FatevrakField1)
-                txtEvrakNo3.Text = FisTable(0)(FatevrakField2)
-                txtteslimatsekli.EditValue = FisTable(0)(Aciklama2Field)
-                txtodemesekli.Text = FisTable(0)(AciklamaField)
-                txtNot.Text = FisTable(0)(Aciklama3Field)
+                txtOzKod1.Text = FisTable.Rows(0)(OzKod1Field)
+                txtOzKod2.Text = FisTable.Rows(0)(OzKod2Field)
+                txtOzKod3.Text = FisTable.Rows(0)(OzKod3Field)
+                txtEvrakNo2.Text = FisTable.Rows(0)(FatevrakField1)
+                txtEvrakNo3.Text = FisTable.Rows(0)(FatevrakField2)
+                txtteslimatsekli.EditValue = FisTable.Rows(0)(Aciklama2Field)
+                txtodemesekli.Text = FisTable.Rows(0)(AciklamaField)
+                txtNot.Text = FisTable.Rows(0)(Aciklama3Field)
                 txtCarKod.Text = _cariKod
             End If
 
@@ -413,7 +414,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                 Dim _IrsHarGrup As New List(Of ObredexCommon.Obredex.Data.Eta.Models.ModelIrsaliyeGrup.IRSHAR)
 
                 For n = 0 To HarTable.Rows.Count - 1
-                    Dim row As DataRow = HarTable(n)
+                    Dim row As DataRow = HarTable.Rows(n)
                     Dim _IrsHar As New ObredexCommon.Obredex.Data.Eta.Models.ModelIrsaliyeGrup.IRSHAR
                     Select Case Modul
                         Case IrsModul.Teklif
@@ -592,13 +593,13 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                         Dim dtkdv As New DataTable
                         datakdv.Fill(dtkdv)
                         For n = 0 To dtkdv.Rows.Count - 1
-                            Dim _kod As Integer = dtkdv(n)("SPTKONU").ToString
-                            Dim _aciklama1 As String = dtkdv(n)("SPTACIKLAMA1").ToString
-                            Dim _tamsayi As String = dtkdv(n)("SPTTAMSAYI1").ToString
+                            Dim _kod As Integer = dtkdv.Rows(n)("SPTKONU").ToString
+                            Dim _aciklama1 As String = dtkdv.Rows(n)("SPTACIKLAMA1").ToString
+                            Dim _tamsayi As String = dtkdv.Rows(n)("SPTTAMSAYI1").ToString
                             ' An empty amount or rate is read as 0 instead of being passed to
                             ' CDec.
-                            Dim _sptTutar As Decimal = If(dtkdv(n)("SPTTUTAR").ToString = "", 0, CDec(dtkdv(n)("SPTTUTAR").ToString))
-                            Dim _sptOran As Decimal = If(dtkdv(n)("SPTORAN").ToString = "", 0, CDec(dtkdv(n)("SPTORAN").ToString))
+                            Dim _sptTutar As Decimal = If(dtkdv.Rows(n)("SPTTUTAR").ToString = "", 0, CDec(dtkdv.Rows(n)("SPTTUTAR").ToString))
+                            Dim _sptOran As Decimal = If(dtkdv.Rows(n)("SPTORAN").ToString = "", 0, CDec(dtkdv.Rows(n)("SPTORAN").ToString))
 
                             Select Case _kod
                                 Case 85 : _IrsFisFatAdr1 = _aciklama1.ToString
@@ -616,7 +617,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                                 Case 94 : _IrsVerHesNo = _aciklama1.ToString 'İrs. Verilen Hesap No
                                 ' A date in the year 1900 counts as "no date" and is kept as an
                                 ' empty string.
-                                Case 95 : _IrsAdresTarih = If(CDate(dtkdv(n)("IFTVADETAR").ToString.Trim).Year = 1900, "", CDate(dtkdv(n)("IFTVADETAR").ToString.Trim)) 'İrs. Alternatif Adres No tarihi
+                                Case 95 : _IrsAdresTarih = If(CDate(dtkdv.Rows(n)("SPTVADETAR").ToString.Trim).Year = 1900, "", CDate(dtkdv.Rows(n)("SPTVADETAR").ToString.Trim)) 'İrs. Alternatif Adres No tarihi
                                 Case 96 : _IrsAdresTakipNo = _aciklama1.ToString 'İrs. Alternatif Adres No takip 
                                 Case 31 : _sptTutarGrup = _sptTutar : _sptOranGrup = _sptOran
                                 Case 82 : _IrsFisSevkTelefon = _aciklama1.ToString 'İrs. Sevk Teslim Alan Telefon
@@ -752,7 +753,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                 Dim TasFlagg As Integer = 0
                 ' E Posta Grup
 
-                cmd.CommandText = "SELECT TOP 1 IRSGENFTTIP FROM " & Islemler.MasterName & "..IRSGENFISTIP WHERE IRSGENFTNO='" & DefaultFisTip.ToString.Trim & "'"
+                cmd.CommandText = "SELECT TOP 1 IRSGENFTTIP FROM " & Islemler.MasterName & "..IRSGENFISTIP WHERE IRSGENFTNO='" & txtIrsFisTip.Text.Trim & "'"
                 dr = cmd.ExecuteReader()
                 If dr.Read() Then
                     TasFlagg = dr("IRSGENFTTIP").ToString
@@ -787,19 +788,19 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                         For i As Integer = 0 To dt_Acik.Rows.Count - 1
                             ' The module is changed in the DataTable first, because the insert
                             ' reads ACIKMODUL from the row.
-                            dt_Acik(i)("ACIKMODUL") = Moduller.İrsaliye
+                            dt_Acik.Rows(i)("ACIKMODUL") = Moduller.İrsaliye
                             cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..ACIKLAMALAR (ACIKMODUL,ACIKKONU,ACIKTIP,ACIKKOD,ACIKREFNO, ACIKITEMNO,ACIKDETAY) VALUES (@ACIKMODUL,@ACIKKONU,@ACIKTIP,@ACIKKOD,@ACIKREFNO,@ACIKITEMNO,@ACIKDETAY)"
                             ' cmd is reused for every insert, so its parameters are cleared before
                             ' they are added again. Without this, the second pass would add
                             ' @ACIKMODUL a second time.
                             cmd.Parameters.Clear()
-                            cmd.Parameters.AddWithValue("@ACIKMODUL", dt_Acik(i)("ACIKMODUL").ToString.Trim)
-                            cmd.Parameters.AddWithValue("@ACIKKONU", dt_Acik(i)("ACIKKONU").ToString)
-                            cmd.Parameters.AddWithValue("@ACIKTIP", dt_Acik(i)("ACIKTIP").ToString)
-                            cmd.Parameters.AddWithValue("@ACIKKOD", dt_Acik(i)("ACIKKOD").ToString)
+                            cmd.Parameters.AddWithValue("@ACIKMODUL", dt_Acik.Rows(i)("ACIKMODUL").ToString.Trim)
+                            cmd.Parameters.AddWithValue("@ACIKKONU", dt_Acik.Rows(i)("ACIKKONU").ToString)
+                            cmd.Parameters.AddWithValue("@ACIKTIP", dt_Acik.Rows(i)("ACIKTIP").ToString)
+                            cmd.Parameters.AddWithValue("@ACIKKOD", dt_Acik.Rows(i)("ACIKKOD").ToString)
                             cmd.Parameters.AddWithValue("@ACIKREFNO", refno(0).RefNo.ToString)
-                            cmd.Parameters.AddWithValue("@ACIKITEMNO", dt_Acik(i)("ACIKITEMNO").ToString)
-                            cmd.Parameters.AddWithValue("@ACIKDETAY", dt_Acik(i)("ACIKDETAY").ToString)
+                            cmd.Parameters.AddWithValue("@ACIKITEMNO", dt_Acik.Rows(i)("ACIKITEMNO").ToString)
+                            cmd.Parameters.AddWithValue("@ACIKDETAY", dt_Acik.Rows(i)("ACIKDETAY").ToString)
                             cmd.ExecuteNonQuery()
                             cmd.Parameters.Clear()
                         Next

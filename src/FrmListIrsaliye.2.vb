@@ -58,12 +58,12 @@ Partial Public Class FrmListIrsaliye
             FaturalastirmaTipi = _FaturalastirmaTipi
             ' Both invoicing modes hide the New button, and each one shows its own invoicing
             ' button.
-            If FaturalastirmaTipi = IrsFatura.FaturalastirmaEvrakSec Then
+            If FaturalastirmaTipi = IrsFatura.Fatura Then
                 Me.Text = "İrsaliye Faturalaştırma"
                 BtnFaturalandir.Visibility = BarItemVisibility.Always
                 btnYeni.Visibility = BarItemVisibility.Never
             End If
-            If FaturalastirmaTipi = IrsFatura.FaturalastirmaTopluKayit Then
+            If FaturalastirmaTipi = IrsFatura.TopluFatura Then
                 Me.Text = "İrsaliye Toplu Faturalaştırma"
                 BtnTopluFaturalandir.Visibility = BarItemVisibility.Always
                 btnYeni.Visibility = BarItemVisibility.Never
@@ -164,8 +164,8 @@ Partial Public Class FrmListIrsaliye
                 ' Only columns whose Tag contains FIYAT are affected. Hiding one also removes it
                 ' from the customization form, so the user cannot show it again from there.
                 If dcKalem.Tag IsNot Nothing AndAlso dcKalem.Tag.ToString.Contains("FIYAT") Then
-                    dcKalem.Visible = YetkiMiktar
-                    dcKalem.OptionsColumn.ShowInCustomizationForm = YetkiMiktar
+                    dcKalem.Visible = YetkiFiyat
+                    dcKalem.OptionsColumn.ShowInCustomizationForm = YetkiFiyat
                 End If
             Next
             ' In the detail grid, FIYAT columns follow the price permission.
@@ -230,14 +230,14 @@ Partial Public Class FrmListIrsaliye
                 ' The flag columns are repeated as BIT casts, which SqlClient returns as Boolean,
                 ' so the grid gets checkbox-ready copies with a 2 suffix while the raw columns
                 ' stay as stored. WHERE 1=1 lets every appended condition start with AND. Flag
-                ' Default applies no direction filter, Alis keeps IRSFISGCFLAG=1 and any other
+                ' Tumu applies no direction filter, Alis keeps IRSFISGCFLAG=1 and any other
                 ' value keeps IRSFISGCFLAG=2.
                 cmds2.CommandText =
 "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
 CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
 CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
 FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI 
- WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Default, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
+ WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
 ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 Dim adps As New SqlDataAdapter(cmds2)
                 Dim dtables As New DataTable
@@ -267,7 +267,7 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 ' each picker is sent, and BETWEEN includes both ends.
                 cmds2.CommandText =
                 "select * from " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK)
-                WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Default, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
+                WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 " & If(lkIrsTip.EditValue Is Nothing, "", "AND IRSFISTIPI=" & lkIrsTip.EditValue & "") & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
                 " & If(txtcarkod1.Text.Trim.Length = 0, "", "And IRSFISCARKOD=@CarKod") & CariKisit.ExistsSorgu("IRSFISCARKOD") & " /*Cari Kısıtı*/
@@ -322,7 +322,7 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                     ' here rather than optional.
                     cmds.CommandText =
                     "select * from " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK)
-                WHERE " & If(Flag = Gc.Default, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
+                WHERE " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 AND IRSFISTIPI=" & lkIrsTip.EditValue & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
                 " & If(txtcarkod1.Text.Trim.Length = 0, "", "And IRSFISCARKOD=@CarKod") & CariKisit.ExistsSorgu("IRSFISCARKOD") & " /*Cari Kısıtı*/

@@ -151,6 +151,26 @@ Partial Public Class FrmListIrsaliye
 		End Try
 	End Sub
 
+	Private Sub BarButtonItem8_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem8.ItemClick
+		Try
+			Dim Hizmet As New ObredexForms.FrmHizmetKarti
+			Hizmet.eski_hizmet(GridViewIrsaliyeKalemListesi.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim)
+			Hizmet.ShowDialog()
+		Catch ex As Exception
+			Exit Sub
+		End Try
+	End Sub
+
+	Private Sub BTNCARKART_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BTNCARKART.ItemClick
+		Try
+			Dim Cari As New ObredexCariForms.FrmCariKart(Enums.Moduller.Cari, ObredexCariForms.FrmCariKart.PotType.Cari)
+			Cari.Eski_carkart(GridViewIrsaliyeListesi.GetFocusedRowCellValue("IRSFISCARKOD").ToString.Trim)
+			Cari.ShowDialog()
+		Catch ex As Exception
+			Exit Sub
+		End Try
+	End Sub
+
 	Private Sub PopupMenu1_BeforePopup(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles PopupMenu1.BeforePopup
 		Try
 			' Only type "1" lines enable the stock card and stock detail items, only type "2"
@@ -174,7 +194,7 @@ Partial Public Class FrmListIrsaliye
 	End Sub
 
 
-	Private Sub GridView2_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+	Private Sub GridView2_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles GridViewIrsaliyeKalemListesi.PopupMenuShowing
 		Try
 			If e.HitInfo.HitTest = DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.Row Then
 				' Suppressing the grid's own menu lets PopupMenu1 show in its place, and only over
@@ -210,7 +230,7 @@ Partial Public Class FrmListIrsaliye
 		End Try
 	End Sub
 
-	Private Sub btnKalemListesiDisaVer_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKalemListesiDisaVer.ItemClick
+	Private Sub btnKalemListesiDisaVer_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKalemListesiDisaVer.ItemClick, BarButtonItem9.ItemClick
 		Try
 			Dim Exp As New FrmExport(GridViewIrsaliyeKalemListesi, "İrsaliye Fiş Kalem Listesi")
 			Exp.ShowDialog()
@@ -285,9 +305,9 @@ Partial Public Class FrmListIrsaliye
 			' Runs only when FaturalastirmaTipi holds IrsFatura.Fatura; any other value makes the
 			' click do nothing.
 			If FaturalastirmaTipi = IrsFatura.Fatura Then
-				Dim IrsaliyeNo As New List(Of Integer)
 				For I As Integer = 0 To GridViewIrsaliyeListesi.DataRowCount - 1
 					If GridViewIrsaliyeListesi.IsRowSelected(I) = True Then
+						Dim IrsaliyeNo As New List(Of Integer)
 						IrsaliyeNo.Add(GridViewIrsaliyeListesi.GetRowCellValue(I, "IRSFISREFNO").ToString)
 						If IrsaliyeNo.Count > 0 Then
 							Dim Fatura As New ObredexFaturaForms.FrmFatura
@@ -361,6 +381,7 @@ Partial Public Class FrmListIrsaliye
 	End Enum
 
 	Enum IrsFatura
+		Normal = 0
 		Fatura = 1
 		TopluFatura = 2
 	End Enum

@@ -31,18 +31,13 @@ Partial Public Class FrmListIrsaliye
     Friend WithEvents colIRSHARAMBALAJ As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents colIRSHARAMBALAJMIK As DevExpress.XtraGrid.Columns.GridColumn
 
+    Private Baglan As New SqlConnection(Islemler.Command.Connection.ConnectionString)
+    Private Msg As New Messages(Islemler.ApplicationName)
+    Private Lay As New SaveRestore(Islemler.LayoutPath, Islemler.KulKod)
     ''' <summary>
-    ''' This connection is Nothing until assigned. SqlConnection is IDisposable, so while it is open
-    ''' it holds a connection that must be closed or disposed to be released.
+    ''' In dialog mode the chosen notes are added here for the caller.
     ''' </summary>
-    Private Baglan As SqlConnection
-    Private Msg As Messages
-    Private Lay As SaveRestore
-    ''' <summary>
-    ''' This list is Public and starts as Nothing, so readers must check for Nothing before use.
-    ''' Code outside the form can also replace the list outright.
-    ''' </summary>
-    Public IResult As List(Of Result)
+    Public IResult As New List(Of Result)
     ''' <summary>
     ''' This flag starts as False until code sets it.
     ''' </summary>
@@ -53,7 +48,7 @@ Partial Public Class FrmListIrsaliye
     ''' This starts at 0, so any code that reads it before assignment treats 0 as the chosen value.
     ''' </summary>
     Private FaturalastirmaTipi As Integer
-    Private Yetki As ObredexCommon.Obredex.Yetki.Controls
-    Private Kisit As ObredexCommon.Obredex.Kisit.Controls
+    Private Yetki As New ObredexCommon.Obredex.Yetki.Controls(Islemler.KulInfo.KULYETKIKOD, Islemler.Command)
+    Private Kisit As New ObredexCommon.Obredex.Kisit.Controls(Islemler.KulInfo.KULKISITKOD, Islemler.Command)
 
 End Class

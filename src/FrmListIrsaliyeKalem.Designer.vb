@@ -304,6 +304,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARNETFIYAT.Caption = "Net Fiyat"
         Me.colIRSHARNETFIYAT.FieldName = "IRSHARNETFIYAT"
         Me.colIRSHARNETFIYAT.Name = "colIRSHARNETFIYAT"
+        Me.colIRSHARNETFIYAT.Tag = "FIYAT"
         Me.colIRSHARNETFIYAT.Visible = True
         Me.colIRSHARNETFIYAT.VisibleIndex = 23
         '
@@ -312,6 +313,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARFIYTIP.Caption = "Fiyat"
         Me.colIRSHARFIYTIP.FieldName = "IRSHARFIYAT"
         Me.colIRSHARFIYTIP.Name = "colIRSHARFIYTIP"
+        Me.colIRSHARFIYTIP.Tag = "FIYAT"
         Me.colIRSHARFIYTIP.Visible = True
         Me.colIRSHARFIYTIP.VisibleIndex = 18
         '
@@ -320,6 +322,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARTUTAR.Caption = "Tutar"
         Me.colIRSHARTUTAR.FieldName = "IRSHARTUTAR"
         Me.colIRSHARTUTAR.Name = "colIRSHARTUTAR"
+        Me.colIRSHARTUTAR.Tag = "FIYAT"
         Me.colIRSHARTUTAR.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "IRSHARTUTAR", "{0:n2}")})
         Me.colIRSHARTUTAR.Visible = True
         Me.colIRSHARTUTAR.VisibleIndex = 19
@@ -329,6 +332,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARKDVYUZ.Caption = "Kdv (%)"
         Me.colIRSHARKDVYUZ.FieldName = "IRSHARKDVYUZ"
         Me.colIRSHARKDVYUZ.Name = "colIRSHARKDVYUZ"
+        Me.colIRSHARKDVYUZ.Tag = "FIYAT"
         Me.colIRSHARKDVYUZ.Visible = True
         Me.colIRSHARKDVYUZ.VisibleIndex = 20
         '
@@ -337,6 +341,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARNETTUTAR.Caption = "Net Tutar"
         Me.colIRSHARNETTUTAR.FieldName = "IRSHARNETTUTAR"
         Me.colIRSHARNETTUTAR.Name = "colIRSHARNETTUTAR"
+        Me.colIRSHARNETTUTAR.Tag = "FIYAT"
         Me.colIRSHARNETTUTAR.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "IRSHARNETTUTAR", "{0:N2}")})
         Me.colIRSHARNETTUTAR.Visible = True
         Me.colIRSHARNETTUTAR.VisibleIndex = 24
@@ -346,6 +351,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARISKYUZ1.Caption = "İsk. 1 (%)"
         Me.colIRSHARISKYUZ1.FieldName = "IRSHARISKYUZ1"
         Me.colIRSHARISKYUZ1.Name = "colIRSHARISKYUZ1"
+        Me.colIRSHARISKYUZ1.Tag = "FIYAT"
         Me.colIRSHARISKYUZ1.Visible = True
         Me.colIRSHARISKYUZ1.VisibleIndex = 27
         '
@@ -354,6 +360,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARISKYUZ2.Caption = "İsk. 2 (%)"
         Me.colIRSHARISKYUZ2.FieldName = "IRSHARISKYUZ2"
         Me.colIRSHARISKYUZ2.Name = "colIRSHARISKYUZ2"
+        Me.colIRSHARISKYUZ2.Tag = "FIYAT"
         Me.colIRSHARISKYUZ2.Visible = True
         Me.colIRSHARISKYUZ2.VisibleIndex = 28
         '
@@ -362,6 +369,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARISKYUZ3.Caption = "İsk. 3 (%)"
         Me.colIRSHARISKYUZ3.FieldName = "IRSHARISKYUZ3"
         Me.colIRSHARISKYUZ3.Name = "colIRSHARISKYUZ3"
+        Me.colIRSHARISKYUZ3.Tag = "FIYAT"
         Me.colIRSHARISKYUZ3.Visible = True
         Me.colIRSHARISKYUZ3.VisibleIndex = 29
         '
@@ -370,12 +378,14 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARISKYUZ4.Caption = "İsk. 4 (%)"
         Me.colIRSHARISKYUZ4.FieldName = "IRSHARISKYUZ4"
         Me.colIRSHARISKYUZ4.Name = "colIRSHARISKYUZ4"
+        Me.colIRSHARISKYUZ4.Tag = "FIYAT"
         '
         'colIRSHARISKYUZ5
         '
         Me.colIRSHARISKYUZ5.Caption = "İsk. 5 (%)"
         Me.colIRSHARISKYUZ5.FieldName = "IRSHARISKYUZ5"
         Me.colIRSHARISKYUZ5.Name = "colIRSHARISKYUZ5"
+        Me.colIRSHARISKYUZ5.Tag = "FIYAT"
         '
         'colIRSHARDEPOKOD
         '
@@ -462,6 +472,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARKDVTUTAR.Caption = "Kdv Tutarı"
         Me.colIRSHARKDVTUTAR.FieldName = "IRSHARKDVTUTAR"
         Me.colIRSHARKDVTUTAR.Name = "colIRSHARKDVTUTAR"
+        Me.colIRSHARKDVTUTAR.Tag = "FIYAT"
         Me.colIRSHARKDVTUTAR.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "IRSHARKDVTUTAR", "{0:n2}")})
         Me.colIRSHARKDVTUTAR.Visible = True
         Me.colIRSHARKDVTUTAR.VisibleIndex = 25
@@ -471,6 +482,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARKDVMATRAH.Caption = "Kdv Matrahı"
         Me.colIRSHARKDVMATRAH.FieldName = "IRSHARKDVMATRAH"
         Me.colIRSHARKDVMATRAH.Name = "colIRSHARKDVMATRAH"
+        Me.colIRSHARKDVMATRAH.Tag = "FIYAT"
         Me.colIRSHARKDVMATRAH.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "IRSHARKDVMATRAH", "{0:n2}")})
         Me.colIRSHARKDVMATRAH.Visible = True
         Me.colIRSHARKDVMATRAH.VisibleIndex = 26
@@ -582,6 +594,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARDOVTUTAR.Caption = "Döviz Tutarı"
         Me.colIRSHARDOVTUTAR.FieldName = "IRSHARDOVTUTAR"
         Me.colIRSHARDOVTUTAR.Name = "colIRSHARDOVTUTAR"
+        Me.colIRSHARDOVTUTAR.Tag = "FIYAT"
         Me.colIRSHARDOVTUTAR.Visible = True
         Me.colIRSHARDOVTUTAR.VisibleIndex = 34
         '
@@ -590,6 +603,7 @@ Partial Class FrmListIrsaliyeKalem
         Me.colIRSHARDOVFIYAT.Caption = "Döviz Fiyatı"
         Me.colIRSHARDOVFIYAT.FieldName = "IRSHARDOVFIYAT"
         Me.colIRSHARDOVFIYAT.Name = "colIRSHARDOVFIYAT"
+        Me.colIRSHARDOVFIYAT.Tag = "FIYAT"
         Me.colIRSHARDOVFIYAT.Visible = True
         Me.colIRSHARDOVFIYAT.VisibleIndex = 33
         '

@@ -5,6 +5,13 @@ Imports ObredexCommon
 
 ''' <summary>Queries on the session's connection and the caption / box rows of the cards.</summary>
 Friend Module KartIslem
+    ''' <summary>The program's message boxes.</summary>
+    ReadOnly Property Msg As Obredex.Editors.Messages
+        Get
+            Return New Obredex.Editors.Messages(Islemler.ApplicationName)
+        End Get
+    End Property
+
     ''' <summary>Reads sql into a table on a new connection of the session; p holds name, value pairs.</summary>
     Function Tablo(sql As String, ParamArray p() As Object) As DataTable
         Dim dt As New DataTable
@@ -48,7 +55,8 @@ Friend Module KartIslem
     ''' <summary>Fills the boxes from the row's columns of the same name; no row clears them.</summary>
     Sub Goster(kutular As Dictionary(Of String, TextBox), row As DataRow)
         For Each k In kutular
-            k.Value.Text = If(row Is Nothing OrElse Not row.Table.Columns.Contains(k.Key), "", row(k.Key).ToString.Trim)
+            Dim v As Object = If(row Is Nothing OrElse Not row.Table.Columns.Contains(k.Key), "", row(k.Key))
+            k.Value.Text = If(TypeOf v Is Date, CDate(v).ToString("dd.MM.yyyy HH:mm"), v.ToString.Trim)
         Next
     End Sub
 
@@ -60,7 +68,7 @@ Friend Module KartIslem
             grid.Dock = DockStyle.Fill
             grid.ReadOnly = True
             grid.AllowUserToAddRows = False
-            grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+            Bicim(grid)
             frm.Controls.Add(grid)
         End If
         panel.Dock = DockStyle.Top
@@ -68,5 +76,14 @@ Friend Module KartIslem
         frm.Controls.Add(alt)
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.Size = New Drawing.Size(720, If(grid Is Nothing, 420, 560))
+    End Sub
+
+    ''' <summary>Amounts with two decimals and dates as day.month.year in the grid's columns.</summary>
+    Sub Bicim(grid As System.Windows.Forms.DataGridView)
+        grid.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        AddHandler grid.ColumnAdded, Sub(s, e)
+                                         If e.Column.ValueType Is GetType(Decimal) Then e.Column.DefaultCellStyle.Format = "N2"
+                                         If e.Column.ValueType Is GetType(Date) Then e.Column.DefaultCellStyle.Format = "dd.MM.yyyy"
+                                     End Sub
     End Sub
 End Module

@@ -6,10 +6,10 @@ Imports ObredexCommon
 Public Class userStokBakiye
     Inherits UserControl
 
-    Private ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
-                                                   .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+    Private ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False}
 
     Public Sub New()
+        Bicim(Grid)
         Controls.Add(Grid)
     End Sub
 
@@ -22,7 +22,7 @@ Public Class userStokBakiye
             End If
             Grid.DataSource = Tablo("SELECT STKHARDEPOKOD AS Depo, SUM(CASE WHEN STKHARGCFLAG=1 THEN STKHARMIKTAR ELSE 0 END) AS Giris, " &
                 "SUM(CASE WHEN STKHARGCFLAG=2 THEN STKHARMIKTAR ELSE 0 END) AS Cikis, SUM(CASE WHEN STKHARGCFLAG=1 THEN STKHARMIKTAR ELSE -STKHARMIKTAR END) AS Kalan " &
-                "FROM STKHAR WHERE STKHARSTKKOD=@STKKOD GROUP BY STKHARDEPOKOD ORDER BY STKHARDEPOKOD", "@STKKOD", StkKod)
+                "FROM STKHAR WHERE STKHARSTKKOD=@STKKOD AND STKHARIPTALFLAG=0 GROUP BY STKHARDEPOKOD ORDER BY STKHARDEPOKOD", "@STKKOD", StkKod)
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

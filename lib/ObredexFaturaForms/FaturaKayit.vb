@@ -74,8 +74,8 @@ Friend Class FaturaKayit
 
     ''' <summary>
     ''' Fills the invoice from the notes: one customer, cancelled or already invoiced notes are
-    ''' refused; lines are the notes' uncancelled lines, totals the sum of the notes' totals (so the
-    ''' notes' general discount stays in).
+    ''' refused; lines are the notes' uncancelled lines, totals the sum of the notes' totals (discount:
+    ''' line discounts plus general discount), so the notes' general discount stays in.
     ''' </summary>
     Public Sub Irsaliyeden(Notlar As IEnumerable(Of Integer), _FisTipNo As Integer)
         FisTipNo = _FisTipNo
@@ -88,8 +88,8 @@ Friend Class FaturaKayit
             Dim Fis As DataTable = Tablo(Komut("SELECT * FROM {db}IRSFIS WHERE IRSFISREFNO=@p0", Ref))
             If Fis.Rows.Count = 0 Then Throw New Exception("İrsaliye Bulunamadı : " & Ref)
             Dim R As DataRow = Fis.Rows(0)
-            If Sayi(R("IRSFISIPTALFLAG")) <> 0 Then Throw New Exception(Yazi(R("IRSFISEVRAKNO")) & " Nolu İrsaliye İptal Edilmiş ...")
-            If Sayi(R("IRSFISFATFLAG")) <> 0 OrElse Sayi(R("IRSFISFATREFNO")) <> 0 Then Throw New Exception(Yazi(R("IRSFISEVRAKNO")) & " Nolu İrsaliyenin Faturası Bulunmaktadır ...")
+            If Sayi(R("IRSFISIPTALFLAG")) <> 0 Then Throw New Exception(Yazi(R("IRSFISEVRAKNO1")) & " Nolu İrsaliye İptal Edilmiş ...")
+            If Sayi(R("IRSFISFATFLAG")) <> 0 OrElse Sayi(R("IRSFISFATREFNO")) <> 0 Then Throw New Exception(Yazi(R("IRSFISEVRAKNO1")) & " Nolu İrsaliyenin Faturası Bulunmaktadır ...")
             If Irsaliyeler.Count = 0 Then
                 CarKod = Yazi(R("IRSFISCARKOD"))
                 CarUnvan = Yazi(R("IRSFISCARUNVAN"))
@@ -98,7 +98,7 @@ Friend Class FaturaKayit
             End If
             Irsaliyeler.Add(Ref)
             MalTop += Sayi(R("IRSFISMALTOP"))
-            IndTop += Sayi(R("IRSFISINDTOP"))
+            IndTop += Sayi(R("IRSFISKALINDYTOP")) + Sayi(R("IRSFISGENINDTOP"))
             KdvTop += Sayi(R("IRSFISKDVTUTARI"))
             GenToplam += Sayi(R("IRSFISGENTOPLAM"))
             For Each H As DataRow In Tablo(Komut("SELECT * FROM {db}IRSHAR WHERE IRSHARREFNO=@p0 ORDER BY IRSHARSIRANO", Ref)).Rows
@@ -145,8 +145,8 @@ Friend Class FaturaKayit
     ''' <summary>
     ''' Writes the invoice in one transaction: the next document number of the type when none is
     ''' given, FATFIS and FATHAR, the notes marked invoiced (a note invoiced meanwhile rolls it all
-    ''' back), and the customer movement: a sale is a debit of the customer, a purchase a credit,
-    ''' a return the other way round. Returns the invoice's ref number.
+    ''' back), and the customer movement: goods going out (a sale, a purchase return) debit the
+    ''' customer, goods coming in credit it. Returns the invoice's ref number.
     ''' </summary>
     Public Function Kaydet() As Integer
         If RefNo <> 0 Then Throw New Exception("Fatura Zaten Kayıtlı ...")
@@ -176,7 +176,7 @@ Friend Class FaturaKayit
                     "WHERE IRSFISREFNO=@p3 AND ISNULL(IRSFISFATREFNO,0)=0", Yeni, Tarih.Date, EvrakNo, Irs).ExecuteNonQuery()
                 If Adet <> 1 Then Throw New Exception("İrsaliye Faturalaştırılamadı (başka bir faturaya bağlanmış olabilir) : " & Irs)
             Next
-            Dim Borc As Boolean = (GcFlag = 2) Xor (IadeFlag <> 0)
+            Dim Borc As Boolean = GcFlag = 2
             Komut("INSERT INTO {db}CARHAR (CARHARCARKOD, CARHARTARIH, CARHARACIKLAMA, CARHAREVRAKNO, CARHARBORC, CARHARALACAK, CARHARMODUL, CARHARMODULREFNO) " &
                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
                 CarKod, Tarih.Date, If(Aciklama <> "", Aciklama, "Fatura " & EvrakNo), EvrakNo, If(Borc, GenToplam, 0D), If(Borc, 0D, GenToplam), CInt(Obredex.Enums.Moduller.Fatura), Yeni).ExecuteNonQuery()

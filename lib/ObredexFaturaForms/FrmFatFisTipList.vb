@@ -50,7 +50,7 @@ Public Class FrmFatFisTipList
                 "AND CAST(FATFTNO AS VARCHAR) + ' ' + FATFTKOD + ' ' + FATFTACIKLAMA LIKE '%' + @Ara + '%' " &
                 "AND FATFTTIP=CASE WHEN @GcFlag=0 THEN FATFTTIP ELSE @GcFlag END " &
                 "AND FATFTIADE=CASE WHEN @Iade=0 THEN FATFTIADE ELSE @Iade END ORDER BY FATFTNO", Baglan)
-            Cmd.Parameters.AddWithValue("@Ara", Replace(txtara.Text.Trim, "*", "%"))
+            Cmd.Parameters.AddWithValue("@Ara", txtara.Text.Trim.Replace("*", "%"))
             Cmd.Parameters.AddWithValue("@GcFlag", CInt(GcFlag))
             Cmd.Parameters.AddWithValue("@Iade", Iade)
             Dim Dt As New DataTable

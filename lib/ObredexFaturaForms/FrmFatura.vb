@@ -34,10 +34,11 @@ Public Class FrmFatura
         Size = New Size(900, 560)
         StartPosition = FormStartPosition.CenterParent
         Dim Ust As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 96, .Padding = New Padding(4)}
-        For Each P As Object() In {New Object() {"Fatura No", txtEvrakNo}, {"Tarih", txtTarih}, {"Fiş Tipi", txtFisTipi}, {"Cari Kod", txtCarKod},
-                                   {"Unvan", txtCarUnvan}, {"Açıklama", txtAciklama}, {"İrsaliyeler", txtIrsaliyeler}}
-            Ust.Controls.Add(New Label With {.Text = P(0), .AutoSize = True, .Padding = New Padding(0, 6, 0, 0)})
-            Ust.Controls.Add(P(1))
+        Dim Basliklar() As String = {"Fatura No", "Tarih", "Fiş Tipi", "Cari Kod", "Unvan", "Açıklama", "İrsaliyeler"}
+        Dim Kutular() As Control = {txtEvrakNo, txtTarih, txtFisTipi, txtCarKod, txtCarUnvan, txtAciklama, txtIrsaliyeler}
+        For I As Integer = 0 To Kutular.Length - 1
+            Ust.Controls.Add(New Label With {.Text = Basliklar(I), .AutoSize = True, .Padding = New Padding(0, 6, 0, 0)})
+            Ust.Controls.Add(Kutular(I))
         Next
         Dim Alt As New Panel With {.Dock = DockStyle.Bottom, .Height = 32}
         Alt.Controls.Add(lblToplam)

@@ -19,7 +19,7 @@ Public Class FrmKayitBilgi
         Size = New Drawing.Size(520, 260)
         Try
             Dim dt As DataTable = Tablo("SELECT IRSFISREFNO AS REFNO, IRSFISKAYKUL AS KAYKUL, IRSFISKAYTAR AS KAYTAR, IRSFISDEGKUL AS DEGKUL, IRSFISDEGTAR AS DEGTAR " &
-                                        "FROM IRSFIS WHERE IRSFISREFNO=@REFNO", "@REFNO", RefNo)
+                                        "FROM IRSFIS WHERE IRSFISREFNO=@REFNO", "@REFNO", CInt(RefNo))
             If dt.Rows.Count = 0 Then
                 Msg.Mesaj("Kayıt Bulunamadı ...", True)
             Else

@@ -16,7 +16,7 @@ Public Class FrmListDizaynTip
     Inherits Form
     Dim Baglan As New SqlConnection(Islemler.Command.Connection.ConnectionString)
     Dim Msg As New Obredex.Editors.Messages(Islemler.ApplicationName)
-    Dim Modul As Obredex.Design.Moduller
+    Dim Modul As Obredex.Enums.Design.Moduller
     Dim RefNo As String
     Dim Yazici As String
     Dim txtara As New TextBox With {.Name = "txtara", .Dock = DockStyle.Top}
@@ -26,23 +26,23 @@ Public Class FrmListDizaynTip
     Dim btnYazdir As New Button With {.Name = "btnYazdir", .Text = "Yazdır", .Dock = DockStyle.Bottom}
 
     ' The document of each kind: header table and key, line table, its key and order column,
-    ' header fields, line columns and totals as "COLUMN:Caption" (columns a table lacks are left out).
+    ' header fields, line columns and totals as "COLUMN:Caption".
     Private Class Belge
         Public Baslik, Fis, FisKey, Har, HarKey, Sira As String
         Public FisAlan(), HarAlan(), Toplam() As String
     End Class
 
-    Private Shared Function BelgeGetir(M As Obredex.Design.Moduller) As Belge
+    Private Shared Function BelgeGetir(M As Obredex.Enums.Design.Moduller) As Belge
         Select Case M
-            Case Obredex.Design.Moduller.TICARI_IRSALIYE
+            Case Obredex.Enums.Design.Moduller.TICARI_IRSALIYE
                 Return New Belge With {.Baslik = "İRSALİYE", .Fis = "IRSFIS", .FisKey = "IRSFISREFNO", .Har = "IRSHAR", .HarKey = "IRSHARREFNO", .Sira = "IRSHARSIRANO",
-                    .FisAlan = {"IRSFISEVRAKNO:Evrak No", "IRSFISTAR:Tarih", "IRSFISCARKOD:Cari Kod", "IRSFISCARUNVAN:Unvan", "IRSFISVERDAIRE:Vergi Dairesi", "IRSFISVERHESNO:Vergi No", "IRSFISADRES:Adres", "IRSFISACIKLAMA:Açıklama"},
+                    .FisAlan = {"IRSFISEVRAKNO1:Evrak No", "IRSFISTAR:Tarih", "IRSFISCARKOD:Cari Kod", "IRSFISCARUNVAN:Unvan", "IRSFISVERDAIRE:Vergi Dairesi", "IRSFISVERHESNO:Vergi No", "IRSFISADRES1:Adres", "IRSFISACIKLAMA3:Not"},
                     .HarAlan = {"IRSHARSTKKOD:Kod", "IRSHARSTKCINS:Cins", "IRSHARMIKTAR:Miktar", "IRSHARSTKBRM:Birim", "IRSHARFIYAT:Fiyat", "IRSHARKDVYUZ:KDV %", "IRSHARTUTAR:Tutar"},
-                    .Toplam = {"IRSFISMALTOP:Mal Toplamı", "IRSFISINDTOP:İndirim", "IRSFISKDVTUTARI:KDV", "IRSFISGENTOPLAM:Genel Toplam"}}
-            Case Obredex.Design.Moduller.STOK_FISI
+                    .Toplam = {"IRSFISMALTOP:Mal Toplamı", "IRSFISKALINDYTOP:Satır İndirimi", "IRSFISGENINDTOP:Genel İndirim", "IRSFISKDVMATRAHI:KDV Matrahı", "IRSFISKDVTUTARI:KDV", "IRSFISGENTOPLAM:Genel Toplam"}}
+            Case Obredex.Enums.Design.Moduller.STOK_FISI
                 Return New Belge With {.Baslik = "STOK FİŞİ", .Fis = "STKFIS", .FisKey = "STKFISREFNO", .Har = "STKHAR", .HarKey = "STKHARREFNO", .Sira = "STKHARSIRANO",
-                    .FisAlan = {"STKFISEVRAKNO:Evrak No", "STKFISEVRAKNO1:Evrak No", "STKFISTAR:Tarih", "STKFISTARIH:Tarih", "STKFISCARKOD:Cari Kod", "STKFISACIKLAMA:Açıklama"},
-                    .HarAlan = {"STKHARSTKKOD:Kod", "STKHARSTKCINS:Cins", "STKHARDEPO:Depo", "STKHARMIKTAR:Miktar", "STKHARSTKBRM:Birim", "STKHARFIYAT:Fiyat", "STKHARTUTAR:Tutar"},
+                    .FisAlan = {"STKFISEVRAKNO1:Evrak No", "STKFISTAR:Tarih", "STKFISCARKOD:Cari Kod", "STKFISCARUNVAN:Unvan", "STKFISANADEPO:Depo", "STKFISACIKLAMA:Açıklama"},
+                    .HarAlan = {"STKHARSTKKOD:Kod", "STKHARSTKCINS:Cins", "STKHARDEPOKOD:Depo", "STKHARMIKTAR:Miktar", "STKHARSTKBRM:Birim", "STKHARFIYAT:Fiyat", "STKHARTUTAR:Tutar"},
                     .Toplam = {"STKFISMALTOP:Toplam", "STKFISGENTOPLAM:Genel Toplam"}}
             Case Else
                 Return New Belge With {.Baslik = "FATURA", .Fis = "FATFIS", .FisKey = "FATFISREFNO", .Har = "FATHAR", .HarKey = "FATHARREFNO", .Sira = "FATHARSIRANO",
@@ -54,7 +54,7 @@ Public Class FrmListDizaynTip
 
     ''' <summary>Filtre narrows the design list by name; Yazici is the printer to use (empty: the
     ''' default printer).</summary>
-    Public Sub New(_Modul As Obredex.Design.Moduller, _RefNo As String, Filtre As String, _Yazici As String)
+    Public Sub New(_Modul As Obredex.Enums.Design.Moduller, _RefNo As String, Filtre As String, _Yazici As String)
         Modul = _Modul
         RefNo = _RefNo
         Yazici = _Yazici
@@ -75,7 +75,7 @@ Public Class FrmListDizaynTip
         Try
             Dim Cmd As New SqlCommand("SELECT DIZAYNNO, DIZAYNADI FROM DIZAYN WHERE DIZAYNMODUL=@Modul AND DIZAYNADI LIKE '%' + @Ara + '%' ORDER BY DIZAYNNO", Baglan)
             Cmd.Parameters.AddWithValue("@Modul", CInt(Modul))
-            Cmd.Parameters.AddWithValue("@Ara", Replace(txtara.Text.Trim, "*", "%"))
+            Cmd.Parameters.AddWithValue("@Ara", txtara.Text.Trim.Replace("*", "%"))
             Dim Dt As New DataTable
             Using Da As New SqlDataAdapter(Cmd)
                 Da.Fill(Dt)
@@ -92,16 +92,63 @@ Public Class FrmListDizaynTip
         Try
             If Grid.CurrentRow Is Nothing Then Exit Sub
             Dim DR As DataRow = CType(Grid.CurrentRow.DataBoundItem, DataRowView).Row
-            Dim Doc As PrintDocument = Hazirla(DR("DIZAYNADI").ToString.Trim)
-            If Doc Is Nothing Then Exit Sub
-            Using Onizle As New PrintPreviewDialog With {.Document = Doc, .Width = 900, .Height = 700}
-                Onizle.ShowDialog(Me)
-            End Using
+            Dim Bs As Baski = Hazirla(DR("DIZAYNADI").ToString.Trim)
+            If Bs Is Nothing Then Exit Sub
+            Onizle(Bs)
             DialogResult = DialogResult.OK
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
     End Sub
+
+    ''' <summary>The preview: the pages drawn into A4 images (100 per inch, the unit of page bounds;
+    ''' this works with no printer installed); Yazdır there sends the document to the printer.</summary>
+    Private Sub Onizle(Bs As Baski)
+        Using F As New Form With {.Name = "FrmOnizleme", .Text = Bs.Ad, .Size = New Size(900, 700), .StartPosition = FormStartPosition.CenterParent}
+            Dim Akis As New FlowLayoutPanel With {.Name = "Sayfalar", .Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = Color.Gray}
+            For Each Resim As Bitmap In Bs.Sayfalar
+                Akis.Controls.Add(New PictureBox With {.Image = Resim, .Size = Resim.Size, .Margin = New Padding(10)})
+            Next
+            Dim btnYazici As New Button With {.Name = "btnYazici", .Text = "Yazdır", .Dock = DockStyle.Top}
+            AddHandler btnYazici.Click, Sub()
+                                            Try
+                                                Dim Doc As New PrintDocument With {.DocumentName = Bs.Ad}
+                                                If Yazici <> "" Then Doc.PrinterSettings.PrinterName = Yazici
+                                                AddHandler Doc.BeginPrint, Sub() Bs.Basla()
+                                                AddHandler Doc.PrintPage, Sub(s, e) e.HasMorePages = Bs.Ciz(e.Graphics, e.MarginBounds)
+                                                Doc.Print()
+                                            Catch ex As Exception
+                                                Msg.Hata(ex)
+                                            End Try
+                                        End Sub
+            F.Controls.Add(Akis)
+            F.Controls.Add(btnYazici)
+            F.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ' A document ready to print: Basla starts over, Ciz draws the next page into the given
+    ' bounds and tells whether more pages follow.
+    Private Class Baski
+        Public Ad As String
+        Public Basla As Action
+        Public Ciz As Func(Of Graphics, Rectangle, Boolean)
+
+        Public Function Sayfalar() As List(Of Bitmap)
+            Dim Liste As New List(Of Bitmap)
+            Basla()
+            Dim Devam As Boolean = True
+            While Devam
+                Dim Resim As New Bitmap(827, 1169)
+                Using G As Graphics = Graphics.FromImage(Resim)
+                    G.Clear(Color.White)
+                    Devam = Ciz(G, New Rectangle(50, 50, 727, 1069))
+                End Using
+                Liste.Add(Resim)
+            End While
+            Return Liste
+        End Function
+    End Class
 
     Private Function Tablo(Sql As String) As DataTable
         Dim Cmd As New SqlCommand(Sql, Baglan)
@@ -122,7 +169,7 @@ Public Class FrmListDizaynTip
 
     ''' <summary>Reads the document and builds the page(s): title, header fields, the lines as a
     ''' table continued on further pages, then the totals.</summary>
-    Private Function Hazirla(Dizayn As String) As PrintDocument
+    Private Function Hazirla(Dizayn As String) As Baski
         Dim B As Belge = BelgeGetir(Modul)
         Dim Fis As DataTable = Tablo("SELECT * FROM " & B.Fis & " WHERE " & B.FisKey & "=@Ref")
         If Fis.Rows.Count = 0 Then
@@ -133,56 +180,53 @@ Public Class FrmListDizaynTip
         Dim Satirlar As DataRow() = If(Har.Columns.Contains(B.Sira), Har.Select("", B.Sira), Har.Select())
         Dim Alanlar = Function(Liste() As String, T As DataTable) (From A In Liste Let P = A.Split(":"c) Where T.Columns.Contains(P(0)) Select P).ToList
         Dim FisAlan = Alanlar(B.FisAlan, Fis), HarAlan = Alanlar(B.HarAlan, Har), Toplam = Alanlar(B.Toplam, Fis)
-
-        Dim Doc As New PrintDocument With {.DocumentName = B.Baslik & " " & RefNo}
-        If Yazici <> "" Then Doc.PrinterSettings.PrinterName = Yazici
         Dim Sonraki As Integer = 0, Sayfa As Integer = 0
-        AddHandler Doc.BeginPrint, Sub()
-                                       Sonraki = 0
-                                       Sayfa = 0
-                                   End Sub
-        AddHandler Doc.PrintPage,
-            Sub(s, e)
+        Dim Bs As New Baski With {.Ad = B.Baslik & " " & RefNo}
+        Bs.Basla = Sub()
+                       Sonraki = 0
+                       Sayfa = 0
+                   End Sub
+        Bs.Ciz =
+            Function(G As Graphics, Alan As Rectangle) As Boolean
                 Dim Yazi As New Font("Arial", 9), Kalin As New Font("Arial", 9, FontStyle.Bold), Buyuk As New Font("Arial", 14, FontStyle.Bold)
-                Dim Sol As Single = e.MarginBounds.Left, Y As Single = e.MarginBounds.Top, Gen As Single = e.MarginBounds.Width
-                Dim Satir As Single = Yazi.GetHeight(e.Graphics) + 2
-                e.Graphics.DrawString(B.Baslik & "  (" & Dizayn & ")", Buyuk, Brushes.Black, Sol, Y)
-                Y += Buyuk.GetHeight(e.Graphics) + 6
+                Dim Sol As Single = Alan.Left, Y As Single = Alan.Top, Gen As Single = Alan.Width
+                Dim Satir As Single = Yazi.GetHeight(G) + 2
+                G.DrawString(B.Baslik & "  (" & Dizayn & ")", Buyuk, Brushes.Black, Sol, Y)
+                Y += Buyuk.GetHeight(G) + 6
                 Sayfa += 1
                 If Sayfa = 1 Then
                     For Each P In FisAlan
-                        e.Graphics.DrawString(P(1) & " : " & Deger(Fis.Rows(0)(P(0))), Yazi, Brushes.Black, Sol, Y)
+                        G.DrawString(P(1) & " : " & Deger(Fis.Rows(0)(P(0))), Yazi, Brushes.Black, Sol, Y)
                         Y += Satir
                     Next
                     Y += Satir
                 End If
                 Dim Kolon As Single = If(HarAlan.Count = 0, Gen, Gen / HarAlan.Count)
                 For I As Integer = 0 To HarAlan.Count - 1
-                    e.Graphics.DrawString(HarAlan(I)(1), Kalin, Brushes.Black, New RectangleF(Sol + I * Kolon, Y, Kolon, Satir))
+                    G.DrawString(HarAlan(I)(1), Kalin, Brushes.Black, New RectangleF(Sol + I * Kolon, Y, Kolon, Satir))
                 Next
                 Y += Satir
-                e.Graphics.DrawLine(Pens.Black, Sol, Y, Sol + Gen, Y)
+                G.DrawLine(Pens.Black, Sol, Y, Sol + Gen, Y)
                 Y += 2
-                While Sonraki < Satirlar.Length AndAlso Y + Satir <= e.MarginBounds.Bottom
+                While Sonraki < Satirlar.Length AndAlso Y + Satir <= Alan.Bottom
                     For I As Integer = 0 To HarAlan.Count - 1
-                        e.Graphics.DrawString(Deger(Satirlar(Sonraki)(HarAlan(I)(0))), Yazi, Brushes.Black, New RectangleF(Sol + I * Kolon, Y, Kolon, Satir))
+                        G.DrawString(Deger(Satirlar(Sonraki)(HarAlan(I)(0))), Yazi, Brushes.Black, New RectangleF(Sol + I * Kolon, Y, Kolon, Satir))
                     Next
                     Y += Satir
                     Sonraki += 1
                 End While
-                If Sonraki < Satirlar.Length OrElse Y + Satir * (Toplam.Count + 1) > e.MarginBounds.Bottom Then
-                    e.HasMorePages = True
-                    Exit Sub
+                If Sonraki < Satirlar.Length OrElse Y + Satir * (Toplam.Count + 1) > Alan.Bottom Then
+                    Return True
                 End If
-                e.Graphics.DrawLine(Pens.Black, Sol, Y, Sol + Gen, Y)
+                G.DrawLine(Pens.Black, Sol, Y, Sol + Gen, Y)
                 Y += Satir
                 For Each P In Toplam
-                    e.Graphics.DrawString(P(1) & " : " & Deger(Fis.Rows(0)(P(0))), Kalin, Brushes.Black, Sol + Gen / 2, Y)
+                    G.DrawString(P(1) & " : " & Deger(Fis.Rows(0)(P(0))), Kalin, Brushes.Black, Sol + Gen / 2, Y)
                     Y += Satir
                 Next
-                e.HasMorePages = False
-            End Sub
-        Return Doc
+                Return False
+            End Function
+        Return Bs
     End Function
 
     Protected Overrides Function ProcessCmdKey(ByRef m As Message, keyData As Keys) As Boolean

@@ -5,7 +5,7 @@ Imports ObredexCommon.Obredex.Enums
 Public Class FrmListSatici
     Inherits ListeFormu(Of SaticiBilgi)
     Public Sub New()
-        MyBase.New("Satıcı Listesi", "SELECT SATPLSKOD AS SATKOD, SATPLSUNVAN AS SATADI FROM SATICI WHERE 1=1", {"SATPLSKOD", "SATPLSUNVAN"}, "SATPLSKOD", {"Satıcı Kodu", "Adı"})
+        MyBase.New("Satıcı Listesi", "SELECT SATPLSKOD AS SATKOD, SATPLSUNVAN AS SATADI FROM SATPLS WHERE 1=1", {"SATPLSKOD", "SATPLSUNVAN"}, "SATPLSKOD", {"Satıcı Kodu", "Adı"})
     End Sub
 End Class
 Public Class SaticiBilgi
@@ -109,11 +109,15 @@ Public Class DovizTurBilgi
     Public DovTurKod, DovTurAdi As String
 End Class
 
-''' <summary>The exchange rates recorded up to the given day, newest first.</summary>
+''' <summary>
+''' The exchange rates recorded up to the given day, newest first: each DOVKUR row as its buying
+''' (kind 1) and its selling (kind 2) rate.
+''' </summary>
 Public Class FrmListDovKurGecmis
     Inherits ListeFormu(Of DovKurBilgi)
     Public Sub New(tarih As Date)
-        MyBase.New("Döviz Kuru Geçmişi", "SELECT DOVTAR, DOVKOD, DOVTUR, DOVKUR FROM DOVKUR WHERE DOVTAR < @TARIH", {"DOVKOD", "DOVTUR"}, "DOVTAR DESC, DOVKOD", {"Tarih", "Döviz Kodu", "Türü", "Kur"})
+        MyBase.New("Döviz Kuru Geçmişi", "SELECT * FROM (SELECT DOVKURTAR AS DOVTAR, DOVKURKOD AS DOVKOD, '1' AS DOVTUR, DOVKURALIS AS DOVKUR FROM DOVKUR WHERE DOVKURTAR < @TARIH UNION ALL SELECT DOVKURTAR, DOVKURKOD, '2', DOVKURSATIS FROM DOVKUR WHERE DOVKURTAR < @TARIH) K WHERE 1=1",
+                   {"DOVKOD"}, "DOVTAR DESC, DOVKOD, DOVTUR", {"Tarih", "Döviz Kodu", "Kur Türü", "Kur"})
         Parametreler("@TARIH") = tarih.Date.AddDays(1)
     End Sub
 End Class

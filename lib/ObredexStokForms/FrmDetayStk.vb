@@ -21,7 +21,7 @@ Public Class FrmDetayStk
             Goster(Kart, If(dt.Rows.Count > 0, dt.Rows(0), Nothing))
             Dim bak As DataTable = Tablo("SELECT STKHARDEPOKOD AS Depo, SUM(CASE WHEN STKHARGCFLAG=1 THEN STKHARMIKTAR ELSE 0 END) AS Giris, " &
                 "SUM(CASE WHEN STKHARGCFLAG=2 THEN STKHARMIKTAR ELSE 0 END) AS Cikis, SUM(CASE WHEN STKHARGCFLAG=1 THEN STKHARMIKTAR ELSE -STKHARMIKTAR END) AS Kalan " &
-                "FROM STKHAR WHERE STKHARSTKKOD=@STKKOD GROUP BY STKHARDEPOKOD ORDER BY STKHARDEPOKOD", "@STKKOD", StkKod)
+                "FROM STKHAR WHERE STKHARSTKKOD=@STKKOD AND STKHARIPTALFLAG=0 GROUP BY STKHARDEPOKOD ORDER BY STKHARDEPOKOD", "@STKKOD", StkKod)
             Grid.DataSource = bak
             Dim giris, cikis As Decimal
             For Each r As DataRow In bak.Rows

@@ -13,7 +13,7 @@ Public Class FrmStkFis
 
     Public Sub New()
         Text = "Ürün Fişi"
-        Fis = Alanlar(Panel, "STKFISREFNO|Ref No", "STKFISTIP|Fiş Tipi", "STKFISEVRAKNO1|Evrak No", "STKFISTAR|Tarih", "STKFISCARKOD|Cari Kodu", "STKFISACIKLAMA|Açıklama")
+        Fis = Alanlar(Panel, "STKFISREFNO|Ref No", "STKFISTIPI|Fiş Tipi", "STKFISEVRAKNO1|Evrak No", "STKFISTAR|Tarih", "STKFISCARKOD|Cari Kodu", "STKFISACIKLAMA|Açıklama")
         For Each t In Fis.Values : t.ReadOnly = True : Next
         Yerlestir(Me, Panel, Grid, btnKapat)
     End Sub
@@ -22,7 +22,8 @@ Public Class FrmStkFis
         Try
             Dim dt As DataTable = Tablo("SELECT * FROM STKFIS WHERE STKFISREFNO=@REFNO", "@REFNO", RefNo)
             Goster(Fis, If(dt.Rows.Count > 0, dt.Rows(0), Nothing))
-            Grid.DataSource = Tablo("SELECT * FROM STKHAR WHERE STKHARREFNO=@REFNO", "@REFNO", RefNo)
+            Grid.DataSource = Tablo("SELECT STKHARSIRANO AS Sira, STKHARSTKKOD AS Kod, STKHARSTKCINS AS Cinsi, STKHARDEPOKOD AS Depo, STKHARMIKTAR AS Miktar, " &
+                "STKHARSTKBRM AS Birim, STKHARFIYAT AS Fiyat, STKHARTUTAR AS Tutar FROM STKHAR WHERE STKHARREFNO=@REFNO ORDER BY STKHARSIRANO", "@REFNO", RefNo)
             Text = "Ürün Fişi - " & RefNo
         Catch ex As Exception
             Msg.Hata(ex)

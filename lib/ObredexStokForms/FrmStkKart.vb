@@ -57,10 +57,10 @@ Public Class FrmStkKart
     End Sub
 
     Private Sub FiyatGetir(StkKod As String)
-        GridFiyat.DataSource = Tablo("SELECT T.STKFTFIYNO, T.STKFTFIYTIPI, T.STKFTFIYADI, ISNULL(F.STKFIYTUTAR,0) AS STKFIYTUTAR " &
+        GridFiyat.DataSource = Tablo("SELECT T.STKFTFIYNO AS FiyatNo, T.STKFTFIYADI AS FiyatAdi, ISNULL(F.STKFIYTUTAR,0) AS Tutar " &
             "FROM STKFIYTIP T LEFT JOIN STKFIYAT F ON F.STKFIYNO=T.STKFTFIYNO AND F.STKFIYSTKKOD=@STKKOD ORDER BY T.STKFTFIYTIPI, T.STKFTFIYNO", "@STKKOD", StkKod)
         For Each c As DataGridViewColumn In GridFiyat.Columns
-            c.ReadOnly = c.Name <> "STKFIYTUTAR"
+            c.ReadOnly = c.Name <> "Tutar"
         Next
     End Sub
 
@@ -96,9 +96,9 @@ Public Class FrmStkKart
                 Next
                 Calistir(cmd, "DELETE FROM STKFIYAT WHERE STKFIYSTKKOD=@STKKOD", p)
                 For Each r As DataRow In CType(GridFiyat.DataSource, DataTable).Rows
-                    If Not IsDBNull(r("STKFIYTUTAR")) AndAlso CDec(r("STKFIYTUTAR")) <> 0 Then
+                    If Not IsDBNull(r("Tutar")) AndAlso CDec(r("Tutar")) <> 0 Then
                         Calistir(cmd, "INSERT INTO STKFIYAT (STKFIYSTKKOD, STKFIYNO, STKFIYTUTAR, STKFIYKDVNO, STKFIYISKYUZ1, STKFIYISKYUZ2, STKFIYISKYUZ3, STKFIYISKYUZ4, STKFIYISKYUZ5, STKFIYDOVKOD, STKFIYDOVTUR) " &
-                            "VALUES (@STKKOD, @NO, @TUTAR, @KDV, 0, 0, 0, 0, 0, '', '')", "@STKKOD", kod, "@NO", r("STKFTFIYNO"), "@TUTAR", CDec(r("STKFIYTUTAR")), "@KDV", kdv)
+                            "VALUES (@STKKOD, @NO, @TUTAR, @KDV, 0, 0, 0, 0, 0, '', '')", "@STKKOD", kod, "@NO", r("FiyatNo"), "@TUTAR", CDec(r("Tutar")), "@KDV", kdv)
                     End If
                 Next
                 cmd.Transaction.Commit()

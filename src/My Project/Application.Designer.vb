@@ -12,14 +12,25 @@ Namespace My
         ''' <summary>
         ''' The delivery note list opens by default; a first command-line word opens another screen:
         ''' "kalem" the line list, "irsaliye" an empty delivery note, "fatura" / "toplufatura" the list
-        ''' in its invoicing modes, "siparis" followed by order numbers the orders -> delivery note dialog.
+        ''' in its invoicing modes, "siparis" followed by order numbers the orders -> delivery note dialog, then the list.
         ''' </summary>
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
             Dim Kelime As String = If(Me.CommandLineArgs.Count > 0, Me.CommandLineArgs(0).ToLowerInvariant(), "")
             Select Case Kelime
+                Case "kalem"
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliyeKalem(False)
+                Case "siparis"
+                    Dim Siparis As New Global.LanroTia.FrmIrsaliyestir(Me.CommandLineArgs.Skip(1).Select(Function(s) CInt(s)).ToList(), New System.Data.SqlClient.SqlConnection(ObredexCommon.Islemler.Command.Connection.ConnectionString), Global.LanroTia.FrmIrsaliyestir.IrsModul.Siparis, ObredexCommon.Islemler.SirketName, 0) : If Not Siparis.IsDisposed Then Siparis.ShowDialog()
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu)
+                Case "fatura"
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Fatura)
+                Case "toplufatura"
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.TopluFatura)
+                Case "irsaliye"
+                    Me.MainForm = New Global.LanroTia.FrmIrsaliye()
                 Case Else
-                    Me.MainForm = New Global.LanroTia.FrmIrsFisTipList()
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu)
             End Select
         End Sub
     End Class

@@ -638,10 +638,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler g.CellFormatting, AddressOf HucreBicimle
             AddHandler g.RowPostPaint, AddressOf GostergeCiz
             AddHandler g.DataError, Sub(s, e) e.ThrowException = False
-            AddHandler g.DoubleClick, Sub(s, e)
-                                          CiftTiklandi(e)
-                                          GridControl.CiftTiklandi(e)
-                                      End Sub
+            ' Raised after the grid has finished with the click, since a handler may close and dispose the form.
+            AddHandler g.DoubleClick, Sub(s, e) g.BeginInvoke(New Action(Sub()
+                                                                            CiftTiklandi(e)
+                                                                            If Not GridControl.IsDisposed Then GridControl.CiftTiklandi(e)
+                                                                        End Sub))
             AddHandler g.MouseUp, Sub(s, e)
                                       If e.Button <> MouseButtons.Right Then Return
                                       Dim p = GridControl.PointToClient(g.PointToScreen(e.Location))
