@@ -8,14 +8,15 @@ Imports ObredexCommon
 ''' and fills the session the way the program's start does.
 ''' </summary>
 Public Module Ortam
-    Public Const Port As Integer = 14331
+    ''' <summary>The stand-in's port for the tests; LANROTIA_TEST_PORT moves it so that runs can go side by side.</summary>
+    Public ReadOnly Port As Integer = CInt(If(Environment.GetEnvironmentVariable("LANROTIA_TEST_PORT"), "14331"))
     Private Sunucu As SqlServer.TdsSunucu
     Private Hata As Exception
     Private Hazir As Boolean
 
     Public ReadOnly Property Kok As String
         Get
-            Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            Dim d = New DirectoryInfo(If(Environment.GetEnvironmentVariable("LANROTIA_ROOT"), AppDomain.CurrentDomain.BaseDirectory))
             Do Until File.Exists(Path.Combine(d.FullName, "LanroTia.sln"))
                 d = d.Parent
             Loop
