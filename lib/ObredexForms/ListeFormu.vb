@@ -41,7 +41,7 @@ Public Class ListeFormu(Of T As New)
         Liste.MultiSelect = False
         Liste.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         Liste.RowHeadersVisible = False
-        Liste.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Liste.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         txtAra.Dock = DockStyle.Top
         Controls.Add(Liste)
         Controls.Add(txtAra)
