@@ -7,7 +7,7 @@ dotnet build LanroTia.sln -nologo -v q
 PKG=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 RUNNER="$PKG/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/LanroTia.Tests/bin/Debug/net48/LanroTia.Tests.dll -noshadow -parallel none -xml test-results.xml
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/LanroTia.Tests/bin/Debug/net48/LanroTia.Tests.dll -noshadow -parallel none -xml test-results.xml
 rc=$?
 set -e
 if [ -f test-results.xml ]; then

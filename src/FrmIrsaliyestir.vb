@@ -148,6 +148,7 @@ WHERE " & RefField & " IN (" & InRef & ") AND " & KarsilasFlagField & "=1 AND ("
             ' earlier load.
             FisTable.Rows.Clear()
             da.Fill(FisTable)
+            References = FisTable.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(RefField))).ToList()
 
             Dim _cariKod As String = ""
             Dim _fisTipi As Gcflag = 1

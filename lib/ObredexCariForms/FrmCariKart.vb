@@ -10,7 +10,7 @@ Imports ObredexCommon.Obredex.Enums
 ''' delivery note reads (module 2, subject 1, type 1, item 1).
 ''' </summary>
 Public Class FrmCariKart
-    Inherits Form
+    Inherits KartFormu
 
     Public Enum PotType
         Cari = 1
@@ -19,19 +19,12 @@ Public Class FrmCariKart
     Public Modul As Moduller
     Public Tip As PotType
     Private Yeni As Boolean = True
-    Private ReadOnly Panel As New TableLayoutPanel
-    Private ReadOnly Kart As Dictionary(Of String, TextBox)
-    Private WithEvents btnKaydet As New Button With {.Text = "Kaydet", .AutoSize = True}
-    Private WithEvents btnKapat As New Button With {.Text = "Kapat", .AutoSize = True}
-
     Public Sub New(Modul As Moduller, Tip As PotType)
-        Me.Modul = Modul
-        Me.Tip = Tip
-        Text = "Cari Kartı"
-        Kart = Alanlar(Panel, "CARKOD|Cari Kodu", "CARUNVAN|Ünvan", "CARYETKILI|Yetkili", "CARVERDAIRE|Vergi Dairesi",
+        MyBase.New("Cari Kartı", False, Nothing, "CARKOD|Cari Kodu", "CARUNVAN|Ünvan", "CARYETKILI|Yetkili", "CARVERDAIRE|Vergi Dairesi",
                        "CARVERHESNO|Vergi No", "ADRADRES1|Adres 1", "ADRADRES2|Adres 2", "ADRILCE|İlçe", "ADRIL|İl",
                        "ADRULKE|Ülke", "ADRPOSTAKOD|Posta Kodu", "ADRTEL1|Telefon", "CARUYARI|Uyarı")
-        Yerlestir(Me, Panel, Nothing, btnKapat, btnKaydet)
+        Me.Modul = Modul
+        Me.Tip = Tip
     End Sub
 
     Public Sub Yeni_carkart()
@@ -97,17 +90,11 @@ Public Class FrmCariKart
                 End If
                 cmd.Transaction.Commit()
                 Yeni = False
-                Kart("CARKOD").Text = kod
-                Kart("CARKOD").ReadOnly = True
-                Msg.Mesaj(Msg.Saved, False)
+                Kaydedildi("CARKOD", kod)
             Catch ex As Exception
                 Try : cmd.Transaction.Rollback() : Catch : End Try
                 Msg.Hata(ex)
             End Try
         End Using
-    End Sub
-
-    Private Sub btnKapat_Click(sender As Object, e As EventArgs) Handles btnKapat.Click
-        Close()
     End Sub
 End Class

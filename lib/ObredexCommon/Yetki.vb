@@ -50,8 +50,26 @@ Namespace Obredex.Yetki
         End Function
     End Class
 
+    ''' <summary>The rights of one module: an instance checks right number No: Yetki.Irsaliye(No, Mesaj).</summary>
+    Public MustInherit Class ModulYetki
+        Private ReadOnly Yetki As Controls
+        Private ReadOnly Modul As Enums.Moduller
+
+        Friend Sub New(Yetki As Controls, Modul As Enums.Moduller)
+            Me.Yetki = Yetki
+            Me.Modul = Modul
+        End Sub
+
+        Default Public ReadOnly Property Item(No As Integer, Mesaj As Boolean) As Boolean
+            Get
+                Return Yetki.Kontrol(Modul, No, Mesaj)
+            End Get
+        End Property
+    End Class
+
     ''' <summary>Right numbers of the delivery note module; an instance checks them: Yetki.Irsaliye(No, Mesaj).</summary>
     Public Class Irsaliye
+        Inherits ModulYetki
         Public Const Listeleme As Integer = 1
         Public Const Ekle As Integer = 2
         Public Const Duzelt As Integer = 3
@@ -66,33 +84,20 @@ Namespace Obredex.Yetki
         Public Const UretilmisEFaturayıGoster As Integer = 12
         Public Const Liste_Acilsin_Mi As Integer = 13
 
-        Private ReadOnly Yetki As Controls
         Friend Sub New(Yetki As Controls)
-            Me.Yetki = Yetki
+            MyBase.New(Yetki, Enums.Moduller.Irsaliye)
         End Sub
-
-        Default Public ReadOnly Property Item(No As Integer, Mesaj As Boolean) As Boolean
-            Get
-                Return Yetki.Kontrol(Enums.Moduller.Irsaliye, No, Mesaj)
-            End Get
-        End Property
     End Class
 
     ''' <summary>Right numbers of the customer module; an instance checks them: Yetki.Cari(No, Mesaj).</summary>
     Public Class Cari
+        Inherits ModulYetki
         Public Const CariTicari As Integer = 1
         Public Const RaporluEkstre As Integer = 2
 
-        Private ReadOnly Yetki As Controls
         Friend Sub New(Yetki As Controls)
-            Me.Yetki = Yetki
+            MyBase.New(Yetki, Enums.Moduller.Cari)
         End Sub
-
-        Default Public ReadOnly Property Item(No As Integer, Mesaj As Boolean) As Boolean
-            Get
-                Return Yetki.Kontrol(Enums.Moduller.Cari, No, Mesaj)
-            End Get
-        End Property
     End Class
 
     ''' <summary>The delivery note form's own names for its right numbers.</summary>

@@ -5,18 +5,11 @@ Imports ObredexCommon
 
 ''' <summary>The service card of HIZMET: shows a service and saves changes to its name and unit.</summary>
 Public Class FrmHizmetKarti
-    Inherits Form
-
-    Private ReadOnly Panel As New TableLayoutPanel
-    Private ReadOnly Kart As Dictionary(Of String, TextBox)
-    Private WithEvents btnKaydet As New Button With {.Text = "Kaydet", .AutoSize = True}
-    Private WithEvents btnKapat As New Button With {.Text = "Kapat", .AutoSize = True}
+    Inherits Ortak.KartFormu
 
     Public Sub New()
-        Text = "Hizmet Kartı"
-        Kart = Alanlar(Panel, "HIZKOD|Hizmet Kodu", "HIZADI|Hizmet Adı", "HIZBIRIM|Birim")
+        MyBase.New("Hizmet Kartı", False, Nothing, "HIZKOD|Hizmet Kodu", "HIZADI|Hizmet Adı", "HIZBIRIM|Birim")
         Kart("HIZKOD").ReadOnly = True
-        Yerlestir(Me, Panel, Nothing, btnKapat, btnKaydet)
     End Sub
 
     Public Sub eski_hizmet(HizKod As String)
@@ -44,9 +37,5 @@ Public Class FrmHizmetKarti
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
-    End Sub
-
-    Private Sub btnKapat_Click(sender As Object, e As EventArgs) Handles btnKapat.Click
-        Close()
     End Sub
 End Class

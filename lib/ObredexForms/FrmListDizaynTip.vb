@@ -123,6 +123,8 @@ Public Class FrmListDizaynTip
                                         End Sub
             F.Controls.Add(Akis)
             F.Controls.Add(btnYazici)
+            F.KeyPreview = True
+            AddHandler F.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then F.Close()
             F.ShowDialog(Me)
         End Using
     End Sub

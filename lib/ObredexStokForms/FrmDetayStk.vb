@@ -4,18 +4,10 @@ Imports ObredexCommon
 
 ''' <summary>The item's card values and its stock per warehouse: entries, exits and what remains in STKHAR.</summary>
 Public Class FrmDetayStk
-    Inherits Form
-
-    Private ReadOnly Panel As New TableLayoutPanel
-    Private ReadOnly Kart As Dictionary(Of String, TextBox)
-    Private ReadOnly Grid As New DataGridView
-    Private WithEvents btnKapat As New Button With {.Text = "Kapat", .AutoSize = True}
+    Inherits KartFormu
 
     Public Sub New(StkKod As String)
-        Text = "Ürün Detayı - " & StkKod
-        Kart = Alanlar(Panel, "STKKOD|Ürün Kodu", "STKCINSI|Ürün Adı", "STKBIRIM|Birim", "STKGENKDVNO|KDV No", "GIRIS|Toplam Giriş", "CIKIS|Toplam Çıkış", "KALAN|Kalan")
-        For Each t In Kart.Values : t.ReadOnly = True : Next
-        Yerlestir(Me, Panel, Grid, btnKapat)
+        MyBase.New("Ürün Detayı - " & StkKod, True, New DataGridView, "STKKOD|Ürün Kodu", "STKCINSI|Ürün Adı", "STKBIRIM|Birim", "STKGENKDVNO|KDV No", "GIRIS|Toplam Giriş", "CIKIS|Toplam Çıkış", "KALAN|Kalan")
         Try
             Dim dt As DataTable = Tablo("SELECT * FROM STKKART WHERE STKKOD=@STKKOD", "@STKKOD", StkKod)
             Goster(Kart, If(dt.Rows.Count > 0, dt.Rows(0), Nothing))
@@ -33,9 +25,5 @@ Public Class FrmDetayStk
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
-    End Sub
-
-    Private Sub btnKapat_Click(sender As Object, e As EventArgs) Handles btnKapat.Click
-        Close()
     End Sub
 End Class

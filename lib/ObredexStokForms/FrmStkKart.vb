@@ -8,20 +8,13 @@ Imports ObredexCommon
 ''' separated by commas) and its prices per price type (STKFIYTIP / STKFIYAT).
 ''' </summary>
 Public Class FrmStkKart
-    Inherits Form
+    Inherits KartFormu
 
     Private Yeni As Boolean = True
-    Private ReadOnly Panel As New TableLayoutPanel
-    Private ReadOnly Kart As Dictionary(Of String, TextBox)
-    Private ReadOnly GridFiyat As New DataGridView
-    Private WithEvents btnKaydet As New Button With {.Text = "Kaydet", .AutoSize = True}
-    Private WithEvents btnKapat As New Button With {.Text = "Kapat", .AutoSize = True}
 
     Public Sub New()
-        Text = "Ürün Kartı"
-        Kart = Alanlar(Panel, "STKKOD|Ürün Kodu", "STKCINSI|Ürün Adı", "STKBIRIM|Birim", "STKGENKDVNO|KDV No", "BARKOD|Barkodlar (virgülle)")
-        Yerlestir(Me, Panel, GridFiyat, btnKapat, btnKaydet)
-        GridFiyat.ReadOnly = False
+        MyBase.New("Ürün Kartı", False, New DataGridView, "STKKOD|Ürün Kodu", "STKCINSI|Ürün Adı", "STKBIRIM|Birim", "STKGENKDVNO|KDV No", "BARKOD|Barkodlar (virgülle)")
+        Grid.ReadOnly = False
     End Sub
 
     Public Sub Yeni_stok()
@@ -57,9 +50,9 @@ Public Class FrmStkKart
     End Sub
 
     Private Sub FiyatGetir(StkKod As String)
-        GridFiyat.DataSource = Tablo("SELECT T.STKFTFIYNO AS FiyatNo, T.STKFTFIYADI AS FiyatAdi, ISNULL(F.STKFIYTUTAR,0) AS Tutar " &
+        Grid.DataSource = Tablo("SELECT T.STKFTFIYNO AS FiyatNo, T.STKFTFIYADI AS FiyatAdi, ISNULL(F.STKFIYTUTAR,0) AS Tutar " &
             "FROM STKFIYTIP T LEFT JOIN STKFIYAT F ON F.STKFIYNO=T.STKFTFIYNO AND F.STKFIYSTKKOD=@STKKOD ORDER BY T.STKFTFIYTIPI, T.STKFTFIYNO", "@STKKOD", StkKod)
-        For Each c As DataGridViewColumn In GridFiyat.Columns
+        For Each c As DataGridViewColumn In Grid.Columns
             c.ReadOnly = c.Name <> "Tutar"
         Next
     End Sub
@@ -71,7 +64,7 @@ Public Class FrmStkKart
             Msg.Mesaj("Lütfen Ürün Kodu, Adı ve KDV Numarasını Giriniz ...", True)
             Exit Sub
         End If
-        GridFiyat.EndEdit()
+        Grid.EndEdit()
         Dim p() As Object = {"@STKKOD", kod, "@STKCINSI", Kart("STKCINSI").Text.Trim, "@STKBIRIM", Kart("STKBIRIM").Text.Trim, "@STKGENKDVNO", kdv}
         Using cn As New SqlConnection(Islemler.Command.Connection.ConnectionString)
             cn.Open()
@@ -95,7 +88,7 @@ Public Class FrmStkKart
                     If b.Trim <> "" Then Calistir(cmd, "INSERT INTO STKBARKOD (STKBARKOD, STKBARSTKKOD, STKBARFIYTIP) VALUES (@BARKOD, @STKKOD, '')", "@BARKOD", b.Trim.ToUpper, "@STKKOD", kod)
                 Next
                 Calistir(cmd, "DELETE FROM STKFIYAT WHERE STKFIYSTKKOD=@STKKOD", p)
-                For Each r As DataRow In CType(GridFiyat.DataSource, DataTable).Rows
+                For Each r As DataRow In CType(Grid.DataSource, DataTable).Rows
                     If Not IsDBNull(r("Tutar")) AndAlso CDec(r("Tutar")) <> 0 Then
                         Calistir(cmd, "INSERT INTO STKFIYAT (STKFIYSTKKOD, STKFIYNO, STKFIYTUTAR, STKFIYKDVNO, STKFIYISKYUZ1, STKFIYISKYUZ2, STKFIYISKYUZ3, STKFIYISKYUZ4, STKFIYISKYUZ5, STKFIYDOVKOD, STKFIYDOVTUR) " &
                             "VALUES (@STKKOD, @NO, @TUTAR, @KDV, 0, 0, 0, 0, 0, '', '')", "@STKKOD", kod, "@NO", r("FiyatNo"), "@TUTAR", CDec(r("Tutar")), "@KDV", kdv)
@@ -103,17 +96,11 @@ Public Class FrmStkKart
                 Next
                 cmd.Transaction.Commit()
                 Yeni = False
-                Kart("STKKOD").Text = kod
-                Kart("STKKOD").ReadOnly = True
-                Msg.Mesaj(Msg.Saved, False)
+                Kaydedildi("STKKOD", kod)
             Catch ex As Exception
                 Try : cmd.Transaction.Rollback() : Catch : End Try
                 Msg.Hata(ex)
             End Try
         End Using
-    End Sub
-
-    Private Sub btnKapat_Click(sender As Object, e As EventArgs) Handles btnKapat.Click
-        Close()
     End Sub
 End Class

@@ -167,7 +167,7 @@ Namespace DevExpress.LookAndFeel
             Public Shared ReadOnly Property Warning As Color = Color.DarkOrange
         End Class
         Public Class FillColors
-            Public Shared ReadOnly Property Danger As Color = Color.MistyRose
+            Public Shared ReadOnly Property Danger As Color = Color.FromArgb(214, 69, 65)
             Public Shared ReadOnly Property Warning As Color = Color.LightYellow
         End Class
     End Class

@@ -126,9 +126,9 @@ Namespace DevExpress.XtraBars
             End If
             t.Text = _caption
             t.Image = ImageOptions.Image
-            Dim style = If(link Is Nothing, BarItemPaintStyle.Standard, link.PaintStyle)
+            ' A bar shows every item's caption beside its image.
             If Not inMenu AndAlso t.Image IsNot Nothing Then
-                t.DisplayStyle = If(style = BarItemPaintStyle.CaptionGlyph OrElse style = BarItemPaintStyle.Caption, ToolStripItemDisplayStyle.ImageAndText, ToolStripItemDisplayStyle.Image)
+                t.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
                 t.ToolTipText = _caption
             End If
             If ItemShortcut IsNot Nothing AndAlso TypeOf t Is ToolStripMenuItem Then CType(t, ToolStripMenuItem).ShortcutKeyDisplayString = New KeysConverter().ConvertToString(ItemShortcut.Key)

@@ -352,6 +352,7 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub UpdateDisplay()
             Dim cb = CType(Inner, ComboBox)
+            Dim Onceki = cb.Text
             Updating = True
             Try
                 cb.SelectedIndex = -1
@@ -361,7 +362,8 @@ Namespace DevExpress.XtraEditors
             Finally
                 Updating = False
             End Try
-            OnTextChanged(EventArgs.Empty)
+            ' Only a change of the shown text is a TextChanged (a refilled list with no value is none).
+            If cb.Text <> Onceki Then OnTextChanged(EventArgs.Empty)
         End Sub
         Public Overrides Property Text As String
             Get
@@ -565,7 +567,9 @@ Namespace DevExpress.XtraEditors
             Updating = True
             Try
                 Inner.Enabled = Not _props.ReadOnly
-                If TypeOf _value Is DateTime Then CType(Inner, DateTimePicker).Value = CDate(_value)
+                ' A time alone (CDate("13:25")) is on 01.01.0001, before the picker's first date;
+                ' a time given as text ("13:25") is shown as that time.
+                If TypeOf _value Is DateTime OrElse (TypeOf _value Is String AndAlso IsDate(_value)) Then CType(Inner, DateTimePicker).Value = If(CDate(_value) < DateTimePicker.MinimumDateTime, DateTime.Today.Add(CDate(_value).TimeOfDay), CDate(_value))
             Finally
                 Updating = False
             End Try
@@ -580,7 +584,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Public Overrides Property Text As String
             Get
-                Return If(TypeOf _value Is DateTime, CDate(_value).ToString("HH:mm:ss"), "")
+                Return If(TypeOf _value Is DateTime OrElse (TypeOf _value Is String AndAlso IsDate(_value)), CDate(_value).ToString("HH:mm:ss"), "")
             End Get
             Set(v As String)
                 EditValue = If(IsDate(v), CType(CDate(v), Object), Nothing)

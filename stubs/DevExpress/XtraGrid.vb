@@ -104,6 +104,18 @@ Namespace DevExpress.XtraGrid
             Dim v = TryCast(Sahip.MainView, GridView)
             If v IsNot Nothing Then BeginInvoke(New MethodInvoker(AddressOf v.Kur))
         End Sub
+        ' Mono's grid swaps its two scroll bars on every paint (one shown, then the other) when the
+        ' rows and columns fit only without either; widening the last column settles both as shown.
+        Private _kaydirma As Integer = -1
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim s = If(HorizontalScrollBar.Visible, 1, 0) + If(VerticalScrollBar.Visible, 2, 0)
+            If s + _kaydirma = 3 AndAlso s <> _kaydirma AndAlso s * _kaydirma = 2 Then
+                Dim c = Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                If c IsNot Nothing Then c.Width += VerticalScrollBar.Width + 1
+            End If
+            _kaydirma = s
+        End Sub
     End Class
 
     Partial Public Class GridSummaryItem

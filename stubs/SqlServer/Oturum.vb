@@ -199,7 +199,7 @@ Public Class Oturum
         Me.VeriYolu = veriYolu
         Me.Db = db
         Directory.CreateDirectory(veriYolu)
-        Bag = New SqliteConnection("Data Source=" & Dosya(veriYolu, db) & ";Version=3")
+        Bag = New SqliteConnection("Data Source=" & Dosya(veriYolu, db) & ";Version=3;Journal Mode=WAL")
         Bag.Open()
         Yap("PRAGMA journal_mode=WAL")
         Yap("PRAGMA synchronous=NORMAL")

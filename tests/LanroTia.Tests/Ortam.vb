@@ -53,6 +53,12 @@ Public Module Ortam
         End Try
     End Sub
 
+    ''' <summary>A key pressed on a control: its KeyDown handlers run as they do for the user's key.</summary>
+    Public Sub Tus(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        Pompala()
+    End Sub
+
     ''' <summary>Lets the forms handle what is waiting for them.</summary>
     Public Sub Pompala()
         For i = 1 To 5
@@ -74,5 +80,23 @@ Public Module Ortam
                                    yanit(Yeni)
                                End Sub
         Zaman.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Tus for use inside a Yanitla answer on a modal window: the key without DoEvents, which
+    ''' under Mono would keep the window's modal loop from ending when the key closes it.
+    ''' </summary>
+    Public Sub DiyalogTus(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ''' <summary>
+    ''' A key pressed in a grid (GridControl) as the user presses it: through the grid's own key
+    ''' handling, so the view's KeyDown handlers run as well as the control's.
+    ''' </summary>
+    Public Sub IzgaraTus(grid As Control, k As Keys)
+        Dim Tablo = grid.Controls.OfType(Of DataGridView)().First()
+        Tablo.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tablo, {Message.Create(Tablo.Handle, &H100, New IntPtr(k), IntPtr.Zero), k})
+        Pompala()
     End Sub
 End Module
