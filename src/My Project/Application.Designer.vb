@@ -21,7 +21,10 @@ Namespace My
                 Case "kalem"
                     Me.MainForm = New Global.LanroTia.FrmListIrsaliyeKalem(False)
                 Case "siparis"
-                    Dim Siparis As New Global.LanroTia.FrmIrsaliyestir(Me.CommandLineArgs.Skip(1).Select(Function(s) CInt(s)).ToList(), New System.Data.SqlClient.SqlConnection(ObredexCommon.Islemler.Command.Connection.ConnectionString), Global.LanroTia.FrmIrsaliyestir.IrsModul.Siparis, ObredexCommon.Islemler.SirketName, 0) : If Not Siparis.IsDisposed AndAlso Siparis.DialogResult <> System.Windows.Forms.DialogResult.Cancel Then Siparis.ShowDialog()
+                    Dim Siparisler = Me.CommandLineArgs.Skip(1).Select(Function(s) CInt(s)).ToList()
+                    Dim Siparis As New Global.LanroTia.FrmIrsaliyestir(Siparisler, New System.Data.SqlClient.SqlConnection(ObredexCommon.Islemler.Command.Connection.ConnectionString),
+                                                                       Global.LanroTia.FrmIrsaliyestir.IrsModul.Siparis, ObredexCommon.Islemler.SirketName, 0)
+                    If Not Siparis.IsDisposed AndAlso Siparis.DialogResult <> DialogResult.Cancel Then Siparis.ShowDialog()
                     Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu)
                 Case "fatura"
                     Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Fatura)
