@@ -1,14 +1,8 @@
 Imports System.Data.SqlClient
-Imports System.Reflection
 Imports ObredexCommon
 Imports ObredexCommon.Obredex.Enums
 
 Public Class FrmIrsFisTipListTests
-    Private Shared Sub Tus(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        Pompala()
-    End Sub
-
     Private Shared Function OnayliTipSayisi(gc As Integer) As Integer
         Using c As New SqlConnection(BaglantiCumlesi)
             c.Open()
