@@ -33,7 +33,7 @@ Namespace My
                 Case "irsaliye"
                     Me.MainForm = New Global.LanroTia.FrmIrsaliye()
                 Case Else
-                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu)
+                    Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Normal)
             End Select
         End Sub
     End Class

@@ -104,15 +104,23 @@ Namespace DevExpress.XtraGrid
             Dim v = TryCast(Sahip.MainView, GridView)
             If v IsNot Nothing Then BeginInvoke(New MethodInvoker(AddressOf v.Kur))
         End Sub
-        ' Mono's grid swaps its two scroll bars on every paint (one shown, then the other) when the
-        ' rows and columns fit only without either; widening the last column settles both as shown.
-        Private _kaydirma As Integer = -1
+        ' Mono's grid can keep showing and hiding its scroll bars on every paint when the rows and
+        ' columns just fit (filled columns follow the client width the bars change); when they
+        ' change that often, the columns keep their widths and the last one is widened so that the
+        ' horizontal bar stays and the vertical one follows from it.
+        Private _kaydirma As Integer = -1, _degisim As Integer, _ilkDegisim As Date
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim s = If(HorizontalScrollBar.Visible, 1, 0) + If(VerticalScrollBar.Visible, 2, 0)
-            If s + _kaydirma = 3 AndAlso s <> _kaydirma AndAlso s * _kaydirma = 2 Then
-                Dim c = Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
-                If c IsNot Nothing Then c.Width += VerticalScrollBar.Width + 1
+            If _kaydirma >= 0 AndAlso s <> _kaydirma Then
+                If (Date.Now - _ilkDegisim).TotalSeconds > 1 Then _ilkDegisim = Date.Now : _degisim = 0
+                _degisim += 1
+                If _degisim > 8 Then
+                    _degisim = 0
+                    If AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+                    Dim c = Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                    If c IsNot Nothing Then c.Width += VerticalScrollBar.Width + 1
+                End If
             End If
             _kaydirma = s
         End Sub
