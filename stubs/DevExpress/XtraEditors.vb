@@ -166,6 +166,20 @@ Namespace DevExpress.XtraEditors
             End If
             Return t
         End Function
+        ' Text set under a numeric mask becomes the value, shown through the mask's format.
+        Public Overrides Property Text As String
+            Get
+                Return Inner.Text
+            End Get
+            Set(v As String)
+                If Props IsNot Nothing AndAlso Props.NumericMask AndAlso Not Inner.Focused Then
+                    IsModified = True
+                    SetEditValue(ParseText(If(v, "")), True)
+                Else
+                    Inner.Text = v
+                End If
+            End Set
+        End Property
         Private Sub InnerTextChanged(sender As Object, e As EventArgs)
             If Not Updating Then
                 IsModified = True

@@ -1,17 +1,7 @@
-Imports System.Data.SqlClient
 Imports ObredexCommon
 Imports ObredexCommon.Obredex.Enums
 
 Public Class FrmIrsFisTipListTests
-    Private Shared Function OnayliTipSayisi(gc As Integer) As Integer
-        Using c As New SqlConnection(BaglantiCumlesi)
-            c.Open()
-            Dim Cmd As New SqlCommand("select count(*) from IRSFISTIP inner join MASTERDB..IRSGENFISTIP on IRSFTNO=IRSGENFTNO where IRSFTONAY=1 and IRSGENFTTIP=@gc", c)
-            Cmd.Parameters.AddWithValue("@gc", gc)
-            Return CInt(Cmd.ExecuteScalar())
-        End Using
-    End Function
-
     ' T1: the approved types of one direction are listed, the search box filters them (with * as a
     ' wildcard) and its clear button brings the whole list back.
     <Fact>
@@ -21,7 +11,7 @@ Public Class FrmIrsFisTipListTests
             f.Show() : Pompala()
             Dim Hepsi = f.GridView1.DataRowCount
             Assert.True(Hepsi > 0)
-            Assert.Equal(OnayliTipSayisi(2), Hepsi)
+            Assert.Equal(CInt(Deger("select count(*) from IRSFISTIP inner join MASTERDB..IRSGENFISTIP on IRSFTNO=IRSGENFTNO where IRSFTONAY=1 and IRSGENFTTIP=@p0", 2)), Hepsi)
             For i = 0 To Hepsi - 1
                 Assert.Equal(2, CInt(f.GridView1.GetRowCellValue(i, "IRSGENFTTIP")))
             Next

@@ -1,42 +1,6 @@
-Imports System.Data.SqlClient
 Imports ObredexCommon
 
 Public Class FrmIrsaliyeGirisTests
-    ' Messages nobody answers in a test are noted and closed after a while, so a test fails instead of hanging.
-    Private Shared ReadOnly Mesajlar As New List(Of String)
-    Private Shared Bekci As Timer
-    Sub New()
-        If Bekci IsNot Nothing Then Return
-        Dim Gorulen As New Dictionary(Of Form, Date)
-        Bekci = New Timer With {.Interval = 500}
-        AddHandler Bekci.Tick, Sub()
-                                   For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name = "ObredexMesaj" AndAlso x.Visible).ToList()
-                                       If Not Gorulen.ContainsKey(m) Then Gorulen(m) = Now
-                                       If (Now - Gorulen(m)).TotalSeconds > 4 Then
-                                           Mesajlar.Add(m.Controls("lblMesaj").Text) : Console.WriteLine("MESAJ: " & m.Controls("lblMesaj").Text)
-                                           m.DialogResult = DialogResult.Cancel
-                                       End If
-                                   Next
-                               End Sub
-        Bekci.Start()
-    End Sub
-
-    Private Shared Function Deger(sql As String, ParamArray p() As Object) As Object
-        Using c As New SqlConnection(BaglantiCumlesi)
-            c.Open()
-            Dim Cmd As New SqlCommand(sql, c)
-            For i = 0 To p.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, p(i))
-            Next
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    ' A key inside a modal window: no nested message pump, so the dialog can end.
-    Private Shared Sub Bas(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ' Opens the form as the start does and makes a new note of the type through btnYeni.
     Private Shared Function YeniIrsaliye(tip As Integer) As FrmIrsaliye
         Dim f As New FrmIrsaliye()
@@ -46,7 +10,7 @@ Public Class FrmIrsaliyeGirisTests
                     For i = 0 To g.GridView1.DataRowCount - 1
                         If CInt(g.GridView1.GetRowCellValue(i, "IRSFTNO")) = tip Then g.GridView1.FocusedRowHandle = i
                     Next
-                    Bas(g.GridControl1, Keys.Enter)
+                    DiyalogTus(g.GridControl1, Keys.Enter)
                 End Sub)
         f.btnYeni.PerformClick() : Pompala()
         Return f
@@ -60,7 +24,7 @@ Public Class FrmIrsaliyeGirisTests
             f.Show() : Pompala()
             Assert.True(CType(f.txtSevkAdresNo.Properties.DataSource, DataTable).Rows.Count > 0)
             Assert.True(f.secbirim.Items.Count > 0)
-            Assert.Equal("20", f.txtIrsFisKdvOrani.Text)
+            Assert.Equal(20D, CDec(f.txtIrsFisKdvOrani.Text))
             Assert.NotEqual("", f.lblozkod1.Text)
         End Using
     End Sub
@@ -75,45 +39,6 @@ Public Class FrmIrsaliyeGirisTests
             Assert.Equal(51, f.GridViewIrsaliyeKalem.DataRowCount)
         End Using
     End Sub
-    Private Shared Sira As Integer
-    Private Shared Function Kod(onek As String) As String
-        Sira += 1
-        Return onek & Sira & Guid.NewGuid.ToString("N").Substring(0, 5).ToUpper
-    End Function
-
-    Private Shared Function Izgara(c As Control) As DataGridView
-        If TypeOf c Is DataGridView Then Return c
-        For Each a As Control In c.Controls
-            Dim g = Izgara(a)
-            If g IsNot Nothing Then Return g
-        Next
-        Return Nothing
-    End Function
-
-    ' Picks the row of a list window whose first column is kod, as a double-click does.
-    Private Shared Sub Sec(f As Form, kod As String)
-        Dim l = Izgara(f)
-        For r = 0 To l.Rows.Count - 1
-            If l.Rows(r).Cells(0).Value IsNot Nothing AndAlso l.Rows(r).Cells(0).Value.ToString.Trim = kod Then
-                l.CurrentCell = l.Rows(r).Cells(0)
-                GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New DataGridViewCellEventArgs(0, r)})
-                Return
-            End If
-        Next
-        f.Close()
-    End Sub
-
-    ' The window an action opens; it is answered by picking kod.
-    Private Shared Function Secerek(islem As Action, kod As String) As String
-        Dim Ad As String = Nothing
-        Yanitla(Sub(l)
-                    Ad = l.GetType().Name
-                    Sec(l, kod)
-                End Sub)
-        islem() : Pompala()
-        Return Ad
-    End Function
-
     Private Shared Function Hucre(f As FrmIrsaliye, alan As String, Optional satir As Integer = 0) As String
         Return f.GridViewIrsaliyeKalem.GetRowCellValue(satir, alan).ToString.Trim
     End Function
@@ -125,7 +50,7 @@ Public Class FrmIrsaliyeGirisTests
 
     ' A customer with two addresses, a delivery term, an identity number and a warning.
     Private Shared Function Cari(Optional uyari As String = "") As String
-        Dim k = Kod("CA")
+        Dim k = YeniKod("CA")
         Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARVERDAIRE, CARVERHESNO, CARIRSADRNO, CARFATADRNO, CARUYARI) VALUES (@p0, @p1, 'KADIKÖY', @p2, 1, 2, @p3)", k, "Ünvan " & k, "7" & k.Substring(k.Length - 5), uyari)
         For n = 1 To 2
             Deger("INSERT INTO ADRESLER (ADRMODUL, ADRKONU, ADRTIP, ADRKOD1, ADRITEMNO, ADRADRES1, ADRIL, ADRILCE) VALUES (2, 1, 1, @p0, @p1, @p2, 'İSTANBUL', @p3)", k, n, "Adres " & n & " " & k, "İlçe" & n)
@@ -136,7 +61,7 @@ Public Class FrmIrsaliyeGirisTests
     End Function
 
     Private Shared Function Stok(Optional kdvno As Integer = 0) As String
-        Dim k = Kod("ST")
+        Dim k = YeniKod("ST")
         Deger("INSERT INTO STKKART (STKKOD, STKCINSI, STKBIRIM, STKGENKDVNO) VALUES (@p0, @p1, 'KG', @p2)", k, "Ürün " & k, kdvno)
         Return k
     End Function
@@ -154,9 +79,9 @@ Public Class FrmIrsaliyeGirisTests
     <Fact>
     Public Sub I3_CustomerSearchFillsTheHeader()
         Hazirla()
-        Dim k = Cari("Dikkat " & Kod("U"))
+        Dim k = Cari("Dikkat " & YeniKod("U"))
         Using f = YeniIrsaliye(2)
-            Yanitla(Sub(m) CType(m.Controls("btnTamam"), Button).PerformClick())
+            Onayla()
             f.txtIrsFisCarKod.Text = k.ToLower
             Tus(f.txtIrsFisCarKod, Keys.Enter)
             Assert.Equal(k, f.txtIrsFisCarKod.Text)
@@ -169,16 +94,13 @@ Public Class FrmIrsaliyeGirisTests
             Assert.Equal("7" & k.Substring(k.Length - 5), Deger("SELECT CARVERHESNO FROM CARKART WHERE CARKOD=@p0", k))
             Assert.Equal(k, f.VknTcToCarKod("7" & k.Substring(k.Length - 5)))
 
-            Dim Kara = Kod("KR")
+            Dim Kara = YeniKod("KR")
             Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARKARALISTEFLAG, CARKARALISTEACK) VALUES (@p0, 'Kara', 1, 'Ödeme yok')", Kara)
-            Dim Metin As String = Nothing
-            Yanitla(Sub(m)
-                        Metin = m.Controls("lblMesaj").Text
-                        CType(m.Controls("btnTamam"), Button).PerformClick()
-                    End Sub)
+            Dim Metin As New List(Of String)
+            Onayla(Metin)
             f.txtIrsFisCarKod.Text = Kara
             Tus(f.txtIrsFisCarKod, Keys.Enter)
-            Assert.Equal("Ödeme yok", Metin)
+            Assert.Equal("Ödeme yok", Metin.Single)
             Assert.NotEqual("Kara", f.txtIrsFisCarUnvan.Text)
 
             Dim Iki = Cari()
@@ -234,7 +156,7 @@ Public Class FrmIrsaliyeGirisTests
     Public Sub I5_BarcodeLotServiceAndSeveralMatches()
         Hazirla()
         Dim s = Stok()
-        Dim b = Kod("BR"), p = Kod("PT"), h = Kod("HZ")
+        Dim b = YeniKod("BR"), p = YeniKod("PT"), h = YeniKod("HZ")
         Deger("INSERT INTO STKBARKOD (STKBARKOD, STKBARSTKKOD) VALUES (@p0, @p1)", b, s)
         Deger("INSERT INTO PARTI (PARTIKOD, PARTIKAYPROG, PARTIKAYKOD) VALUES (@p0, 1, @p1)", p, s)
         Deger("INSERT INTO HIZMET (HIZKOD, HIZADI, HIZBIRIM) VALUES (@p0, 'Nakliye', 'SAAT')", h)
@@ -345,7 +267,7 @@ Public Class FrmIrsaliyeGirisTests
     <Fact>
     Public Sub I7_VatLotBarcodeSpecialCodePickers()
         Hazirla()
-        Dim s = Stok(), p = Kod("PT"), b = Kod("BR"), o = Kod("OZ")
+        Dim s = Stok(), p = YeniKod("PT"), b = YeniKod("BR"), o = YeniKod("OZ")
         Deger("INSERT INTO PARTI (PARTIKOD, PARTIKAYPROG, PARTIKAYKOD) VALUES (@p0, 1, @p1)", p, s)
         Deger("INSERT INTO STKBARKOD (STKBARKOD, STKBARSTKKOD) VALUES (@p0, @p1)", b, s)
         Deger("INSERT INTO OZKOD (OZKMODUL, OZKNO, OZKOD, OZKACIKLAMA) VALUES (6, 9, @p0, 'Ö')", o)

@@ -1,70 +1,8 @@
-Imports System.Data.SqlClient
-Imports DevExpress.XtraEditors
 Imports ObredexCommon
 Imports ObredexCommon.Obredex.Data.Eta.Models
 
 Public Class FrmIrsaliyeKayitTests
-    Private Shared Sira As Integer
     Private Const SorKayit = "Kayıt İşlemini Gerçekleştirmek İstediğinizden Emin misiniz ..."
-
-    Private Shared Function Deger(sql As String, ParamArray p() As Object) As Object
-        Using c As New SqlConnection(BaglantiCumlesi)
-            c.Open()
-            Dim Cmd As New SqlCommand(sql, c)
-            For i = 0 To p.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, p(i))
-            Next
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    ''' <summary>Runs the action answering every message box (OK, or Vazgeç where iptal says so) and returns their texts.</summary>
-    Private Shared Function Mesajlar(islem As Action, Optional iptal As Func(Of String, Boolean) = Nothing) As List(Of String)
-        Dim Metinler As New List(Of String)
-        Dim Zaman As New Timer With {.Interval = 50}
-        AddHandler Zaman.Tick, Sub()
-                                   For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name = "ObredexMesaj" AndAlso x.Visible AndAlso x.Tag Is Nothing).ToList()
-                                       m.Tag = True
-                                       Dim Metin = m.Controls("lblMesaj").Text
-                                       Metinler.Add(Metin)
-                                       Dim b = If(iptal IsNot Nothing AndAlso iptal(Metin) AndAlso m.Controls("btnIptal") IsNot Nothing, "btnIptal", "btnTamam")
-                                       CType(m.Controls(b), Button).PerformClick()
-                                   Next
-                               End Sub
-        Zaman.Start()
-        Try
-            islem() : Pompala()
-        Finally
-            Zaman.Stop()
-        End Try
-        Return Metinler
-    End Function
-
-    Private Shared Function Izgara(c As Control) As DataGridView
-        If TypeOf c Is DataGridView Then Return c
-        For Each a As Control In c.Controls
-            Dim g = Izgara(a)
-            If g IsNot Nothing Then Return g
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>Picks the row of a list window whose first column is kod (or the first row) as a double-click does.</summary>
-    Private Shared Sub Sec(f As Form, Optional kod As String = Nothing)
-        Dim l = Izgara(f)
-        Dim r = 0
-        For i = 0 To l.Rows.Count - 1
-            If kod IsNot Nothing AndAlso l.Rows(i).Cells(0).Value.ToString.Trim = kod Then r = i
-        Next
-        l.CurrentCell = l.Rows(r).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New DataGridViewCellEventArgs(0, r)})
-    End Sub
-
-    ''' <summary>Clicks the editor's button and picks kod in the list that opens.</summary>
-    Private Shared Sub Sec(e As ButtonEdit, kod As String)
-        Yanitla(Sub(l) Sec(l, kod))
-        e.PerformClick(e.Properties.Buttons(0)) : Pompala()
-    End Sub
 
     ''' <summary>The window that the action opens, closed again.</summary>
     Private Shared Function Acilan(islem As Action) As Form
@@ -86,37 +24,12 @@ Public Class FrmIrsaliyeKayitTests
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) If(TypeOf x Is Button, {CType(x, Button)}, Butonlar(x)))
     End Function
 
-    ''' <summary>A customer and an item with unique codes.</summary>
-    Private Shared Function Kartlar() As String
-        Sira += 1
-        Dim k = "KY" & Sira & Guid.NewGuid.ToString("N").Substring(0, 5).ToUpper
-        Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARVERHESNO) VALUES (@p0, @p1, @p2)", k, "Müşteri " & k, "9" & (CLng(Math.Abs(Guid.NewGuid.GetHashCode())) Mod 1000000000).ToString("000000000"))
-        Deger("INSERT INTO STKKART (STKKOD, STKCINSI, STKBIRIM) VALUES (@p0, @p1, 'ADET')", k, "Ürün " & k)
-        Return k
-    End Function
-
-    ''' <summary>The form as the start opens it, with a new note of the type, the customer and one line.</summary>
-    Private Shared Function Irsaliye(kod As String, Optional miktar As Decimal = 3) As FrmIrsaliye
-        Dim f As New FrmIrsaliye()
-        f.Show() : Pompala()
-        f.yeni_irsaliye(2)
-        f.txtIrsFisCarKod.Text = kod
-        Tus(f.txtIrsFisCarKod, Keys.Enter)
-        Dim g = f.GridViewIrsaliyeKalem
-        g.FocusedRowHandle = 0
-        g.SetRowCellValue(0, "IRSHARSTKKOD", kod)
-        g.SetRowCellValue(0, "IRSHARMIKTAR", miktar)
-        g.SetRowCellValue(0, "IRSHARFIYAT", 10D)
-        Pompala()
-        Return f
-    End Function
-
     Private Shared Function Kaydet(f As FrmIrsaliye) As List(Of String)
-        Return Mesajlar(Sub() f.btnKaydet.PerformClick())
+        Return Pencereler(Sub() f.btnKaydet.PerformClick())
     End Function
 
     Private Shared Function Kayitli(k As String) As FrmIrsaliye
-        Dim f = Irsaliye(k)
+        Dim f = IrsaliyeFormu(k)
         Kaydet(f)
         Assert.NotEqual("", f.txtIrsFisRefNo.Text)
         Return f
@@ -134,7 +47,7 @@ Public Class FrmIrsaliyeKayitTests
         Deger("INSERT INTO MASMER (MASMERKOD, MASMERADI) VALUES (@p0, 'M')", k)
         Deger("INSERT INTO PARTI (PARTIKOD, PARTIKAYPROG, PARTIKAYKOD) VALUES (@p0, 1, @p0)", k)
         Deger("INSERT INTO ARACPLAKA (ARACPLAKA, ARACACIKLAMA) VALUES (@p0, 'Kamyon')", k)
-        Using f = Irsaliye(k)
+        Using f = IrsaliyeFormu(k)
             Sec(f.txtIrsFisAnaDepo, "01") : Assert.Equal("01", f.txtIrsFisAnaDepo.Text)
             Sec(f.txtIrsFisSatKod, "001") : Assert.Equal("001", f.txtIrsFisSatKod.Text)
             Sec(f.txtIrsFisKontKod, "001") : Assert.Equal("001", f.txtIrsFisKontKod.Text)
@@ -151,12 +64,12 @@ Public Class FrmIrsaliyeKayitTests
             Assert.Equal("06 CD 2", f.txtAracPlaka.Text)
             Sec(f.txtAracPlaka, k) : Assert.Equal(k, f.txtAracPlaka.Text)
 
-            Dim m = Mesajlar(Sub() f.txtIrsFisAnaDepo.PerformClick(f.txtIrsFisAnaDepo.Properties.Buttons(1)))
+            Dim m = Pencereler(Sub() f.txtIrsFisAnaDepo.PerformClick(f.txtIrsFisAnaDepo.Properties.Buttons(1)))
             Assert.Equal("Tüm Depoları Değiştirmek İstediğinizden Emin misiniz ...", m.Single)
             Assert.Equal("01", f.GridViewIrsaliyeKalem.GetRowCellValue(0, "IRSHARDEPOKOD").ToString)
             Assert.Equal("", f.GridViewIrsaliyeKalem.GetRowCellValue(1, "IRSHARDEPOKOD").ToString)
             f.txtIrsFisVadeTar.EditValue = New Date(2031, 5, 6)
-            Mesajlar(Sub() f.txtIrsFisVadeTar.PerformClick(f.txtIrsFisVadeTar.Properties.Buttons(1)))
+            Pencereler(Sub() f.txtIrsFisVadeTar.PerformClick(f.txtIrsFisVadeTar.Properties.Buttons(1)))
             Assert.Equal(New Date(2031, 5, 6), CDate(f.GridViewIrsaliyeKalem.GetRowCellValue(0, "IRSHARVADETAR")).Date)
         End Using
     End Sub
@@ -167,7 +80,7 @@ Public Class FrmIrsaliyeKayitTests
     Public Sub I10_SaveWritesNoteAndStockSlipAndUpdatesOnSecondSave()
         Hazirla()
         Dim k = Kartlar()
-        Using f = Irsaliye(k)
+        Using f = IrsaliyeFormu(k)
             Dim m = Kaydet(f)
             Assert.Equal({SorKayit, "Kayıt İşlemi Başarıyla Tamamlandı ..."}, m)
             Dim Ref = CInt(f.txtIrsFisRefNo.Text)
@@ -194,8 +107,8 @@ Public Class FrmIrsaliyeKayitTests
     Public Sub SaveNewAndRefusedChecks()
         Hazirla()
         Dim k = Kartlar()
-        Using f = Irsaliye(k)
-            Mesajlar(Sub() f.btnKaydetYeni.PerformClick())
+        Using f = IrsaliyeFormu(k)
+            Pencereler(Sub() f.btnKaydetYeni.PerformClick())
             Assert.Equal(1, CInt(Deger("SELECT COUNT(*) FROM IRSFIS WHERE IRSFISCARKOD=@p0", k)))
             Assert.Equal("", f.txtIrsFisRefNo.Text)
             Assert.Equal("2", f.txtIrsFisTipi.Text)
@@ -209,7 +122,7 @@ Public Class FrmIrsaliyeKayitTests
             f.GridViewIrsaliyeKalem.SetRowCellValue(0, "IRSHARMIKTAR", 0D)
             Assert.Equal({"Geçersiz Miktar Girişi ..."}, Kaydet(f))
             f.GridViewIrsaliyeKalem.SetRowCellValue(0, "IRSHARMIKTAR", 1D)
-            Dim m = Mesajlar(Sub() f.btnKaydet.PerformClick(), Function(t) t = SorKayit)
+            Dim m = Pencereler(Sub() f.btnKaydet.PerformClick(), iptal:=Function(t) t = SorKayit)
             Assert.Equal({SorKayit}, m)
             Assert.Equal(Once, CInt(Deger("SELECT COUNT(*) FROM IRSFIS")))
         End Using
@@ -233,15 +146,15 @@ Public Class FrmIrsaliyeKayitTests
             Assert.Equal(k1, f.GridViewIrsaliyeKalem.GetRowCellValue(0, "IRSHARSTKKOD").ToString.Trim)
             Assert.StartsWith(Deger("SELECT IRSFISSAAT FROM IRSFIS WHERE IRSFISREFNO=@p0", r1).ToString, f.txtIrsFisSaat.Text)
             Assert.Equal(30D, CDec(f.txtIrsFisGenToplam.EditValue) - CDec(f.txtIrsFisKdvTutari.EditValue))
-            Mesajlar(Sub() f.btnSonraki.PerformClick())
+            Pencereler(Sub() f.btnSonraki.PerformClick())
             Assert.Equal(r2, CInt(f.txtIrsFisRefNo.Text))
             Assert.Equal(k2, f.txtIrsFisCarKod.Text)
-            Mesajlar(Sub() f.btnOnceki.PerformClick())
+            Pencereler(Sub() f.btnOnceki.PerformClick())
             Assert.Equal(r1, CInt(f.txtIrsFisRefNo.Text))
-            Mesajlar(Sub() f.btnSonIrsaliye.PerformClick())
+            Pencereler(Sub() f.btnSonIrsaliye.PerformClick())
             Assert.Equal(CInt(Deger("SELECT MAX(IRSFISREFNO) FROM IRSFIS WHERE IRSFISTIPI=2")), CInt(f.txtIrsFisRefNo.Text))
-            Assert.Equal({"Kayıt Bulunamadı ..."}, Mesajlar(Sub() f.btnSonraki.PerformClick()))
-            Mesajlar(Sub() f.btnIlkIrsaliye.PerformClick())
+            Assert.Equal({"Kayıt Bulunamadı ..."}, Pencereler(Sub() f.btnSonraki.PerformClick()))
+            Pencereler(Sub() f.btnIlkIrsaliye.PerformClick())
             Assert.Equal(CInt(Deger("SELECT MIN(IRSFISREFNO) FROM IRSFIS WHERE IRSFISTIPI=2")), CInt(f.txtIrsFisRefNo.Text))
 
             Yanitla(Sub(l)
@@ -265,7 +178,7 @@ Public Class FrmIrsaliyeKayitTests
             Dim Ref = CInt(f.txtIrsFisRefNo.Text), Stk = CInt(f.txtIrsFisStkRefNo.Text)
             Deger("INSERT INTO SIPFIS (SIPFISCARKOD, SIPFISIRSREFNO, SIPFISIRSFLAG) VALUES (@p0, @p1, 1)", k, Ref)
             Deger("INSERT INTO STKMIZAN (STKMIZSTKKOD, STKMIZDEPOKOD, STKMIZBAKIYE) VALUES (@p0, '99', 99)", k)
-            Dim m = Mesajlar(Sub() f.btnIptal.PerformClick())
+            Dim m = Pencereler(Sub() f.btnIptal.PerformClick())
             Assert.Equal({"Kaydı İptal Etmek İstediğinizden Emin misiniz ...", "Kayıt Başarıyla İptal Edildi ..."}, m)
             Assert.Equal(1, CInt(Deger("SELECT IRSFISIPTALFLAG FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref)))
             Assert.Equal(0, CInt(Deger("SELECT IRSFISSTKREFNO FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref)))
@@ -278,9 +191,9 @@ Public Class FrmIrsaliyeKayitTests
             Assert.True(f.txtFatFisIptalFlag.Checked)
 
             ' A cancelled note can be neither cancelled again, changed nor invoiced.
-            Assert.Equal({"Ekrandaki İrsaliye Zaten İptal Edilmiş ..."}, Mesajlar(Sub() f.btnIptal.PerformClick()))
+            Assert.Equal({"Ekrandaki İrsaliye Zaten İptal Edilmiş ..."}, Pencereler(Sub() f.btnIptal.PerformClick()))
             Assert.Equal({"İptal Edilmiş İrsaliye Üzerinde Değişiklik Yapılamaz ..."}, Kaydet(f))
-            Assert.Equal({"İptal Edilmiş İrsaliye Faturalaştırılamaz ..."}, Mesajlar(Sub() f.btnFaturalastir.PerformClick()))
+            Assert.Equal({"İptal Edilmiş İrsaliye Faturalaştırılamaz ..."}, Pencereler(Sub() f.btnFaturalastir.PerformClick()))
         End Using
     End Sub
 
@@ -291,7 +204,7 @@ Public Class FrmIrsaliyeKayitTests
         Using f = Kayitli(Kartlar())
             Assert.IsType(Of ObredexForms.FrmListDizaynTip)(Acilan(Sub() f.btnYazdir.PerformClick()))
             Assert.IsType(Of ObredexStokForms.FrmStkFis)(Acilan(Sub() f.txtIrsFisStkRefNo.PerformClick(f.txtIrsFisStkRefNo.Properties.Buttons(0))))
-            Assert.Equal({"Fatura Bağlantısı Bulunamadı ..."}, Mesajlar(Sub() f.txtIrsFisFatRefNo.PerformClick(f.txtIrsFisFatRefNo.Properties.Buttons(0))))
+            Assert.Equal({"Fatura Bağlantısı Bulunamadı ..."}, Pencereler(Sub() f.txtIrsFisFatRefNo.PerformClick(f.txtIrsFisFatRefNo.Properties.Buttons(0))))
         End Using
     End Sub
 
@@ -304,7 +217,7 @@ Public Class FrmIrsaliyeKayitTests
             Dim Ref = CInt(f.txtIrsFisRefNo.Text)
             Yanitla(Sub(l)
                         Yanitla(Sub(w)
-                                    Mesajlar(Sub() Tikla(w, "Faturalaştır"))
+                                    Pencereler(Sub() Tikla(w, "Faturalaştır"))
                                     w.Close()
                                 End Sub)
                         Sec(l, "2")
@@ -313,8 +226,8 @@ Public Class FrmIrsaliyeKayitTests
             Assert.Equal(1, CInt(Deger("SELECT IRSFISFATFLAG FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref)))
             Dim Fat = CInt(Deger("SELECT IRSFISFATREFNO FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref))
             Assert.Equal(1, CInt(Deger("SELECT COUNT(*) FROM FATFIS WHERE FATFISREFNO=@p0", Fat)))
-            Mesajlar(Sub() f.eski_irsaliye(Ref))
-            Assert.Equal({"Bu İrsaliyenin Faturası Bulunmaktadır ..."}, Mesajlar(Sub() f.btnFaturalastir.PerformClick()))
+            Pencereler(Sub() f.eski_irsaliye(Ref))
+            Assert.Equal({"Bu İrsaliyenin Faturası Bulunmaktadır ..."}, Pencereler(Sub() f.btnFaturalastir.PerformClick()))
         End Using
     End Sub
 
@@ -322,14 +235,14 @@ Public Class FrmIrsaliyeKayitTests
     <Fact>
     Public Sub I15_CardsFromTheNote()
         Hazirla()
-        Dim k = "YC" & Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
+        Dim k = YeniKod("YC")
         Using f As New FrmIrsaliye()
             f.Show() : Pompala()
             f.yeni_irsaliye(2)
             Yanitla(Sub(c)
                         c.Controls.Find("CARKOD", True)(0).Text = k
                         c.Controls.Find("CARUNVAN", True)(0).Text = "Yeni Müşteri"
-                        Mesajlar(Sub() Tikla(c, "Kaydet"))
+                        Pencereler(Sub() Tikla(c, "Kaydet"))
                         c.Close()
                     End Sub)
             f.btnYeniCariKarti.PerformClick() : Pompala()
@@ -339,7 +252,7 @@ Public Class FrmIrsaliyeKayitTests
             Dim s = Application.OpenForms.OfType(Of ObredexStokForms.FrmStkKart).Last
             s.Controls.Find("STKKOD", True)(0).Text = k
             s.Controls.Find("STKCINSI", True)(0).Text = "Yeni Ürün"
-            Mesajlar(Sub() Tikla(s, "Kaydet"))
+            Pencereler(Sub() Tikla(s, "Kaydet"))
             s.Close()
             Assert.Equal("Yeni Ürün", Deger("SELECT STKCINSI FROM STKKART WHERE STKKOD=@p0", k))
 
@@ -368,12 +281,12 @@ Public Class FrmIrsaliyeKayitTests
     <Fact>
     Public Sub I16_CloseAsksWhenUnsaved()
         Hazirla()
-        Dim f = Irsaliye(Kartlar())
+        Dim f = IrsaliyeFormu(Kartlar())
         Assert.True(f.bekle)
-        Dim m = Mesajlar(Sub() f.btnKapat.PerformClick(), Function(t) True)
+        Dim m = Pencereler(Sub() f.btnKapat.PerformClick(), iptal:=Function(t) True)
         Assert.Single(m)
         Assert.True(f.Visible)
-        Mesajlar(Sub() f.btnKapat.PerformClick())
+        Pencereler(Sub() f.btnKapat.PerformClick())
         Assert.False(f.Visible)
     End Sub
 

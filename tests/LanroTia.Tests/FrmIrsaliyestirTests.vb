@@ -2,31 +2,16 @@ Imports System.Data.SqlClient
 Imports ObredexCommon
 
 Public Class FrmIrsaliyestirTests
-    Friend Shared Function Sql(Metin As String, ParamArray Degerler() As Object) As Object
-        Using c As New SqlConnection(BaglantiCumlesi)
-            c.Open()
-            Dim Cmd As New SqlCommand(Metin, c)
-            For i = 0 To Degerler.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, Degerler(i))
-            Next
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>An open order with one line (4 x 25) and one explanation, as db/siparis-ornek.sql puts them in.</summary>
     Friend Shared Function Siparis(CarKod As String, Gc As Integer, Aciklama As String) As Integer
-        Sql("INSERT INTO CARKART (CARKOD, CARUNVAN, CARVERDAIRE, CARVERHESNO, CARMUAFGUN) SELECT @p0, @p1, N'Kadıköy', '999', 15 WHERE NOT EXISTS (SELECT 1 FROM CARKART WHERE CARKOD=@p0)", CarKod, "Unvan " & CarKod)
-        Sql("INSERT INTO SIPFIS (SIPFISTIPI, SIPFISGCFLAG, SIPFISTAR, SIPFISCARKOD, SIPFISEVRAKNO1, SIPFISEVRAKNO2, SIPFISACIKLAMA1, SIPFISACIKLAMA2, SIPFISACIKLAMA3, SIPFISHAZTAR, SIPFISONAYTAR, SIPFISKONTTAR, SIPFISGENTOPLAM, SIPFISKARSILAFLAG, SIPFISFATREFNO, SIPFISIRSREFNO)
+        Deger("INSERT INTO CARKART (CARKOD, CARUNVAN, CARVERDAIRE, CARVERHESNO, CARMUAFGUN) SELECT @p0, @p1, N'Kadıköy', '999', 15 WHERE NOT EXISTS (SELECT 1 FROM CARKART WHERE CARKOD=@p0)", CarKod, "Unvan " & CarKod)
+        Deger("INSERT INTO SIPFIS (SIPFISTIPI, SIPFISGCFLAG, SIPFISTAR, SIPFISCARKOD, SIPFISEVRAKNO1, SIPFISEVRAKNO2, SIPFISACIKLAMA1, SIPFISACIKLAMA2, SIPFISACIKLAMA3, SIPFISHAZTAR, SIPFISONAYTAR, SIPFISKONTTAR, SIPFISGENTOPLAM, SIPFISKARSILAFLAG, SIPFISFATREFNO, SIPFISIRSREFNO)
              VALUES (1, @p0, '2024-03-01', @p1, @p2, 'MS-1', N'Peşin', '1', N'Not', '2024-03-01', '2024-03-01', '2024-03-01', 120, 1, 0, 0)", Gc, CarKod, "E-" & CarKod)
-        Dim No = CInt(Sql("SELECT MAX(SIPFISREFNO) FROM SIPFIS"))
-        Sql("INSERT INTO SIPHAR (SIPHARREFNO, SIPHARSIRANO, SIPHARTAKIPNO, SIPHARKODTIP, SIPHARSTKKOD, SIPHARSTKCINS, SIPHARSTKBRM, SIPHARMIKTAR, SIPHARFIYAT, SIPHARTUTAR, SIPHARKDVYUZ, SIPHARKDVMATRAH, SIPHARKDVTUTAR)
+        Dim No = CInt(Deger("SELECT MAX(SIPFISREFNO) FROM SIPFIS"))
+        Deger("INSERT INTO SIPHAR (SIPHARREFNO, SIPHARSIRANO, SIPHARTAKIPNO, SIPHARKODTIP, SIPHARSTKKOD, SIPHARSTKCINS, SIPHARSTKBRM, SIPHARMIKTAR, SIPHARFIYAT, SIPHARTUTAR, SIPHARKDVYUZ, SIPHARKDVMATRAH, SIPHARKDVTUTAR)
              VALUES (@p0, 1, '1', 1, @p1, N'Ürün', 'ADET', 4, 25, 100, 20, 100, 20)", No, "U" & No)
-        Sql("INSERT INTO ACIKLAMALAR (ACIKMODUL, ACIKKONU, ACIKTIP, ACIKKOD, ACIKREFNO, ACIKITEMNO, ACIKDETAY) VALUES (17, 1, 2, '', @p0, 1, @p1)", No, Aciklama)
+        Deger("INSERT INTO ACIKLAMALAR (ACIKMODUL, ACIKKONU, ACIKTIP, ACIKKOD, ACIKREFNO, ACIKITEMNO, ACIKDETAY) VALUES (17, 1, 2, '', @p0, 1, @p1)", No, Aciklama)
         Return No
-    End Function
-
-    Private Shared Function YeniKod() As String
-        Return "R-" & Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
 
     ''' <summary>Opens the dialog as the start does ("siparis N N").</summary>
@@ -34,20 +19,12 @@ Public Class FrmIrsaliyestirTests
         Return New FrmIrsaliyestir(Nolar.ToList(), New SqlConnection(Islemler.Command.Connection.ConnectionString), FrmIrsaliyestir.IrsModul.Siparis, Islemler.SirketName, 0)
     End Function
 
-    ''' <summary>Before a call that shows a message: its text goes to Metin and OK is pressed.</summary>
-    Private Shared Sub Onayla(Metin As List(Of String))
-        Yanitla(Sub(m)
-                    Metin.Add(m.Controls("lblMesaj").Text)
-                    CType(m.Controls("btnTamam"), Button).PerformClick()
-                End Sub)
-    End Sub
-
     ' R1: opened with two orders of one customer, the header comes from the first order and the
     ' customer card (title, tax office, due date from CARMUAFGUN, identity number).
     <Fact>
     Public Sub R1_OpensWithTheOrdersOfOneCustomerAndFillsTheHeader()
         Hazirla()
-        Dim Kod = YeniKod()
+        Dim Kod = YeniKod("R-")
         Dim A = Siparis(Kod, 2, "a"), B = Siparis(Kod, 2, "b")
         Using f = Ac(A, B)
             Assert.False(f.IsDisposed)
@@ -65,8 +42,8 @@ Public Class FrmIrsaliyestirTests
     <Fact>
     Public Sub R2_HeaderPickersFillTheFields()
         Hazirla()
-        Dim Kod = YeniKod()
-        Sql("INSERT INTO OZKOD (OZKMODUL, OZKNO, OZKOD, OZKACIKLAMA) VALUES (6, 1, @p0, N'Bölge')", Kod)
+        Dim Kod = YeniKod("R-")
+        Deger("INSERT INTO OZKOD (OZKMODUL, OZKNO, OZKOD, OZKACIKLAMA) VALUES (6, 1, @p0, N'Bölge')", Kod)
         Using f = Ac(Siparis(Kod, 2, "a"))
             f.Show() : Pompala()
             Yanitla(Sub(p)
@@ -96,9 +73,9 @@ Public Class FrmIrsaliyestirTests
     <Fact>
     Public Sub R3_SaveWritesOneNoteMarksTheOrdersAndCopiesExplanations()
         Hazirla()
-        Dim Kod = YeniKod()
+        Dim Kod = YeniKod("R-")
         Dim A = Siparis(Kod, 2, "aciklama " & Kod), B = Siparis(Kod, 2, "ikinci " & Kod), C = Siparis(Kod, 2, "c")
-        Sql("UPDATE SIPFIS SET SIPFISIRSREFNO=99 WHERE SIPFISREFNO=@p0", C)
+        Deger("UPDATE SIPFIS SET SIPFISIRSREFNO=99 WHERE SIPFISREFNO=@p0", C)
         Using f = Ac(A, B, C)
             f.Show() : Pompala()
             f.txtIrsFisTip.Text = "2"
@@ -111,12 +88,12 @@ Public Class FrmIrsaliyestirTests
                     End Sub)
             f.BarButtonItem1.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
-            Dim Ref = CInt(Sql("SELECT IRSFISREFNO FROM IRSFIS WHERE IRSFISEVRAKNO1=@p0 AND IRSFISCARKOD=@p0 AND IRSFISTIPI=2 AND IRSFISGCFLAG=2 AND IRSFISKAYNAK=17", Kod))
+            Dim Ref = CInt(Deger("SELECT IRSFISREFNO FROM IRSFIS WHERE IRSFISEVRAKNO1=@p0 AND IRSFISCARKOD=@p0 AND IRSFISTIPI=2 AND IRSFISGCFLAG=2 AND IRSFISKAYNAK=17", Kod))
             Assert.Contains("İrs.Ref.No:" & Ref, Mesajlar.Single())
-            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM IRSHAR WHERE IRSHARREFNO=@p0 AND IRSHARMIKTAR=4 AND IRSHARTUTAR=100", Ref)))
-            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM SIPFIS WHERE SIPFISREFNO IN (@p0, @p1) AND SIPFISIRSREFNO=@p2 AND SIPFISIRSFLAG=1 AND SIPFISIRSTAR=@p3", A, B, Ref, Now.ToString("yyyyMMdd"))))
-            Assert.Equal(99, CInt(Sql("SELECT SIPFISIRSREFNO FROM SIPFIS WHERE SIPFISREFNO=@p0", C)))
-            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM ACIKLAMALAR WHERE ACIKMODUL=6 AND ACIKREFNO=@p0 AND ACIKDETAY IN (@p1, @p2)", Ref, "aciklama " & Kod, "ikinci " & Kod)))
+            Assert.Equal(2, CInt(Deger("SELECT COUNT(*) FROM IRSHAR WHERE IRSHARREFNO=@p0 AND IRSHARMIKTAR=4 AND IRSHARTUTAR=100", Ref)))
+            Assert.Equal(2, CInt(Deger("SELECT COUNT(*) FROM SIPFIS WHERE SIPFISREFNO IN (@p0, @p1) AND SIPFISIRSREFNO=@p2 AND SIPFISIRSFLAG=1 AND SIPFISIRSTAR=@p3", A, B, Ref, Now.ToString("yyyyMMdd"))))
+            Assert.Equal(99, CInt(Deger("SELECT SIPFISIRSREFNO FROM SIPFIS WHERE SIPFISREFNO=@p0", C)))
+            Assert.Equal(2, CInt(Deger("SELECT COUNT(*) FROM ACIKLAMALAR WHERE ACIKMODUL=6 AND ACIKREFNO=@p0 AND ACIKDETAY IN (@p1, @p2)", Ref, "aciklama " & Kod, "ikinci " & Kod)))
         End Using
     End Sub
 
@@ -125,9 +102,9 @@ Public Class FrmIrsaliyestirTests
     <Fact>
     Public Sub Rule_MixedOrNoQualifyingOrdersAreRefused()
         Hazirla()
-        Dim Kod = YeniKod(), Mesajlar As New List(Of String)
+        Dim Kod = YeniKod("R-"), Mesajlar As New List(Of String)
         Onayla(Mesajlar)
-        Using f = Ac(Siparis(Kod, 2, "a"), Siparis(YeniKod(), 2, "b"))
+        Using f = Ac(Siparis(Kod, 2, "a"), Siparis(YeniKod("R-"), 2, "b"))
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
         End Using
         Onayla(Mesajlar)
@@ -135,7 +112,7 @@ Public Class FrmIrsaliyestirTests
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
         End Using
         Dim Teslim = Siparis(Kod, 2, "a")
-        Sql("UPDATE SIPFIS SET SIPFISIRSREFNO=5 WHERE SIPFISREFNO=@p0", Teslim)
+        Deger("UPDATE SIPFIS SET SIPFISIRSREFNO=5 WHERE SIPFISREFNO=@p0", Teslim)
         Onayla(Mesajlar)
         Assert.True(Ac(Teslim).IsDisposed)
         Assert.Equal({"Carileri Farklı Fiş Seçimi Yapılmış ...", "Alış / Satış Fişleri Toplu İrsaliyeştirme Yapılamaz ...", "İrsaliyeleşecek Kayıt Bulunamadı ..."}, Mesajlar)
@@ -159,7 +136,7 @@ Public Class FrmIrsaliyestirTests
     <Fact>
     Public Sub Rule_CloseAsksOnlyAfterChanges()
         Hazirla()
-        Dim No = Siparis(YeniKod(), 2, "a")
+        Dim No = Siparis(YeniKod("R-"), 2, "a")
         Dim f = Ac(No)
         f.Show() : Pompala()
         Assert.False(KapatirkenSorar(f))

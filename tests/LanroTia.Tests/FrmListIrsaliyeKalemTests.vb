@@ -1,18 +1,14 @@
 Imports System.IO
 
 Public Class FrmListIrsaliyeKalemTests
-    Private Shared Function Sql(Metin As String, ParamArray Degerler() As Object) As Object
-        Return FrmIrsaliyestirTests.Sql(Metin, Degerler)
-    End Function
-
     Private Shared Sub KalemEkle(Ref As Integer, StkKod As String, Iptal As Integer)
-        Sql("INSERT INTO IRSHAR (IRSHARREFNO, IRSHARTIPI, IRSHARKODTIP, IRSHARSTKKOD, IRSHARMIKTAR, IRSHARNETFIYAT, IRSHARGCFLAG, IRSHARIPTALFLAG, IRSHARTAR) VALUES (@p0, 2, 1, @p1, 3, 10, 2, @p2, '2000-01-01')", Ref, StkKod, Iptal)
+        Deger("INSERT INTO IRSHAR (IRSHARREFNO, IRSHARTIPI, IRSHARKODTIP, IRSHARSTKKOD, IRSHARMIKTAR, IRSHARNETFIYAT, IRSHARGCFLAG, IRSHARIPTALFLAG, IRSHARTAR) VALUES (@p0, 2, 1, @p1, 3, 10, 2, @p2, '2000-01-01')", Ref, StkKod, Iptal)
     End Sub
 
     ''' <summary>A sales note of the customer Kod with the lines Kod-1 and Kod-2 (cancelled).</summary>
     Private Shared Function Irsaliye(Kod As String) As Integer
-        Sql("INSERT INTO IRSFIS (IRSFISTIPI, IRSFISGCFLAG, IRSFISCARKOD, IRSFISCARUNVAN, IRSFISEVRAKNO1, IRSFISTAR) VALUES (2, 2, @p0, @p1, @p0, '2000-01-01')", Kod, "Unvan " & Kod)
-        Dim Ref = CInt(Sql("SELECT MAX(IRSFISREFNO) FROM IRSFIS"))
+        Deger("INSERT INTO IRSFIS (IRSFISTIPI, IRSFISGCFLAG, IRSFISCARKOD, IRSFISCARUNVAN, IRSFISEVRAKNO1, IRSFISTAR) VALUES (2, 2, @p0, @p1, @p0, '2000-01-01')", Kod, "Unvan " & Kod)
+        Dim Ref = CInt(Deger("SELECT MAX(IRSFISREFNO) FROM IRSFIS"))
         KalemEkle(Ref, Kod & "-1", 0)
         KalemEkle(Ref, Kod & "-2", 1)
         Return Ref
@@ -29,21 +25,17 @@ Public Class FrmListIrsaliyeKalemTests
         Return f
     End Function
 
-    Private Shared Function YeniKod() As String
-        Return "K-" & Guid.NewGuid().ToString("N").Substring(0, 8)
-    End Function
-
     ' K1: every line is listed with its note's type name and customer, code type and direction
     ' through their lookups; a cancelled line is painted as cancelled; price columns shown.
     <Fact>
     Public Sub K1_ListsEveryLineWithTypeNameKindsAndCancelledStyle()
         Hazirla()
-        Dim Kod = YeniKod()
+        Dim Kod = YeniKod("K-")
         Irsaliye(Kod)
         Using f = Ac(False)
             Dim v = f.GridViewKalemListesi
             Dim A = Satir(f, Kod & "-1"), B = Satir(f, Kod & "-2")
-            Assert.Equal(Sql("SELECT IRSFTACIKLAMA FROM IRSFISTIP WHERE IRSFTNO=2"), v.GetRowCellValue(A, "IRSTIP"))
+            Assert.Equal(Deger("SELECT IRSFTACIKLAMA FROM IRSFISTIP WHERE IRSFTNO=2"), v.GetRowCellValue(A, "IRSTIP"))
             Assert.Equal(Kod, v.GetRowCellValue(A, "IRSFISCARKOD"))
             Assert.Equal("Stok", v.GetRowCellDisplayText(A, "IRSHARKODTIP"))
             Assert.Equal("Çıkış", v.GetRowCellDisplayText(A, "IRSHARGCFLAG"))
@@ -61,7 +53,7 @@ Public Class FrmListIrsaliyeKalemTests
     <Fact>
     Public Sub Rule_PriceColumnsFollowTheFiyatRight()
         Hazirla()
-        Sql("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
+        Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
         Try
             Using f = Ac(False)
                 Assert.False(f.colIRSHARNETFIYAT.Visible)
@@ -69,7 +61,7 @@ Public Class FrmListIrsaliyeKalemTests
                 Assert.True(f.colIRSHARMIKTAR.Visible)
             End Using
         Finally
-            Sql("UPDATE MASTERDB..YETKI SET YETKIIZIN=1 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
+            Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=1 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
         End Try
     End Sub
 
@@ -78,7 +70,7 @@ Public Class FrmListIrsaliyeKalemTests
     <Fact>
     Public Sub K2_EnterOpensTheNoteAndInDialogModeReturnsTheLine()
         Hazirla()
-        Dim Kod = YeniKod()
+        Dim Kod = YeniKod("K-")
         Dim Ref = Irsaliye(Kod)
         Using f = Ac(False)
             f.GridViewKalemListesi.FocusedRowHandle = Satir(f, Kod & "-1")
@@ -104,7 +96,7 @@ Public Class FrmListIrsaliyeKalemTests
     <Fact>
     Public Sub K3_RefreshExportNewAndClose()
         Hazirla()
-        Dim Kod = YeniKod()
+        Dim Kod = YeniKod("K-")
         Dim Ref = Irsaliye(Kod)
         Dim f = Ac(False)
         Dim Sayi = f.GridViewKalemListesi.DataRowCount
@@ -115,7 +107,7 @@ Public Class FrmListIrsaliyeKalemTests
         Dim Dosya = Path.Combine(Path.GetTempPath(), Kod & ".csv")
         Yanitla(Sub(e)
                     e.Controls.OfType(Of TextBox)().First().Text = Dosya
-                    Yanitla(Sub(m) CType(m.Controls("btnTamam"), Button).PerformClick())
+                    Onayla()
                     e.Controls.OfType(Of Button)().First(Function(b) b.Text = "Dışa Aktar").PerformClick()
                 End Sub)
         f.BarButtonItem4.PerformClick()

@@ -1,78 +1,6 @@
-Imports System.Data.SqlClient
 Imports ObredexCommon
 
 Public Class FrmListIrsaliyeTests
-    Private Shared Sira As Integer
-
-    Private Shared Function Deger(sql As String, ParamArray p() As Object) As Object
-        Using c As New SqlConnection(BaglantiCumlesi)
-            c.Open()
-            Dim Cmd As New SqlCommand(sql, c)
-            For i = 0 To p.Length - 1
-                Cmd.Parameters.AddWithValue("@p" & i, p(i))
-            Next
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    ''' <summary>
-    ''' Runs the action; each window it opens goes to yanit (or is closed), message boxes are
-    ''' answered OK. Gives the windows' titles and the message boxes' texts.
-    ''' </summary>
-    Private Shared Function Pencereler(islem As Action, Optional yanit As Action(Of Form) = Nothing) As List(Of String)
-        Dim Metinler As New List(Of String)
-        Dim Acik = Application.OpenForms.Cast(Of Form)().ToList()
-        Dim Zaman As New Timer With {.Interval = 50}
-        AddHandler Zaman.Tick, Sub()
-                                   For Each w In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso Not Acik.Contains(x)).ToList()
-                                       Acik.Add(w)
-                                       If w.Name = "ObredexMesaj" Then
-                                           Metinler.Add(w.Controls("lblMesaj").Text)
-                                           CType(w.Controls("btnTamam"), Button).PerformClick()
-                                       Else
-                                           Metinler.Add(w.Text)
-                                           Dim Pencere = w
-                                           w.BeginInvoke(New Action(Sub()
-                                                                        Try
-                                                                            If yanit IsNot Nothing Then yanit(Pencere) Else Pencere.Close()
-                                                                        Catch ex As Exception
-                                                                            Metinler.Add(ex.ToString) : Pencere.Close()
-                                                                        End Try
-                                                                    End Sub))
-                                       End If
-                                   Next
-                               End Sub
-        Zaman.Start()
-        Try
-            islem() : Pompala()
-        Finally
-            Zaman.Stop()
-        End Try
-        Return Metinler
-    End Function
-
-    ''' <summary>Picks, as a double-click does, the row of the window's list whose first cell is kod.</summary>
-    Private Shared Sub Sec(w As Control, kod As String)
-        Dim l = Izgara(w)
-        Dim r = Enumerable.Range(0, l.Rows.Count).First(Function(i) l.Rows(i).Cells(0).Value.ToString.Trim = kod)
-        l.CurrentCell = l.Rows(r).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New DataGridViewCellEventArgs(0, r)})
-    End Sub
-
-    ''' <summary>A key on a control inside a modal window, left for the window's own loop to follow.</summary>
-    Private Shared Sub Bas(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Shared Function Izgara(c As Control) As DataGridView
-        If TypeOf c Is DataGridView Then Return c
-        For Each a As Control In c.Controls
-            Dim g = Izgara(a)
-            If g IsNot Nothing Then Return g
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>The invoice type picker gets type 2; the invoice form is saved and closed.</summary>
     Private Shared Sub FaturaKaydet(w As Form)
         If TypeOf w Is ObredexFaturaForms.FrmFatFisTipList Then
@@ -83,28 +11,10 @@ Public Class FrmListIrsaliyeTests
         End If
     End Sub
 
-    ''' <summary>A customer and an item with one unique code.</summary>
-    Private Shared Function Kart() As String
-        Sira += 1
-        Dim k = "LI" & Sira & Guid.NewGuid.ToString("N").Substring(0, 6).ToUpper
-        Deger("INSERT INTO CARKART (CARKOD, CARUNVAN) VALUES (@p0, @p1)", k, "Müşteri " & k)
-        Deger("INSERT INTO STKKART (STKKOD, STKCINSI, STKBIRIM) VALUES (@p0, @p1, 'ADET')", k, "Ürün " & k)
-        Return k
-    End Function
-
     ''' <summary>A note of the type for the customer with one line of its item, saved through FrmIrsaliye; its RefNo.</summary>
     Private Shared Function Irsaliye(kod As String, Optional tip As Integer = 2, Optional ozkod As String = "") As Integer
-        Using f As New FrmIrsaliye()
-            f.Show() : Pompala()
-            f.yeni_irsaliye(tip)
-            f.txtIrsFisCarKod.Text = kod
-            Tus(f.txtIrsFisCarKod, Keys.Enter)
+        Using f = IrsaliyeFormu(kod, tip, 2D)
             f.txtIrsFisOzKod1.Text = ozkod
-            f.GridViewIrsaliyeKalem.FocusedRowHandle = 0
-            f.GridViewIrsaliyeKalem.SetRowCellValue(0, "IRSHARSTKKOD", kod)
-            f.GridViewIrsaliyeKalem.SetRowCellValue(0, "IRSHARMIKTAR", 2D)
-            f.GridViewIrsaliyeKalem.SetRowCellValue(0, "IRSHARFIYAT", 10D)
-            Pompala()
             Pencereler(Sub() f.btnKaydet.PerformClick())
             Return CInt(f.txtIrsFisRefNo.Text)
         End Using
@@ -144,7 +54,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L1_OpeningListShowsNotesOfDirectionAndFocusedLines()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim Satis = Irsaliye(k, 2)
         Dim Alis = Irsaliye(k, 1)
         Using f = Liste(FrmListIrsaliye.Gc.Satis)
@@ -166,7 +76,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub OpeningListFollowsTheUsersModuleRestriction()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim Satis = Irsaliye(k, 2), Alis = Irsaliye(k, 1)
         Deger("INSERT INTO MASTERDB..KISIT (KISITKOD, KISITMODUL, KISITTIP, KISITSIRA, KISITSART) VALUES ('ADMIN', 6, 1, 1, 'IRSFISTIPI IN (1)')")
         Try
@@ -184,10 +94,10 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L2_ListeleFiltersByCustomerNumbersSpecialCodeAndType()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim A = Irsaliye(k, 2, "OZA")
         Dim B = Irsaliye(k, 2, "OZB")
-        Dim Baska = Irsaliye(Kart(), 2, "OZA")
+        Dim Baska = Irsaliye(Kartlar(), 2, "OZA")
         Using f = Liste()
             Listele(f)
             Pencereler(Sub() f.txtcarkod1.PerformClick(f.txtcarkod1.Properties.Buttons(0)), Sub(w) Sec(w, k))
@@ -221,7 +131,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L3_EnterOpensTheNoteAndDialogModeReturnsIt()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim Ref = Irsaliye(k)
         Dim Acilan As String = Nothing
         Using f = Liste()
@@ -255,7 +165,7 @@ Public Class FrmListIrsaliyeTests
                                                            If TypeOf w Is FrmIrsFisTipList Then
                                                                Dim t = CType(w, FrmIrsFisTipList)
                                                                t.GridView1.FocusedRowHandle = Enumerable.Range(0, t.GridView1.DataRowCount).First(Function(i) CInt(t.GridView1.GetRowCellValue(i, "IRSFTNO")) = 1)
-                                                               Bas(t.GridControl1, Keys.Enter)
+                                                               DiyalogTus(t.GridControl1, Keys.Enter)
                                                            ElseIf TypeOf w Is FrmIrsaliye Then
                                                                Tip = CType(w, FrmIrsaliye).txtIrsFisTipi.Text
                                                                Ref = CType(w, FrmIrsaliye).txtIrsFisRefNo.Text.Trim
@@ -271,7 +181,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L5_RefreshExportPopupItemsAndClose()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Using f = Liste()
             Dim Ref = Irsaliye(k)
             Assert.Equal(-1, Satir(f, Ref))
@@ -307,7 +217,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L6_InvoiceOneByOneMakesAnInvoicePerNote()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim A = Irsaliye(k), B = Irsaliye(k)
         Using f = Liste(FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Fatura)
             Assert.True(f.BtnFaturalandir.IsVisible)
@@ -339,7 +249,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub L7_BulkInvoiceOneCustomerOnly()
         Hazirla()
-        Dim k = Kart(), k2 = Kart()
+        Dim k = Kartlar(), k2 = Kartlar()
         Dim A = Irsaliye(k), B = Irsaliye(k), C = Irsaliye(k2)
         Using f = Liste(FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.TopluFatura)
             Assert.True(f.BtnTopluFaturalandir.IsVisible)
@@ -366,7 +276,7 @@ Public Class FrmListIrsaliyeTests
     <Fact>
     Public Sub InvoicingModesRefuseWithoutTypes()
         Hazirla()
-        Dim k = Kart()
+        Dim k = Kartlar()
         Dim A = Irsaliye(k)
         Using f = Liste(FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Fatura)
             Assert.Contains("Lütfen İrsaliye Tipi Seçiniz...", Listele(f, k))
@@ -392,7 +302,7 @@ Public Class FrmListIrsaliyeTests
             Assert.Same(Islemler.DtPlasiyerler, f.secPlasiyer.DataSource)
             Assert.Equal("SATPLSKOD", f.secPlasiyer.ValueMember)
         End Using
-        Irsaliye(Kart())
+        Irsaliye(Kartlar())
         Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO IN (1,10)")
         Try
             Dim f As FrmListIrsaliye = Nothing
