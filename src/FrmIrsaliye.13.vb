@@ -77,6 +77,7 @@ Partial Public Class FrmIrsaliye
                                 FisTipNo = FisTipList.Result(0).FisTipNo
                                 Dim FatLast As New ObredexFaturaForms.FrmFaturalastirma(IrsRef, Baglan, ObredexFaturaForms.FrmFaturalastirma.FatModul.Irsaliye, Islemler.SirketName, FisTipNo)
                                 FatLast.ShowDialog()
+                                eski_irsaliye(IrsRef(0))
                             End If
                         Else
                             Msg.Mesaj("Bu İrsaliyenin Faturası Bulunmaktadır ...", True)

@@ -273,6 +273,7 @@ cast(0 as numeric(28,9)) AS IRSHARAMBALAJMIK FROM   " + Islemler.SirketName + ".
             For i = 0 To 50
                 GridViewIrsaliyeKalem.AddNewRow()
             Next
+            irsaliye_alttoplam()
             ' IRSGENFTTIP 1 takes the default purchase customer and 2 the default sales customer.
             ' Any other value leaves the customer code empty, as it was cleared above.
             If TipGenel.IRSGENFTTIP = 1 Then

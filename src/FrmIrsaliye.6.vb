@@ -130,6 +130,7 @@ Partial Public Class FrmIrsaliye
                 GridViewIrsaliyeKalem.SetRowCellValue(i, "IRSHARAMBALAJMIK", irsaliye.IRSHAREKET(i).IRSHARAMBALAJMIK)
                 YanBekle = True
             Next
+            irsaliye_alttoplam()
             ' The address boxes are written after yeni_irsaliye and irsaliye_carigetir have run.
             ' They end up holding the delivery note's own values, whatever those calls put there
             ' earlier.

@@ -194,4 +194,11 @@ Partial Public Class FrmIrsaliye
 
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Any change in these header fields marks the note as having unsaved edits.
+    ''' </summary>
+    Private Sub Baslik_TextChanged(sender As Object, e As EventArgs) Handles txtIrsFisCarKod.TextChanged, txtIrsFisCarUnvan.TextChanged, txtIrsFisTar.TextChanged, txtIrsFisVadeTar.TextChanged, txtIrsFisEvrakNo.TextChanged, txtIrsFisEvrakNo2.TextChanged, txtIrsFisEvrakNo3.TextChanged, txtIrsFisOzKod1.TextChanged, txtIrsFisOzKod2.TextChanged, txtIrsFisOzKod3.TextChanged, txtNot.TextChanged, txtIrsFisVerDaire.TextChanged, txtIrsFisVerHesaNo.TextChanged, txtIrsFisAnaDepo.TextChanged, txtIrsFisSatKod.TextChanged, txtSevkAdres.TextChanged, txtFatAdr1.TextChanged
+        bekle = True
+    End Sub
 End Class

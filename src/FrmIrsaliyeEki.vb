@@ -320,7 +320,9 @@ Partial Public Class FrmIrsaliye
     Private Sub stkcinsi_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles stkcinsi.ButtonClick
         Try
             Dim Frm As New FrmListStk(True)
-            Frm.ShowDialog()
+            If Frm.ShowDialog = DialogResult.OK Then
+                GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARSTKKOD", Frm.Result(0).StkKod)
+            End If
         Catch ex As Exception
 
         End Try
@@ -340,7 +342,9 @@ Partial Public Class FrmIrsaliye
     Private Sub masmer_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles masmer.ButtonClick
         Try
             Dim frm As New FrmListMasMer
-            frm.ShowDialog()
+            If frm.ShowDialog = DialogResult.OK Then
+                GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARMASMER", frm.Result(0).MasMerKod.Trim())
+            End If
         Catch ex As Exception
             Msg.Hata(ex)
         End Try

@@ -95,7 +95,10 @@ Namespace Obredex.Views
                 Dim kod = If(View.GetRowCellValue(satir, kodKolon), "").ToString().Trim()
                 If kod = "" Then Continue For
                 metin.Append(kod)
-                If miktarKolon IsNot Nothing Then metin.Append(vbTab & If(View.GetRowCellValue(satir, miktarKolon), 0).ToString())
+                If miktarKolon IsNot Nothing Then
+                    Dim miktar = View.GetRowCellValue(satir, miktarKolon)
+                    metin.Append(vbTab & If(miktar Is Nothing OrElse IsDBNull(miktar), 0, miktar).ToString())
+                End If
                 metin.Append(vbCrLf)
             Next
             If metin.Length > 0 Then Clipboard.SetText(metin.ToString())

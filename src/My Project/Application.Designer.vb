@@ -11,8 +11,9 @@ Namespace My
 
         ''' <summary>
         ''' The delivery note list opens by default; a first command-line word opens another screen:
-        ''' "kalem" the line list, "irsaliye" an empty delivery note, "fatura" / "toplufatura" the list
-        ''' in its invoicing modes, "siparis" followed by order numbers the orders -> delivery note dialog, then the list.
+        ''' "kalem" the line list, "irsaliye" a new delivery note of a type picked as the list's Yeni
+        ''' picks it (the list when none is picked), "fatura" / "toplufatura" the list in its invoicing
+        ''' modes, "siparis" followed by order numbers the orders -> delivery note dialog, then the list.
         ''' </summary>
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
@@ -31,7 +32,14 @@ Namespace My
                 Case "toplufatura"
                     Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.TopluFatura)
                 Case "irsaliye"
-                    Me.MainForm = New Global.LanroTia.FrmIrsaliye()
+                    Dim FisTipListesi As New Global.LanroTia.FrmIrsFisTipList
+                    If FisTipListesi.ShowDialog() = DialogResult.OK Then
+                        Dim Irsaliye As New Global.LanroTia.FrmIrsaliye
+                        Irsaliye.yeni_irsaliye(FisTipListesi.Result.Item(0).FisTipNo)
+                        Me.MainForm = Irsaliye
+                    Else
+                        Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Normal)
+                    End If
                 Case Else
                     Me.MainForm = New Global.LanroTia.FrmListIrsaliye(False, FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.Normal)
             End Select

@@ -76,6 +76,14 @@ Public Class FrmIrsaliyeAracTests
             f.btnYapistir.PerformClick() : Pompala()
             Assert.Equal(k, g.GetRowCellValue(2, "IRSHARSTKKOD").ToString.Trim)
             Assert.Equal(4D, CDec(g.GetRowCellValue(2, "IRSHARMIKTAR")))
+            ' A line without a quantity is pasted with 0.
+            g.SetRowCellValue(3, "IRSHARSTKKOD", k)
+            g.SetRowCellValue(3, "IRSHARMIKTAR", DBNull.Value)
+            g.FocusedRowHandle = 3
+            f.btnKopyala.PerformClick() : Pompala()
+            g.FocusedRowHandle = 5
+            Assert.Empty(Pencereler(Sub() f.btnYapistir.PerformClick()))
+            Assert.Equal(k, g.GetRowCellValue(5, "IRSHARSTKKOD").ToString.Trim)
 
             Dim Dosya = Path.Combine(Path.GetTempPath(), YeniKod("ia") & ".csv")
             File.WriteAllText(Dosya, "STKKOD;MIKTAR" & vbCrLf & k2 & ";7" & vbCrLf)

@@ -106,7 +106,7 @@ Public Class FrmIrsaliyeGirisTests
             Dim Iki = Cari()
             Deger("UPDATE CARKART SET CARUNVAN=@p1 WHERE CARKOD=@p0", Iki, "Ünvan ortak " & k)
             Yanitla(Sub(l) Sec(l, Iki))
-            f.txtIrsFisCarKod.Text = "ortak " & k
+            f.txtIrsFisCarKod.Text = k
             Tus(f.txtIrsFisCarKod, Keys.Enter)
             Assert.Equal(Iki, f.txtIrsFisCarKod.Text)
         End Using
@@ -242,7 +242,7 @@ Public Class FrmIrsaliyeGirisTests
     End Sub
 
     ' I7: the line pickers write their pick into the focused line: stock (then resolved),
-    ' warehouse, VAT rate, salesperson.
+    ' warehouse, salesperson, cost centre, stock by name.
     <Fact>
     Public Sub I7_LinePickers()
         Hazirla()
@@ -259,6 +259,13 @@ Public Class FrmIrsaliyeGirisTests
             Dim Sat = Deger("SELECT TOP 1 SATPLSKOD FROM SATPLS").ToString.Trim
             Secerek(Sub() f.saticikod.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(f.saticikod.Buttons(0))), Sat)
             Assert.Equal(Sat, Hucre(f, "IRSHARSATKOD"))
+            Dim m = YeniKod("MM")
+            Deger("INSERT INTO MASMER (MASMERKOD, MASMERADI) VALUES (@p0, 'M')", m)
+            Secerek(Sub() f.masmer.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(f.masmer.Buttons(0))), m)
+            Assert.Equal(m, Hucre(f, "IRSHARMASMER"))
+            g.FocusedRowHandle = 1
+            Secerek(Sub() f.stkcinsi.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(f.stkcinsi.Buttons(0))), s)
+            Assert.Equal(s, Hucre(f, "IRSHARSTKKOD", 1))
         End Using
     End Sub
 

@@ -112,6 +112,7 @@ Public Class FrmIrsaliyeKayitTests
             Assert.Equal(1, CInt(Deger("SELECT COUNT(*) FROM IRSFIS WHERE IRSFISCARKOD=@p0", k)))
             Assert.Equal("", f.txtIrsFisRefNo.Text)
             Assert.Equal("2", f.txtIrsFisTipi.Text)
+            Assert.Equal(0D, CDec(f.txtIrsFisGenToplam.EditValue))
 
             Dim Once = CInt(Deger("SELECT COUNT(*) FROM IRSFIS"))
             f.txtIrsFisCarKod.Text = ""
@@ -226,7 +227,8 @@ Public Class FrmIrsaliyeKayitTests
             Assert.Equal(1, CInt(Deger("SELECT IRSFISFATFLAG FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref)))
             Dim Fat = CInt(Deger("SELECT IRSFISFATREFNO FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref))
             Assert.Equal(1, CInt(Deger("SELECT COUNT(*) FROM FATFIS WHERE FATFISREFNO=@p0", Fat)))
-            Pencereler(Sub() f.eski_irsaliye(Ref))
+            Kaydet(f)
+            Assert.Equal(Fat, CInt(Deger("SELECT IRSFISFATREFNO FROM IRSFIS WHERE IRSFISREFNO=@p0 AND IRSFISFATFLAG=1", Ref)))
             Assert.Equal({"Bu İrsaliyenin Faturası Bulunmaktadır ..."}, Pencereler(Sub() f.btnFaturalastir.PerformClick()))
         End Using
     End Sub
@@ -277,12 +279,20 @@ Public Class FrmIrsaliyeKayitTests
         End Using
     End Sub
 
-    ' I16: with unsaved changes closing asks; Vazgeç keeps the form, OK closes it.
+    ' I16: a note only opened or saved closes without a question; after a header edit closing
+    ' asks: Vazgeç keeps the form, OK closes it.
     <Fact>
     Public Sub I16_CloseAsksWhenUnsaved()
         Hazirla()
-        Dim f = IrsaliyeFormu(Kartlar())
-        Assert.True(f.bekle)
+        Dim f = Kayitli(Kartlar())
+        Using g As New FrmIrsaliye()
+            g.eski_irsaliye(CInt(f.txtIrsFisRefNo.Text))
+            g.Show() : Pompala()
+            Assert.Empty(Pencereler(Sub() g.btnKapat.PerformClick()))
+            Assert.False(g.Visible)
+        End Using
+        Assert.False(f.bekle)
+        f.txtNot.Text = "Not"
         Dim m = Pencereler(Sub() f.btnKapat.PerformClick(), iptal:=Function(t) True)
         Assert.Single(m)
         Assert.True(f.Visible)
@@ -306,6 +316,7 @@ Public Class FrmIrsaliyeKayitTests
             Kaydet(f)
             Assert.Equal(DialogResult.OK, f.DialogResult)
             Assert.Equal(4D, CDec(Deger("SELECT IRSHARMIKTAR FROM IRSHAR WHERE IRSHARSTKKOD=@p0", k)))
+            Assert.Equal(8D, CDec(Deger("SELECT IRSFISMALTOP FROM IRSFIS WHERE IRSFISREFNO=@p0", CInt(f.txtIrsFisRefNo.Text))))
         End Using
     End Sub
 End Class
