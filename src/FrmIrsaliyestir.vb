@@ -348,8 +348,9 @@ WHERE " & RefField & " IN (" & InRef & ") AND " & KarsilasFlagField & "=1 AND ("
             Dim dr As SqlDataReader
             Try
 
-                ' HarTable is not cleared here, so the grouped lines of each order are appended
+                ' HarTable is emptied first, then the grouped lines of each order are appended
                 ' one after another. Lines from different orders are never merged with each other.
+                HarTable.Rows.Clear()
                 For Each Item In References
                     dt.SelectCommand = cmd
                     Select Case Modul
@@ -754,7 +755,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                 Dim TasFlagg As Integer = 0
                 ' E Posta Grup
 
-                cmd.CommandText = "SELECT TOP 1 IRSGENFTTIP FROM " & Islemler.MasterName & "..IRSGENFISTIP WHERE IRSGENFTNO='" & txtIrsFisTip.Text.Trim & "'"
+                cmd.CommandText = "SELECT TOP 1 IRSGENFTTIP FROM " & Islemler.MasterName & "..IRSGENFISTIP WHERE IRSGENFTNO='" & DefaultFisTip.ToString.Trim & "'"
                 dr = cmd.ExecuteReader()
                 If dr.Read() Then
                     TasFlagg = dr("IRSGENFTTIP").ToString

@@ -69,7 +69,8 @@ Public Class FrmIrsaliyestirTests
     End Sub
 
     ' R3: Save writes one note with the lines of the qualifying orders, marks those orders with its
-    ' number and date, and copies their explanations; an order already delivered stays out.
+    ' number and date, and copies their explanations; an order already delivered stays out; a
+    ' refused save before it adds no lines.
     <Fact>
     Public Sub R3_SaveWritesOneNoteMarksTheOrdersAndCopiesExplanations()
         Hazirla()
@@ -81,6 +82,9 @@ Public Class FrmIrsaliyestirTests
             f.txtIrsFisTip.Text = "2"
             f.txtBelgeTipi.EditValue = 0
             f.txtEvrakNo.Text = Kod
+            f.txtIrsFisTip.Text = "0"
+            Assert.Contains("İrsaliye Fiş Tipi Bulunamadı ...", Pencereler(Sub() f.BarButtonItem1.PerformClick()))
+            f.txtIrsFisTip.Text = "2"
             Dim Mesajlar As New List(Of String)
             Yanitla(Sub(m)
                         Onayla(Mesajlar)
