@@ -196,7 +196,7 @@ Partial Public Class FrmListIrsaliye
 
 	Private Sub GridView2_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles GridViewIrsaliyeKalemListesi.PopupMenuShowing
 		Try
-			If e.HitInfo.HitTest = DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitTest.Row Then
+			If e.HitInfo.InRow Then
 				' Suppressing the grid's own menu lets PopupMenu1 show in its place, and only over
 				' a row.
 				e.Allow = False

@@ -102,7 +102,7 @@ Public Class FrmListIrsaliyeKalem
         Try
             Dim bFiyatYetki As Boolean = False
 
-            bFiyatYetki = Yetki.Irsaliye(Obredex.Yetki.Irsaliye.Fiyat, False)
+            bFiyatYetki = Yetki.Irsaliye(12, False)
 
             ' Only columns whose Tag contains FIYAT are touched. Columns with no Tag keep their
             ' designer or layout settings.

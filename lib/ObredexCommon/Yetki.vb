@@ -79,9 +79,9 @@ Namespace Obredex.Yetki
         Public Const Olusturma As Integer = 7
         Public Const Faturaya As Integer = 8
         Public Const TopluFatura As Integer = 9
-        Public Const Fiyat As Integer = 10
+        Public Const UretilmisEFaturayıGoster As Integer = 10
         Public Const Miktar As Integer = 11
-        Public Const UretilmisEFaturayıGoster As Integer = 12
+        Public Const Fiyat As Integer = 12
         Public Const Liste_Acilsin_Mi As Integer = 13
 
         Friend Sub New(Yetki As Controls)

@@ -267,6 +267,16 @@ Namespace DevExpress.XtraGrid.Columns
         End Property
 
         Private _metin As RepositoryItemTextEdit
+        ' The editor that shows and edits the column: its ColumnEdit, else a check box where the
+        ' field's values are Boolean (read when the grid column is made), as DevExpress picks one.
+        Private Shared ReadOnly Kutu As New RepositoryItemCheckEdit
+        Private _mantiksal As Boolean
+        Friend ReadOnly Property Editor As RepositoryItem
+            Get
+                Return If(_edit Is Nothing AndAlso _mantiksal, Kutu, _edit)
+            End Get
+        End Property
+
         ' The editor of a column without ColumnEdit.
         Friend ReadOnly Property MetinEditoru As RepositoryItemTextEdit
             Get
@@ -288,7 +298,8 @@ Namespace DevExpress.XtraGrid.Columns
 
         ' The DataGridView column that shows this column: a check box for a check editor, else text.
         Friend Function IzgaraKolonu() As DataGridViewColumn
-            Dim k As DataGridViewColumn = If(TypeOf _edit Is RepositoryItemCheckEdit, New DataGridViewCheckBoxColumn, CType(New DataGridViewTextBoxColumn, DataGridViewColumn))
+            _mantiksal = Gorunum.AlanTipi(_field) Is GetType(Boolean)
+            Dim k As DataGridViewColumn = If(TypeOf Editor Is RepositoryItemCheckEdit, New DataGridViewCheckBoxColumn, CType(New DataGridViewTextBoxColumn, DataGridViewColumn))
             k.DataPropertyName = _field
             k.Name = If(Name = "", _field, Name)
             k.HeaderText = GetCaption()

@@ -269,6 +269,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return Convert.ChangeType(v, t, CultureInfo.CurrentCulture)
         End Function
 
+        ' The type of the rows' field, Nothing when there is no such field.
+        Friend Function AlanTipi(alan As String) As Type
+            If _liste Is Nothing Then Return Nothing
+            Dim p = ListBindingHelper.GetListItemProperties(_liste).Find(alan, True)
+            Return If(p Is Nothing, Nothing, p.PropertyType)
+        End Function
+
         ' Appends an empty row to the data source and focuses it.
         Public Sub AddNewRow()
             CloseEditor()
@@ -401,7 +408,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim g = Izgara, c = FocusedColumn
             If g Is Nothing OrElse _odak < 0 OrElse Not Duzenlenir(c) OrElse Not g.IsHandleCreated Then Return
             IzgaraOdakla()
-            If TypeOf c.ColumnEdit IsNot RepositoryItemCheckEdit Then EditorAc(_odak, c)
+            If TypeOf c.Editor IsNot RepositoryItemCheckEdit Then EditorAc(_odak, c)
         End Sub
 
         Public Sub CloseEditor()
@@ -611,7 +618,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler g.CellClick, Sub(s, e)
                                         If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.RowIndex <> _odak Then Return
                                         Dim c = TryCast(g.Columns(e.ColumnIndex).Tag, GridColumn)
-                                        If Duzenlenir(c) AndAlso TypeOf c.ColumnEdit IsNot RepositoryItemCheckEdit Then EditorAc(e.RowIndex, c)
+                                        If Duzenlenir(c) AndAlso TypeOf c.Editor IsNot RepositoryItemCheckEdit Then EditorAc(e.RowIndex, c)
                                     End Sub
             AddHandler g.CellContentClick, Sub(s, e) KutuTiklandi(e.RowIndex, e.ColumnIndex)
             AddHandler g.ColumnHeaderMouseClick, Sub(s, e)
@@ -676,8 +683,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim r = GetRow(h)
                 If Not _secili.Remove(r) Then _secili.Add(r)
                 g.InvalidateRow(h)
-            ElseIf TypeOf c.ColumnEdit Is RepositoryItemCheckEdit AndAlso Duzenlenir(c) Then
-                Dim ri = CType(c.ColumnEdit, RepositoryItemCheckEdit)
+            ElseIf TypeOf c.Editor Is RepositoryItemCheckEdit AndAlso Duzenlenir(c) Then
+                Dim ri = CType(c.Editor, RepositoryItemCheckEdit)
                 SetRowCellValue(h, c, If(CheckEdit.ToBool(GetRowCellValue(h, c)), ri.ValueUnchecked, ri.ValueChecked))
             End If
         End Sub
@@ -691,7 +698,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 e.FormattingApplied = True
                 Return
             End If
-            If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit Then
+            If TypeOf c.Editor Is RepositoryItemCheckEdit Then
                 e.Value = CheckEdit.ToBool(GetRowCellValue(e.RowIndex, c))
             Else
                 e.Value = GetRowCellDisplayText(e.RowIndex, c)

@@ -53,7 +53,7 @@ Public Class FrmListIrsaliyeKalemTests
     <Fact>
     Public Sub Rule_PriceColumnsFollowTheFiyatRight()
         Hazirla()
-        Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
+        Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=12")
         Try
             Using f = Ac(False)
                 Assert.False(f.colIRSHARNETFIYAT.Visible)
@@ -61,7 +61,7 @@ Public Class FrmListIrsaliyeKalemTests
                 Assert.True(f.colIRSHARMIKTAR.Visible)
             End Using
         Finally
-            Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=1 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=10")
+            Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=1 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO=12")
         End Try
     End Sub
 

@@ -69,6 +69,7 @@ Public Class FrmListIrsaliyeTests
             Assert.Equal(k, f.GridViewIrsaliyeKalemListesi.GetRowCellValue(0, "IRSHARSTKKOD").ToString.Trim)
             Assert.True(f.BTNCARKART.Enabled)
             Assert.False(f.BTNFATURA.Enabled)
+            Assert.IsType(Of DataGridViewCheckBoxColumn)(Izgara(f.GridControl1).Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "İptal Mi?"))
         End Using
     End Sub
 
@@ -201,8 +202,14 @@ Public Class FrmListIrsaliyeTests
             Satirlar = IO.File.ReadAllLines(Dosya)
             Assert.Equal(2, Satirlar.Length)
             Assert.Contains("Ürün " & k, Satirlar(1))
+            ' A right-click on a line's cell shows the line popup; its stock card item opens the card.
+            Dim Kalemler = Izgara(f.GridControl2)
+            Dim Hucre = Kalemler.GetCellDisplayRectangle(0, 0, False)
+            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Kalemler, {New MouseEventArgs(MouseButtons.Right, 1, Hucre.X + 2, Hucre.Y + 2, 0)})
+            Dim Menude = CType(GetType(DevExpress.XtraBars.BarItem).GetField("Shown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.BarButtonItem6), List(Of ToolStripItem))
+            Assert.True(Menude.Count > 0 AndAlso Menude.Last.Owner.Visible)
             Dim Basliklar = Pencereler(Sub()
-                                           f.BarButtonItem6.PerformClick()
+                                           Menude.Last.PerformClick()
                                            f.BarButtonItem7.PerformClick()
                                        End Sub)
             Assert.Equal({"Ürün Kartı - " & k, "Ürün Detayı - " & k}, Basliklar)
@@ -303,7 +310,7 @@ Public Class FrmListIrsaliyeTests
             Assert.Equal("SATPLSKOD", f.secPlasiyer.ValueMember)
         End Using
         Irsaliye(Kartlar())
-        Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO IN (1,10)")
+        Deger("UPDATE MASTERDB..YETKI SET YETKIIZIN=0 WHERE YETKIKOD='ADMIN' AND YETKIMODUL=6 AND YETKINO IN (1,12)")
         Try
             Dim f As FrmListIrsaliye = Nothing
             Dim Mesaj = Pencereler(Sub() f = Liste(), Sub(w) Pompala())
