@@ -9,10 +9,8 @@ Namespace Obredex.Enums
         Cari = 2
         Fatura = 3
         Muhasebe = 4
-        CekSenet = 5
         Irsaliye = 6
         TICARI_IRSALIYE = 6
-        Uretim = 7
         Siparis = 17
         Kasa = 38
         Banka = 39
@@ -22,7 +20,6 @@ End Namespace
 Namespace Obredex.Enums.Eta
     ''' <summary>Direction of a slip: 1 incoming (purchase), 2 outgoing (sale); 0 means either.</summary>
     Public Enum Gcflag
-        Hepsi = 0
         Giris = 1
         Cikis = 2
     End Enum

@@ -1,6 +1,5 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports System.Reflection
 
 Namespace Obredex.Params
     ''' <summary>

@@ -59,7 +59,6 @@ Public Class FrmListStkFiyat
 End Class
 Public Class StkFiyatBilgi
     Public StkFiyNo, StkFtFiyAdi As String
-    Public StkFiyTutar As Decimal
 End Class
 
 ''' <summary>Special codes of a number (1-3 of the header, 9 of the lines) in a module.</summary>
@@ -83,7 +82,6 @@ Public Class FrmListKDV
     End Sub
 End Class
 Public Class KdvBilgi
-    Public KdvKisNo As Integer
     Public KdvOran As Decimal
 End Class
 

@@ -48,8 +48,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property NullText As String = ""
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New AppearanceObject
-        Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo
 
@@ -166,7 +164,6 @@ Namespace DevExpress.XtraEditors.Repository
     Partial Public Class RepositoryItemPopupBase
         Inherits RepositoryItemButtonEdit
         Public Property PopupSizeable As Boolean = True
-        Public Property ShowPopupShadow As Boolean = True
     End Class
 
     Partial Public Class RepositoryItemLookUpEdit

@@ -163,7 +163,6 @@ Namespace DevExpress.LookAndFeel
     Partial Public Class DXSkinColors
         Public Class ForeColors
             Public Shared ReadOnly Property Question As Color = Color.SteelBlue
-            Public Shared ReadOnly Property Critical As Color = Color.Firebrick
             Public Shared ReadOnly Property Warning As Color = Color.DarkOrange
         End Class
         Public Class FillColors

@@ -72,7 +72,6 @@ Namespace DevExpress.XtraBars
         Public Property Id As Integer
         Public Property Manager As BarManager
         Public Property Tag As Object
-        Public Property Hint As String = ""
         Public Property VisibleInSearchMenu As Boolean = True
         Public Property ItemShortcut As BarShortcut
         Public ReadOnly Property ImageOptions As New BarItemImageOptions
@@ -264,12 +263,6 @@ Namespace DevExpress.XtraBars
             LinksPersistInfo.Add(New LinkPersistInfo(item))
             If Manager IsNot Nothing AndAlso Manager.Built Then Build()
         End Sub
-        Public Sub AddItems(items As BarItem())
-            For Each i In items
-                LinksPersistInfo.Add(New LinkPersistInfo(i))
-            Next
-            If Manager IsNot Nothing AndAlso Manager.Built Then Build()
-        End Sub
         Friend Sub Build()
             Strip.Tag = Me
             Strip.Items.Clear()
@@ -290,8 +283,6 @@ Namespace DevExpress.XtraBars
         Public Property StatusBar As Bar
         Public Property MaxItemId As Integer
         Public Property DockManager As Docking.DockManager
-        Public Property Images As Object
-        Public Property AllowCustomization As Boolean = True
         Friend Built As Boolean
         Private _form As Control
         Public Sub New()

@@ -18,7 +18,6 @@ Namespace DevExpress.XtraEditors
         Protected Inner As Control
         Protected Updating As Boolean
         Public Property MenuManager As Object
-        Public Property StyleController As Object
         Public Property EnterMoveNextControl As Boolean
         Public Property IsModified As Boolean
 
@@ -75,13 +74,11 @@ Namespace DevExpress.XtraEditors
                 SetEditValue(v, True)
             End Set
         End Property
-        Public ReadOnly Property OldEditValue As Object
         Protected Sub SetEditValue(v As Object, updateDisplay As Boolean)
             If Object.Equals(_value, v) Then
                 If updateDisplay Then Me.UpdateDisplay()
                 Return
             End If
-            _OldEditValue = _value
             _value = v
             If updateDisplay Then Me.UpdateDisplay()
             OnEditValueChanged()
@@ -98,11 +95,6 @@ Namespace DevExpress.XtraEditors
             Finally
                 Updating = False
             End Try
-        End Sub
-        Public Overridable Function DoValidate() As Boolean
-            Return True
-        End Function
-        Public Overridable Sub SelectAll()
         End Sub
         Public Overrides Property Text As String
             Get
@@ -186,10 +178,6 @@ Namespace DevExpress.XtraEditors
                 SetEditValue(ParseText(Inner.Text), False)
             End If
             OnTextChanged(EventArgs.Empty)
-        End Sub
-        Public Overrides Sub SelectAll()
-            Dim tb = TryCast(Inner, TextBox)
-            If tb IsNot Nothing Then tb.SelectAll()
         End Sub
         Public Property SelectionStart As Integer
             Get
@@ -315,10 +303,6 @@ Namespace DevExpress.XtraEditors
             Dim cb = TryCast(Inner, ComboBox)
             If cb IsNot Nothing Then cb.DroppedDown = True
         End Sub
-        Public Overridable Sub ClosePopup()
-            Dim cb = TryCast(Inner, ComboBox)
-            If cb IsNot Nothing Then cb.DroppedDown = False
-        End Sub
     End Class
 
     ' Shows DisplayMember of the rows of Properties.DataSource in a drop-down list; EditValue is the ValueMember of the picked row.
@@ -387,18 +371,6 @@ Namespace DevExpress.XtraEditors
                 EditValue = Properties.GetKeyValueByDisplayText(v)
             End Set
         End Property
-        Public ReadOnly Property ItemIndex As Integer
-            Get
-                Return CType(Inner, ComboBox).SelectedIndex
-            End Get
-        End Property
-        Public Function GetSelectedDataRow() As Object
-            Dim en = TryCast(CType(Inner, ComboBox).SelectedItem, Entry)
-            Return If(en Is Nothing, Nothing, en.Row)
-        End Function
-        Public Function GetColumnValue(fieldName As String) As Object
-            Return Properties.GetField(GetSelectedDataRow(), fieldName)
-        End Function
     End Class
 
     ' Items from Properties.Items; EditValue is the picked item or the typed text.
@@ -588,14 +560,6 @@ Namespace DevExpress.XtraEditors
                 Updating = False
             End Try
         End Sub
-        Public Property Time As DateTime
-            Get
-                Return If(TypeOf _value Is DateTime, CDate(_value), DateTime.MinValue)
-            End Get
-            Set(v As DateTime)
-                EditValue = v
-            End Set
-        End Property
         Public Overrides Property Text As String
             Get
                 Return If(TypeOf _value Is DateTime OrElse (TypeOf _value Is String AndAlso IsDate(_value)), CDate(_value).ToString("HH:mm:ss"), "")
@@ -781,10 +745,6 @@ Namespace DevExpress.XtraEditors
         End Property
     End Class
 
-    Partial Public Class XtraUserControl
-        Inherits UserControl
-    End Class
-
     Partial Public Class SimpleButton
         Inherits Button
         Public ReadOnly Property ImageOptions As New ImageOptions
@@ -803,12 +763,6 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    Partial Public Class PanelControl
-        Inherits Panel
-        Public Property BorderStyle As BorderStyles
-        Public ReadOnly Property Appearance As New AppearanceObject
-    End Class
-
     ' A bordered panel with a caption; its header buttons raise CustomButtonClick.
     Partial Public Class GroupControl
         Inherits GroupBox
@@ -819,7 +773,6 @@ Namespace DevExpress.XtraEditors
         End Sub
         Public Event CustomButtonClick As DevExpress.XtraBars.Docking2010.BaseButtonClickEventHandler
         Public ReadOnly Property CaptionImageOptions As New ImageOptions
-        Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public ReadOnly Property CustomHeaderButtons As New ButtonsPanelControl.BaseButtonCollection
         Public Property CustomHeaderButtonsLocation As GroupElementLocation
         Public Property GroupStyle As GroupStyle

@@ -236,7 +236,6 @@ Namespace DevExpress.XtraEditors
     Partial Public Class ImageOptions
         Public Property Image As Image
         Public Property ImageIndex As Integer = -1
-        Public Property SvgImage As Object
         Public Property SvgImageSize As Size
         Public Property Location As ImageLocation
     End Class

@@ -15,7 +15,6 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = -2147483648
-        Public Const NewItemRowHandle As Integer = -2147483647
         Public Event EditorKeyDown As KeyEventHandler
         Friend ReadOnly Izgara As GridIzgara
         Friend ReadOnly Alt As New Panel With {.Dock = DockStyle.Bottom, .Height = 22, .Visible = False}
@@ -54,10 +53,6 @@ Namespace DevExpress.XtraGrid
                 If _view IsNot Nothing Then _view.Bagla()
             End Set
         End Property
-
-        Public Sub RefreshDataSource()
-            If _view IsNot Nothing Then _view.Bagla()
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -429,7 +424,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupPanel As Boolean = True
         Public Property ShowIndicator As Boolean = True
         Public Property ShowFooter As Boolean
-        Public Property ShowAutoFilterRow As Boolean
         Public Property ColumnAutoWidth As Boolean = True
         Public Property ColumnHeaderAutoHeight As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowVerticalLines As DefaultBoolean = DefaultBoolean.Default
@@ -534,11 +528,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         Public ReadOnly Property InRow As Boolean
             Get
                 Return HitTest = GridHitTest.Row OrElse HitTest = GridHitTest.RowCell OrElse HitTest = GridHitTest.RowIndicator
-            End Get
-        End Property
-        Public ReadOnly Property InRowCell As Boolean
-            Get
-                Return HitTest = GridHitTest.RowCell
             End Get
         End Property
     End Class

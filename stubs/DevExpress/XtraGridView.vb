@@ -178,10 +178,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim r = TryCast(GetRow(rowHandle), DataRowView)
             Return If(r Is Nothing, Nothing, r.Row)
         End Function
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(_odak)
-        End Function
-
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing OrElse fieldName Is Nothing Then Return Nothing
@@ -370,11 +366,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim r = GetRow(rowHandle)
             If r Is Nothing Then Return
             _secili.Add(r)
-            SecimGoster()
-        End Sub
-        Public Sub UnselectRow(rowHandle As Integer)
-            Dim r = GetRow(rowHandle)
-            If r IsNot Nothing Then _secili.Remove(r)
             SecimGoster()
         End Sub
         Public Sub ClearSelection()

@@ -85,14 +85,6 @@ Namespace DevExpress.XtraTab
                 If v IsNot Nothing AndAlso MyBase.TabPages.Contains(v) Then SelectedTab = v
             End Set
         End Property
-        Public Property SelectedTabPageIndex As Integer
-            Get
-                Return TabPages.IndexOf(SelectedTabPage)
-            End Get
-            Set(v As Integer)
-                SelectedTabPage = TabPages(v)
-            End Set
-        End Property
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
             RaiseEvent SelectedPageChanged(Me, e)

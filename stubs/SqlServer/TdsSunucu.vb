@@ -11,7 +11,6 @@ Public Class TdsSunucu
     ReadOnly VeriYolu As String
     ReadOnly Port As Integer
     Dim Dinleyici As TcpListener
-    ReadOnly Istemciler As New List(Of TcpClient)
 
     Public Sub New(veriYolu As String, Optional port As Integer = 14330)
         Me.VeriYolu = veriYolu
@@ -26,27 +25,11 @@ Public Class TdsSunucu
         th.Start()
     End Sub
 
-    Public Sub Durdur()
-        Try
-            Dinleyici.Stop()
-        Catch
-        End Try
-        SyncLock Istemciler
-            For Each c In Istemciler
-                c.Close()
-            Next
-            Istemciler.Clear()
-        End SyncLock
-    End Sub
-
     Sub Kabul()
         Try
             While True
                 Dim c = Dinleyici.AcceptTcpClient()
                 c.NoDelay = True
-                SyncLock Istemciler
-                    Istemciler.Add(c)
-                End SyncLock
                 Dim th As New Thread(Sub() Hizmet(c)) With {.IsBackground = True}
                 th.Start()
             End While
@@ -62,9 +45,6 @@ Public Class TdsSunucu
         Catch
         Finally
             c.Close()
-            SyncLock Istemciler
-                Istemciler.Remove(c)
-            End SyncLock
         End Try
     End Sub
 End Class

@@ -74,12 +74,11 @@ Public Class KutuphaneTests
         Yaz(Fis(1, "KT-MIZ", 10))
         Dim Cikis = Yaz(Fis(2, "KT-MIZ", 4))
         Assert.Equal(6D, CDec(Deger("SELECT STKMIZBAKIYE FROM STKMIZAN WHERE STKMIZSTKKOD='KT-MIZ' AND STKMIZDEPOKOD='01'")))
+        Deger("DELETE FROM STKHAR WHERE STKHARREFNO=@p0", Cikis.StkRefNo)
         Using c As New SqlConnection(BaglantiCumlesi)
             c.Open()
             Dim Cmd = c.CreateCommand()
             Cmd.Transaction = c.BeginTransaction()
-            Cmd.CommandText = "DELETE FROM STKHAR WHERE STKHARREFNO=" & Cikis.StkRefNo
-            Cmd.ExecuteNonQuery()
             Dim m As New Mizan(Cmd)
             m.Stok("KT-MIZ")
             Cmd.Transaction.Commit()
