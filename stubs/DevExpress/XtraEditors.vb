@@ -309,7 +309,7 @@ Namespace DevExpress.XtraEditors
     Partial Public Class LookUpEdit
         Inherits PopupBaseEdit
         Private Class Entry
-            Public Value As Object, Display As String, Row As Object
+            Public Value As Object, Display As String
             Public Overrides Function ToString() As String
                 Return Display
             End Function
@@ -339,7 +339,7 @@ Namespace DevExpress.XtraEditors
             Try
                 cb.Items.Clear()
                 For Each r In p.GetRows()
-                    cb.Items.Add(New Entry With {.Row = r, .Value = p.GetField(r, p.ValueMember),
+                    cb.Items.Add(New Entry With {.Value = p.GetField(r, p.ValueMember),
                                  .Display = Convert.ToString(p.GetField(r, If(p.DisplayMember = "", p.ValueMember, p.DisplayMember)))})
                 Next
             Finally
