@@ -9,11 +9,7 @@ Public Class BaslangicTests
     <Fact>
     Public Sub S1_StartFillsTheSessionAndOpensTheList()
         Hazirla()
-        Dim Ref As Integer
-        Using f = IrsaliyeFormu(Kartlar())
-            Pencereler(Sub() f.btnKaydet.PerformClick())
-            Ref = CInt(f.txtIrsFisRefNo.Text)
-        End Using
+        Dim Ref = FrmListIrsaliyeTests.Irsaliye(Kartlar())
         Dim Program = GetType(FrmListIrsaliye).Assembly
         Dim Ayarlar = CType(Program.GetType("LanroTia.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
         Ayarlar("BaglantiCumlesi") = BaglantiCumlesi

@@ -12,7 +12,7 @@ Public Class FrmListIrsaliyeTests
     End Sub
 
     ''' <summary>A note of the type for the customer with one line of its item, saved through FrmIrsaliye; its RefNo.</summary>
-    Private Shared Function Irsaliye(kod As String, Optional tip As Integer = 2, Optional ozkod As String = "") As Integer
+    Friend Shared Function Irsaliye(kod As String, Optional tip As Integer = 2, Optional ozkod As String = "") As Integer
         Using f = IrsaliyeFormu(kod, tip, 2D)
             f.txtIrsFisOzKod1.Text = ozkod
             Pencereler(Sub() f.btnKaydet.PerformClick())
