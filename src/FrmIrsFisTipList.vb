@@ -52,7 +52,9 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
             GridControl1.DataSource = Dt
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
-
+            Msg.Hata(ex)
+        Finally
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         End Try
     End Sub
 
@@ -98,6 +100,7 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
             If e.KeyCode = 38 Then
                 If GridView1.FocusedRowHandle = 0 Then
                     GridView1.FocusedRowHandle = GridView1.DataRowCount - 1
+                    e.Handled = True
                 End If
             ElseIf e.KeyCode = 33 Then
                 If GridView1.FocusedRowHandle = 0 Then
@@ -105,6 +108,7 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
                 End If
             ElseIf (e.KeyCode = 40 Or e.KeyCode = 34) And GridView1.FocusedRowHandle = GridView1.DataRowCount - 1 Then
                 GridView1.FocusedRowHandle = 0
+                e.Handled = True
             ElseIf e.KeyCode = 13 Then
                 GridControl1_DoubleClick(sender, e)
                 Exit Sub
