@@ -213,10 +213,11 @@ Partial Public Class FrmIrsaliye
             ' A barcode can be picked only for code type 1 or empty, and only the first selected
             ' result is written.
             If GridViewIrsaliyeKalem.GetFocusedRowCellValue("IRSHARKODTIP").ToString.Trim = "1" Or GridViewIrsaliyeKalem.GetFocusedRowCellValue("IRSHARKODTIP").ToString.Trim = "" Then
-                Dim fc As New ObredexStokForms.FrmListStkBarkod(True)
-                If fc.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARBARKOD", fc.Result(0).BarkodKod)
-                End If
+                Using fc As New ObredexStokForms.FrmListStkBarkod(True)
+                    If fc.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                        GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARBARKOD", fc.Result(0).BarkodKod)
+                    End If
+                End Using
             End If
         Catch ex As Exception
 
@@ -230,10 +231,11 @@ Partial Public Class FrmIrsaliye
             ' Picking a price type needs a line of code type 1 or empty that has a stock code;
             ' otherwise the user is asked to select a product.
             If (IRSHARKODTIP = "1" Or IRSHARKODTIP = "") And IRSHARSTKKOD <> "" Then
-                Dim fc As New ObredexForms.FrmListStkFiyat(IRSHARSTKKOD)
-                If fc.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARFIYTIP", fc.Result(0).StkFiyNo)
-                End If
+                Using fc As New ObredexForms.FrmListStkFiyat(IRSHARSTKKOD)
+                    If fc.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                        GridViewIrsaliyeKalem.SetFocusedRowCellValue("IRSHARFIYTIP", fc.Result(0).StkFiyNo)
+                    End If
+                End Using
             Else
                 Msg.Mesaj("Lütfen Ürün Seçimi Yapınız ...", True)
             End If
