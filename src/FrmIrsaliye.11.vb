@@ -180,7 +180,8 @@ Partial Public Class FrmIrsaliye
                 Msg.Hata(ex)
             End Try
         Catch ex As Exception
-
+            If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -381,6 +382,7 @@ Partial Public Class FrmIrsaliye
                     stk.EskiStkFis(StkRefNo)
                     stk.ShowDialog()
                 Else
+                    If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
                     Msg.Mesaj("Ürün Fişi Bulunamadı ...", True)
                     Exit Sub
                 End If
@@ -390,6 +392,7 @@ Partial Public Class FrmIrsaliye
                 stk.ShowDialog()
             End If
         Catch ex As Exception
+            If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub
@@ -417,15 +420,18 @@ Partial Public Class FrmIrsaliye
                     fat.EskiFatura(FatRefNo)
                     fat.ShowDialog()
                 Else
+                    If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
                     Msg.Mesaj("Fatura Bulunamadı ...", True)
                     Exit Sub
                 End If
+                If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
             Else
                 Dim fat As New ObredexForms.FrmListDizaynTip(Design.Moduller.TICARI_FATURA, txtIrsFisFatRefNo.Text.Trim, "", "")
                 fat.ShowDialog()
             End If
         Catch ex As Exception
-
+            If Baglan.State = System.Data.ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 #End Region
