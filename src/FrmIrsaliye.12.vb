@@ -265,9 +265,10 @@ Partial Public Class FrmIrsaliye
                     End Select
                 Next
                 ' Captured before AddNewRow moves the focus. Values are written from the
-                ' originally focused row onward: with row 3 focused and two pasted lines, rows 3
-                ' and 4 are set.
-                son = GridViewIrsaliyeKalem.FocusedRowHandle - 1
+                ' originally focused row onward: with empty row 3 focused and two pasted lines, rows
+                ' 3 and 4 are set. When the focused row holds a line, they go into the added rows at
+                ' the end, so no line is overwritten.
+                son = If(GridViewIrsaliyeKalem.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim = "", GridViewIrsaliyeKalem.FocusedRowHandle, GridViewIrsaliyeKalem.DataRowCount) - 1
 
                 For k As Integer = 0 To DataTable.Rows.Count - 1
                     GridViewIrsaliyeKalem.AddNewRow()

@@ -84,6 +84,11 @@ Public Class FrmIrsaliyeAracTests
             g.FocusedRowHandle = 5
             Assert.Empty(Pencereler(Sub() f.btnYapistir.PerformClick()))
             Assert.Equal(k, g.GetRowCellValue(5, "IRSHARSTKKOD").ToString.Trim)
+            ' Pasted onto a filled line, the copy goes to the end and the line stays.
+            g.FocusedRowHandle = 0
+            f.btnYapistir.PerformClick() : Pompala()
+            Assert.Equal(4D, CDec(g.GetRowCellValue(0, "IRSHARMIKTAR")))
+            Assert.Equal(k, g.GetRowCellValue(g.DataRowCount - 1, "IRSHARSTKKOD").ToString.Trim)
 
             Dim Dosya = Path.Combine(Path.GetTempPath(), YeniKod("ia") & ".csv")
             File.WriteAllText(Dosya, "STKKOD;MIKTAR" & vbCrLf & k2 & ";7" & vbCrLf)
