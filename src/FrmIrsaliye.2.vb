@@ -236,6 +236,7 @@ Partial Public Class FrmIrsaliye
             Dim gondersekli As New Obredex.Data.Eta.Repository.GonderiSekliTipi(txtGonderimSekli)
 
         Catch ex As Exception
+            If Baglan.State <> ConnectionState.Closed Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub
@@ -276,6 +277,7 @@ Partial Public Class FrmIrsaliye
                 Degistir(sender)
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
     Private Sub txtIrsFisSatKod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtIrsFisSatKod.ButtonClick
@@ -283,6 +285,7 @@ Partial Public Class FrmIrsaliye
             Dim lstsatici As New FrmListSatici
             If lstsatici.ShowDialog() = DialogResult.OK Then txtIrsFisSatKod.Text = lstsatici.Result(0).SatKod.Trim
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
     Private Sub txtirsfispartikod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtIrsFisPartiKod.ButtonClick
@@ -300,6 +303,7 @@ Partial Public Class FrmIrsaliye
             Dim listemasmer As New FrmListMasMer
             If listemasmer.ShowDialog() = DialogResult.OK Then txtIrsFisMasMer.Text = listemasmer.Result(0).MasMerKod.Trim()
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 #End Region
