@@ -240,11 +240,13 @@ Partial Public Class FrmIrsaliye
                     SqlReader.Close()
                     Msg.Mesaj("Fiş Tipi Bulunamadı ...", True)
                     Me.Close()
+                    Exit Sub
                 End If
             Else
                 SqlReader.Close()
                 Msg.Mesaj("Fiş Tipi Bulunamadı ...", True)
                 Me.Close()
+                Exit Sub
             End If
 
 
@@ -299,7 +301,7 @@ cast(0 as numeric(28,9)) AS IRSHARAMBALAJMIK FROM   " + Islemler.SirketName + ".
             ' An exception above jumps to the Catch and leaves bekle unchanged.
             Me.bekle = False
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
