@@ -181,6 +181,16 @@ from IRSHAR WITH(NOLOCK) WHERE 1=1 and IRSHARREFNO='" & fisrefno & "' order by I
                 txtIskontoTutar.EditValue = Nothing
                 txtGonderimSekli.EditValue = Nothing
                 txtEposta.Text = ""
+                txtTasiyiciKod.Text = ""
+                txtTasiyiciUnvan.Text = ""
+                txtVergiKimlikTipi.SelectedIndex = 0
+                txtVergiKimlikNo.Text = ""
+                txtTeslimEden.Text = ""
+                txtSurucuKodu.Text = ""
+                txtSurucuAdi.Text = ""
+                txtSurucuSoyadı.Text = ""
+                txtSurucuTcNo.Text = ""
+                txtAracPlaka.Text = ""
                 For i As Integer = 0 To dt.Rows.Count - 1
 
                     Dim IFTKONU As String = dt.Rows(i).Item("IFTKONU").ToString
