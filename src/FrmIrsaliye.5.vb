@@ -218,15 +218,15 @@ Partial Public Class FrmIrsaliye
                     table = GridControl1.DataSource
                     Dim Satir As DataRow
                     Satir = table.NewRow
-                    ' The blank row goes into the DataTable at the index equal to the focused row
-                    ' handle. Reassigning DataSource makes the grid show it.
-                    table.Rows.InsertAt(Satir, GridViewIrsaliyeKalem.FocusedRowHandle)
+                    ' The blank row goes into the DataTable at the data source index of the focused
+                    ' row. Reassigning DataSource makes the grid show it.
+                    table.Rows.InsertAt(Satir, GridViewIrsaliyeKalem.GetDataSourceRowIndex(GridViewIrsaliyeKalem.FocusedRowHandle))
                     GridControl1.DataSource = table
                 End If
             End If
 
             ' Ctrl+* copies the focused column's value from the row above into the focused row.
-            If e.Control AndAlso e.KeyCode = Keys.Multiply Then
+            If e.Control AndAlso e.KeyCode = Keys.Multiply AndAlso GridViewIrsaliyeKalem.FocusedRowHandle > 0 Then
                 GridViewIrsaliyeKalem.SetFocusedRowCellValue(GridViewIrsaliyeKalem.FocusedColumn, GridViewIrsaliyeKalem.GetRowCellValue(GridViewIrsaliyeKalem.FocusedRowHandle - 1, GridViewIrsaliyeKalem.FocusedColumn))
             End If
 

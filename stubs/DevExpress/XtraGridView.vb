@@ -178,6 +178,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim r = TryCast(GetRow(rowHandle), DataRowView)
             Return If(r Is Nothing, Nothing, r.Row)
         End Function
+        ' The row's index in the bound DataTable, whatever the grid's sort; -1 when the handle is no row.
+        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
+            Dim r = GetDataRow(rowHandle)
+            Return If(r Is Nothing, -1, r.Table.Rows.IndexOf(r))
+        End Function
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             Dim r = GetRow(rowHandle)
             If r Is Nothing OrElse fieldName Is Nothing Then Return Nothing
