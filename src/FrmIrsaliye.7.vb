@@ -27,7 +27,7 @@ Partial Public Class FrmIrsaliye
 
     Private Sub btnKaydet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKaydet.ItemClick, btnKaydetYeni.ItemClick
         ' Anything thrown before the transaction starts, such as CInt or CDate on text that cannot
-        ' be converted, ends in the outer Catch, and that Catch shows no message.
+        ' be converted, ends in the outer Catch, which closes the connection and shows the error.
         Try
 
             ' An empty ref number means a new note and needs the add right. Any other value is an
@@ -244,7 +244,8 @@ Partial Public Class FrmIrsaliye
                     GridViewIrsaliyeKalem.SetRowCellValue(i, "IRSHARKODTIP", 1)
                     TmpKodTip = "1"
                     YanBekle = True
-                ElseIf TmpStkKod = "" And (TmpKodTip = "1" Or TmpKodTip = "2") Then
+                End If
+                If TmpStkKod = "" And (TmpKodTip = "1" Or TmpKodTip = "2") Then
                     Msg.Mesaj("Lütfen Ürün Seçimi Yapınız ...", True)
                     If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     GridViewIrsaliyeKalem.FocusedRowHandle = i
@@ -295,7 +296,9 @@ Partial Public Class FrmIrsaliye
                         End If
                     End If
 
-                ElseIf TmpKodTip = "1" And TmpStkKod <> "" Then
+                End If
+
+                If TmpKodTip = "1" And TmpStkKod <> "" Then
 
                     If TmpDepoKod = "" And ParamList.Depo.KAnaDepoKoduBosOlabilir = 0 Then
                         Msg.Mesaj("Lütfen Depo Kodu Belirtiniz ...", True)
@@ -412,6 +415,7 @@ Partial Public Class FrmIrsaliye
                 Msg.Mesaj("Sadece Taşıyıcı Veya Sürücü Bilgileri Belirtilmelidir.", True)
                 XtraTabControl1.SelectedTabPage = tabTasiyici
                 txtTasiyiciKod.Focus()
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Exit Sub
             End If
 
@@ -422,6 +426,7 @@ Partial Public Class FrmIrsaliye
                     Msg.Mesaj("Vergi / Kimlik No Alanı 10 Hane Olması Gerekmektedir ...", True)
                     XtraTabControl1.SelectedTabPage = tabTasiyici
                     txtVergiKimlikNo.Focus()
+                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Exit Sub
                 End If
             End If
@@ -431,6 +436,7 @@ Partial Public Class FrmIrsaliye
                     Msg.Mesaj("Vergi / Kimlik No Alanı 11 Hane Olması Gerekmektedir ...", True)
                     XtraTabControl1.SelectedTabPage = tabTasiyici
                     txtVergiKimlikNo.Focus()
+                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Exit Sub
                 End If
             End If
@@ -441,6 +447,7 @@ Partial Public Class FrmIrsaliye
                 Msg.Mesaj("Sürücü T.C. Kimlik No Alanı 11 Hane Olması Gerekmektedir", True)
                 XtraTabControl1.SelectedTabPage = tabTasiyici
                 txtSurucuTcNo.Focus()
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Exit Sub
             End If
 
@@ -744,7 +751,7 @@ Partial Public Class FrmIrsaliye
                     irshar.IRSHARTOPLAMMAS = CDec(txtIrsFisGenMasTop.EditValue)
                     irshar.IRSHARODEMEKOD = txIrsFisOdemeKod.Text.Trim
                     irshar.IRSHARMUHKOD = GridViewIrsaliyeKalem.GetRowCellValue(i, "IRSHARMUHKOD").ToString().Trim
-                    irshar.IRSHARSATKOD = txtIrsFisSatKod.Text.Trim
+                    irshar.IRSHARSATKOD = TmpIRSHARSATKOD
                     irshar.IRSHARRB4 = TmpIRSHARRB4
                     irshar.IRSHARRB3 = TmpIRSHARRB3
                     irshar.IRSHARRB2 = TmpIRSHARRB2
@@ -890,7 +897,7 @@ Partial Public Class FrmIrsaliye
                 irsfis.IRSFISDOVKOD = txtIrsFisDovKod.Text.Trim
                 irsfis.IRSFISDOVTAR = If(txtIrsFisDovTar.Text.Trim = "", CDate("01.01.1900"), CDate(txtIrsFisDovTar.EditValue))
                 irsfis.IRSFISACIKLAMA3 = txtNot.Text.Trim
-                irsfis.IRSFISACIKLAMA2 = If(txtteslimatsekli.EditValue.ToString.Trim = "" Or txtteslimatsekli.EditValue Is Nothing, 0, CInt(txtteslimatsekli.EditValue))
+                irsfis.IRSFISACIKLAMA2 = If(txtteslimatsekli.EditValue Is Nothing OrElse txtteslimatsekli.EditValue.ToString.Trim = "", 0, CInt(txtteslimatsekli.EditValue))
                 irsfis.IRSFISACIKLAMA1 = txtodemesekli.Text.ToString.Trim
                 irsfis.IRSFISPARTIKOD = txtIrsFisPartiKod.Text.Trim
                 irsfis.IRSFISANADEPO = txtIrsFisAnaDepo.Text.Trim
@@ -1039,6 +1046,8 @@ Partial Public Class FrmIrsaliye
 
 
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
