@@ -134,9 +134,10 @@ Partial Public Class FrmIrsaliye
                 CariListe.txtAra.Text = txtIrsFisCarKod.Text.Trim.ToUpper
 
                 If CariListe.ShowDialog() = DialogResult.OK Then
-                    ' The nested call loads the chosen customer, and this call then goes on to the
-                    ' refresh below.
+                    ' The nested call loads the chosen customer and does its own refresh, so this
+                    ' call ends here.
                     irsaliye_carigetir(CariListe.Result(0).CarKod)
+                    Exit Sub
                 End If
 
             End If
