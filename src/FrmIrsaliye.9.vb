@@ -36,6 +36,7 @@ Partial Public Class FrmIrsaliye
     ''' refreshes the stock balance display.
     ''' </summary>
     Public Sub irsaliye_stokgetir(stkkod As String)
+        Dim dr As SqlDataReader = Nothing
         Try
             'stok bilgilerini getir.
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
@@ -45,7 +46,7 @@ Partial Public Class FrmIrsaliye
             cmd.CommandText = "select top 1 STKKOD,STKCINSI,STKBIRIM,STKCALFLAG,STKGENKDVNO,STKBRM2CAR,STKBRM2BOL from STKKART WITH(NOLOCK) WHERE STKKOD=@STKKOD"
             ' A null code is sent as an empty string, which matches no card.
             cmd.Parameters.AddWithValue("@STKKOD", If(stkkod, ""))
-            Dim dr As SqlDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             If dr.Read Then
 
 
@@ -122,6 +123,8 @@ Partial Public Class FrmIrsaliye
             UserStokBakiye1.Getir(stkkod)
 
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
             YanBekle = True
         End Try
@@ -266,8 +269,8 @@ Partial Public Class FrmIrsaliye
             GridControl5.DataSource = _ToplamlarDOV.CalculateDoviz(_DovList, New Toplamlar.DovFieldName With {.DovKodFielName = colDovKod.FieldName, .DovKurFielName = colDovKur.FieldName, .DovTutarFielName = colDovTutar.FieldName})
             _DovList.Clear()
 
-        Catch
-
+        Catch ex As Exception
+            Msg.Hata(ex)
         End Try
 
     End Sub
