@@ -108,12 +108,15 @@ Partial Public Class FrmIrsaliye
                 Tutar = Miktar * Fiyat
 
 
-                ' A discount amount cell is written only when its percentage is non-zero. A
-                ' cleared percentage leaves the old amount in its cell, but it counts as 0 in
-                ' Altoplam and in VAT.
+                ' A discount amount cell is written on every pass. A cleared percentage writes 0
+                ' to its cell, and it counts as 0 in Altoplam and in VAT.
                 If Isk_Yuz_1 <> 0 Then
 
                     Isk_Tut_1 = Math.Round((Tutar * Isk_Yuz_1) / 100, 2, MidpointRounding.AwayFromZero)
+                    YanBekle = True
+                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT1", Isk_Tut_1)
+                    YanBekle = False
+                Else
                     YanBekle = True
                     GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT1", Isk_Tut_1)
                     YanBekle = False
@@ -128,11 +131,19 @@ Partial Public Class FrmIrsaliye
                     YanBekle = True
                     GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT2", Isk_Tut_2)
                     YanBekle = False
+                Else
+                    YanBekle = True
+                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT2", Isk_Tut_2)
+                    YanBekle = False
                 End If
 
                 If Isk_Yuz_3 <> 0 Then
 
                     Isk_Tut_3 = Math.Round(((Tutar - (Isk_Tut_1 + Isk_Tut_2)) * Isk_Yuz_3) / 100, 2, MidpointRounding.AwayFromZero)
+                    YanBekle = True
+                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT3", Isk_Tut_3)
+                    YanBekle = False
+                Else
                     YanBekle = True
                     GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT3", Isk_Tut_3)
                     YanBekle = False
@@ -144,11 +155,19 @@ Partial Public Class FrmIrsaliye
                     YanBekle = True
                     GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT4", Isk_Tut_4)
                     YanBekle = False
+                Else
+                    YanBekle = True
+                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT4", Isk_Tut_4)
+                    YanBekle = False
                 End If
 
                 If Isk_Yuz_5 <> 0 Then
 
                     Isk_Tut_5 = Math.Round(((Tutar - (Isk_Tut_1 + Isk_Tut_2 + Isk_Tut_3 + Isk_Tut_4)) * Isk_Yuz_5) / 100, 2, MidpointRounding.AwayFromZero)
+                    YanBekle = True
+                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT5", Isk_Tut_5)
+                    YanBekle = False
+                Else
                     YanBekle = True
                     GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT5", Isk_Tut_5)
                     YanBekle = False
@@ -285,7 +304,7 @@ Partial Public Class FrmIrsaliye
     End Sub
 
     ''' <summary>
-    ''' Errors while picking the customer are swallowed without a message.
+    ''' Errors while picking the customer are reported with a message.
     ''' </summary>
     Private Sub txtirsfiscarunvan_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtIrsFisCarUnvan.ButtonClick
         Try
@@ -294,7 +313,7 @@ Partial Public Class FrmIrsaliye
                 irsaliye_carigetir(frm.Result(0).CarKod)
             End If
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -525,6 +544,7 @@ Partial Public Class FrmIrsaliye
             End If
 
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 
