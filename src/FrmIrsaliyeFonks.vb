@@ -362,12 +362,13 @@ Partial Public Class FrmIrsaliye
                                 Cmd.CommandText = "select TOP 1 ISNULL((STKHARFIYAT),0) from STKHAR WHERE STKHARGCFLAG=2 AND STKHAROZELFIS=0 AND STKHARDEPO=0 AND STKHARIADE=0 AND STKHARSTKKOD=@StkKod ORDER BY STKHARTAR DESC,STKHARREFNO DESC"
                         End Select
                         If Cmd.CommandText.ToString.Trim <> "" Then
-                            Fiyat = CDec(Cmd.ExecuteScalar.ToString.Trim)
+                            Fiyat = CDec(If(Cmd.ExecuteScalar, 0D).ToString.Trim)
                             GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, "IRSHARFIYAT", Fiyat)
                             If Miktar = 0 Then GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, "IRSHARMIKTAR", CDec(1))
                             If Baglan.State = ConnectionState.Open Then Baglan.Close()
                         Else
                             If Baglan.State = ConnectionState.Open Then Baglan.Close()
+                            If IsNumeric(FiyatTip) Then Throw
                         End If
                     End Try
 
@@ -393,6 +394,8 @@ Partial Public Class FrmIrsaliye
 
                     If Value <> 0 Then
                         GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, "IRSHARTUTAR", vFiyat * Value)
+                    Else
+                        GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, "IRSHARTUTAR", 0D)
                     End If
                     ' With a foreign price set, the local price and amount are rebuilt from it.
                     ' Foreign price 2.50 at rate 30 and quantity 4 gives DOVTUTAR 10, FIYAT 75 and
@@ -483,6 +486,7 @@ Partial Public Class FrmIrsaliye
                         Case Else 'TL ise
                             GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, "IRSHARDOVKUR", 0D)
                     End Select
+                    Kur = CDec(GridViewIrsaliyeKalem.GetRowCellValue(e.RowHandle, "IRSHARDOVKUR"))
                 End If
             End If
             ' The due date, currency code, currency type and depot from the header fill the line
@@ -495,9 +499,8 @@ Partial Public Class FrmIrsaliye
                 End If
             End If
 
-            ' Kur still holds the rate read on entry. A rate written earlier in this call, for
-            ' example by a currency code change, does not stop the header rate from being copied
-            ' over it.
+            ' Kur holds the rate read on entry, or the rate set by a currency code change above.
+            ' Only a zero rate is replaced by the header rate.
             If Kur = 0 Then
                 If txtIrsFisDovKur.EditValue = 0 Then
                 Else

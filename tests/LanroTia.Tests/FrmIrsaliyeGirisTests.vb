@@ -147,6 +147,8 @@ Public Class FrmIrsaliyeGirisTests
             Assert.Equal(60D, CDec(f.txtIrsFisKdvTutari.Text))
             Yaz(f, "IRSHARTUTAR", 100D)
             Assert.Equal(25D, Sayi(f, "IRSHARFIYAT"))
+            Yaz(f, "IRSHARMIKTAR", 0D)
+            Assert.Equal(0D, Sayi(f, "IRSHARTUTAR"))
         End Using
     End Sub
 
@@ -238,6 +240,10 @@ Public Class FrmIrsaliyeGirisTests
             f.txtIrsFisDovKur.EditValue = 40D
             Yaz(f, "IRSHARSTKKOD", s, 1)
             Assert.Equal(40D, Sayi(f, "IRSHARDOVKUR", 1))
+            ' A currency code on a line without a rate gives the currency's rate, not the header's.
+            Deger("INSERT INTO DOVKUR (DOVKURTAR, DOVKURKOD, DOVKURALIS, DOVKURSATIS) VALUES (@p0, 'USD', 32, 32.5)", Date.Now)
+            Yaz(f, "IRSHARDOVKOD", "USD", 2)
+            Assert.Equal(32.5D, Sayi(f, "IRSHARDOVKUR", 2))
         End Using
     End Sub
 
