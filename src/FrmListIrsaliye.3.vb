@@ -319,7 +319,7 @@ Partial Public Class FrmListIrsaliye
 			End If
 
 		Catch ex As Exception
-			Exit Sub
+			Msg.Hata(ex)
 		End Try
 	End Sub
 
