@@ -261,7 +261,7 @@ Public Class FrmListIrsaliyeKalem
             End If
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
