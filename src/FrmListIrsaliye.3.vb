@@ -272,7 +272,7 @@ Partial Public Class FrmListIrsaliye
 				Fatura.ShowDialog()
 			End If
 		Catch ex As Exception
-			Exit Sub
+			Msg.Hata(ex)
 		End Try
 	End Sub
 
