@@ -179,9 +179,8 @@ Partial Public Class FrmIrsaliye
                 Dim row As DataRow
                 row = dt.NewRow
 
-                ' The focused row handle is used as the table index. This places the new row above
-                ' the focused one only while the view's row order matches the table's order.
-                dt.Rows.InsertAt(row, GridViewIrsaliyeKalem.FocusedRowHandle)
+                ' The new row goes into the table above the focused row's data source row.
+                dt.Rows.InsertAt(row, GridViewIrsaliyeKalem.GetDataSourceRowIndex(GridViewIrsaliyeKalem.FocusedRowHandle))
                 GridControl1.DataSource = dt
             End If
         Catch ex As Exception
