@@ -164,7 +164,7 @@ Partial Public Class FrmIrsaliye
             GridControl4.DataSource = dt
             irsaliye_alttoplamDoviz()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
