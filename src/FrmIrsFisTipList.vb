@@ -95,27 +95,27 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
     ''' the search box. Enter picks the row and Escape closes the form. Any other key moves focus
     ''' back to the search box so typing keeps searching.
     ''' </summary>
-    Private Sub GridControl1_EditorKeyDown(sender As Object, e As KeyEventArgs) Handles GridControl1.KeyDown
+    Private Sub GridControl1_KeyDown(sender As Object, e As KeyEventArgs) Handles GridControl1.KeyDown
         Try
-            If e.KeyCode = 38 Then
+            If e.KeyCode = Keys.Up Then
                 If GridView1.FocusedRowHandle = 0 Then
                     GridView1.FocusedRowHandle = GridView1.DataRowCount - 1
                     e.Handled = True
                 End If
-            ElseIf e.KeyCode = 33 Then
+            ElseIf e.KeyCode = Keys.PageUp Then
                 If GridView1.FocusedRowHandle = 0 Then
                     txtara.Focus()
                 End If
-            ElseIf (e.KeyCode = 40 Or e.KeyCode = 34) And GridView1.FocusedRowHandle = GridView1.DataRowCount - 1 Then
+            ElseIf (e.KeyCode = Keys.Down Or e.KeyCode = Keys.PageDown) And GridView1.FocusedRowHandle = GridView1.DataRowCount - 1 Then
                 GridView1.FocusedRowHandle = 0
                 e.Handled = True
-            ElseIf e.KeyCode = 13 Then
+            ElseIf e.KeyCode = Keys.Enter Then
                 GridControl1_DoubleClick(sender, e)
                 Exit Sub
-            ElseIf e.KeyCode = 27 Then
+            ElseIf e.KeyCode = Keys.Escape Then
                 Me.Close()
                 Exit Sub
-            ElseIf e.KeyCode = 40 Or e.KeyCode = 34 Or e.KeyCode = 38 Or e.KeyCode = 33 Or e.KeyCode = 13 Then
+            ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.PageDown Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.PageUp Or e.KeyCode = Keys.Enter Then
             Else
                 txtara.Focus()
             End If
@@ -139,7 +139,7 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
 
     Private Sub txtAra_KeyDown(sender As Object, e As KeyEventArgs) Handles txtara.KeyDown
         Try
-            If e.KeyCode = 34 Or e.KeyCode = 40 Then GridView1.Focus()
+            If e.KeyCode = Keys.PageDown Or e.KeyCode = Keys.Down Then GridView1.Focus()
         Catch ex As Exception
 
         End Try
