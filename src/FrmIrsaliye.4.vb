@@ -204,44 +204,44 @@ from IRSHAR WITH(NOLOCK) WHERE 1=1 and IRSHARREFNO='" & fisrefno & "' order by I
                     ' stored with padding or leading zeros matches no case. If a code appears
                     ' twice, the later row wins.
                     Select Case IFTKONU
-                        Case CStr(80)
+                        Case "80"
                             Adrbekle = True
                             txtFatAdresNo.EditValue = IFTTAMSAYI1
                             Adrbekle = False
-                        Case CStr(81) : txtSevkYetkili.Text = IFTACIKLAMA1.ToString
-                        Case CStr(82) : txtSevkAdrTelNo.Text = IFTACIKLAMA1.ToString
-                        Case CStr(83) : txtFatAdrYetkili.Text = IFTACIKLAMA1.ToString
-                        Case CStr(84) : txtFatAdrTelNo.Text = IFTACIKLAMA1.ToString
-                        Case CStr(85) : txtFatAdr1.Text = IFTACIKLAMA1.ToString
-                        Case CStr(86) : txtFatAdr2.Text = IFTACIKLAMA1.ToString
-                        Case CStr(87) : txtFatAdr3.Text = IFTACIKLAMA1.ToString
-                        Case CStr(88) : txtFatAdrUlke.Text = IFTACIKLAMA1.ToString
-                        Case CStr(89) : txtFatAdrIl.Text = IFTACIKLAMA1.ToString
-                        Case CStr(90) : txtFatAdrIlce.Text = IFTACIKLAMA1.ToString
-                        Case CStr(91) : txtFatPostaKodu.Text = IFTACIKLAMA1.ToString
-                        Case CStr(92) : txtAdrTasKod.Text = IFTACIKLAMA1.ToString
-                        Case CStr(93) : txtAdrTasYetkili.Text = IFTACIKLAMA1.ToString
-                        Case CStr(94) : txtAdrTasVerHNo.Text = IFTACIKLAMA1.ToString
+                        Case "81" : txtSevkYetkili.Text = IFTACIKLAMA1.ToString
+                        Case "82" : txtSevkAdrTelNo.Text = IFTACIKLAMA1.ToString
+                        Case "83" : txtFatAdrYetkili.Text = IFTACIKLAMA1.ToString
+                        Case "84" : txtFatAdrTelNo.Text = IFTACIKLAMA1.ToString
+                        Case "85" : txtFatAdr1.Text = IFTACIKLAMA1.ToString
+                        Case "86" : txtFatAdr2.Text = IFTACIKLAMA1.ToString
+                        Case "87" : txtFatAdr3.Text = IFTACIKLAMA1.ToString
+                        Case "88" : txtFatAdrUlke.Text = IFTACIKLAMA1.ToString
+                        Case "89" : txtFatAdrIl.Text = IFTACIKLAMA1.ToString
+                        Case "90" : txtFatAdrIlce.Text = IFTACIKLAMA1.ToString
+                        Case "91" : txtFatPostaKodu.Text = IFTACIKLAMA1.ToString
+                        Case "92" : txtAdrTasKod.Text = IFTACIKLAMA1.ToString
+                        Case "93" : txtAdrTasYetkili.Text = IFTACIKLAMA1.ToString
+                        Case "94" : txtAdrTasVerHNo.Text = IFTACIKLAMA1.ToString
                         ' Code 95 takes its date from IFTVADETAR, not from IFTACIKLAMA1.
-                        Case CStr(95) : txtAdrTasTarih.EditValue = If(CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim).Year = 1900, "", CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim))
-                        Case CStr(96) : txtAdrTasTakipNo.Text = IFTACIKLAMA1.ToString
-                        Case CStr(31)
+                        Case "95" : txtAdrTasTarih.EditValue = If(CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim).Year = 1900, "", CDate(dt.Rows(i).Item("IFTVADETAR").ToString.Trim))
+                        Case "96" : txtAdrTasTakipNo.Text = IFTACIKLAMA1.ToString
+                        Case "31"
                             txtIskontoYuzde.EditValue = IFTORAN
                             txtIskontoTutar.EditValue = IFTTUTAR
-                        Case CStr(6754)
+                        Case "6754"
                             txtGonderimSekli.EditValue = IFTTAMSAYI1
-                        Case CStr(6755) : txtEposta.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6757) : txtTasiyiciKod.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6417) : txtTasiyiciUnvan.Text = IFTACIKLAMA1.ToString
+                        Case "6755" : txtEposta.Text = IFTACIKLAMA1.ToString
+                        Case "6757" : txtTasiyiciKod.Text = IFTACIKLAMA1.ToString
+                        Case "6417" : txtTasiyiciUnvan.Text = IFTACIKLAMA1.ToString
                         ' The stored integer is used as a position in the editor's item list.
-                        Case CStr(6418) : txtVergiKimlikTipi.SelectedIndex = IFTTAMSAYI1.ToString
-                        Case CStr(6419) : txtVergiKimlikNo.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6753) : txtTeslimEden.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6758) : txtSurucuKodu.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6421) : txtSurucuAdi.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6422) : txtSurucuSoyadı.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6423) : txtSurucuTcNo.Text = IFTACIKLAMA1.ToString
-                        Case CStr(6424) : txtAracPlaka.Text = IFTACIKLAMA1.ToString
+                        Case "6418" : txtVergiKimlikTipi.SelectedIndex = IFTTAMSAYI1.ToString
+                        Case "6419" : txtVergiKimlikNo.Text = IFTACIKLAMA1.ToString
+                        Case "6753" : txtTeslimEden.Text = IFTACIKLAMA1.ToString
+                        Case "6758" : txtSurucuKodu.Text = IFTACIKLAMA1.ToString
+                        Case "6421" : txtSurucuAdi.Text = IFTACIKLAMA1.ToString
+                        Case "6422" : txtSurucuSoyadı.Text = IFTACIKLAMA1.ToString
+                        Case "6423" : txtSurucuTcNo.Text = IFTACIKLAMA1.ToString
+                        Case "6424" : txtAracPlaka.Text = IFTACIKLAMA1.ToString
                     End Select
                 Next
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
