@@ -168,7 +168,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub GridView1_RowDeleted(sender As Object, e As DevExpress.Data.RowDeletedEventArgs) Handles GridViewIrsaliyeKalem.RowDeleted
+    Private Sub GridViewIrsaliyeKalem_RowDeleted(sender As Object, e As DevExpress.Data.RowDeletedEventArgs) Handles GridViewIrsaliyeKalem.RowDeleted
         Try
             If GridViewIrsaliyeKalem.FocusedRowHandle >= 0 Then
                 ' An empty code type counts as 1. The stock balance panel is shown only for type 1

@@ -16,7 +16,7 @@ Partial Public Class FrmIrsaliye
     ''' this order: permission, saved, not already cancelled, not invoiced, user level, then
     ''' confirmation.
     ''' </summary>
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnIptal.ItemClick 'İPTAL
+    Private Sub btnIptal_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnIptal.ItemClick 'İPTAL
         Try
             'YETKİ KONTROL
             If Not Yetki.Irsaliye(m_Iptal, True) Then Exit Sub
@@ -216,7 +216,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub GridView1_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) _
+    Private Sub GridViewIrsaliyeKalem_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) _
         Handles GridViewIrsaliyeKalem.PopupMenuShowing
         Try
             ' Only the empty grid area gets PopupMenu1. e.Allow = False suppresses the grid's
@@ -317,7 +317,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYeniStokKarti.ItemClick 'YENİ ÜRÜN-STOK KARTI
+    Private Sub btnYeniStokKarti_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYeniStokKarti.ItemClick 'YENİ ÜRÜN-STOK KARTI
         Try
             If Config(0).MdlUrun = True Then
                 Dim St As New ObredexStokForms.FrmStkKart
@@ -474,7 +474,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub BarButtonItem10_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUrunBilgi.ItemClick 'ÜRÜNBİLGİ
+    Private Sub btnUrunBilgi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnUrunBilgi.ItemClick 'ÜRÜNBİLGİ
         Try
             If GridViewIrsaliyeKalem.FocusedRowHandle >= 0 Then
                 Dim kodu As String = GridViewIrsaliyeKalem.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim

@@ -120,7 +120,7 @@ Partial Public Class FrmIrsaliye
     End Sub
 
 #Region "Form Load / Form Closing"
-    Private Sub frm_irsaliye_fis_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmIrsaliye_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             txtIrsFisCarKod.Focus()
             ' Permissions are applied on Load, after the constructor has already filled the

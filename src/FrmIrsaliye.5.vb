@@ -185,7 +185,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub gridView1_CustomDrawRowIndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridViewIrsaliyeKalem.CustomDrawRowIndicator
+    Private Sub GridViewIrsaliyeKalem_CustomDrawRowIndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridViewIrsaliyeKalem.CustomDrawRowIndicator
         Dim View As GridView = sender
         ' Negative handles belong to non-data rows, so only data rows get a number.
         If e.Info.IsRowIndicator And e.RowHandle >= 0 Then

@@ -182,7 +182,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub GridView1_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles GridViewIrsaliyeKalem.CellValueChanged
+    Private Sub GridViewIrsaliyeKalem_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles GridViewIrsaliyeKalem.CellValueChanged
         Try
 
             ' Side totals are recalculated only while YanBekle is set.

@@ -488,7 +488,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub frm_irsaliye_fis_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmIrsaliye_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' bekle marks unsaved changes; only an OK answer lets the form close. If an exception
             ' occurs here it is swallowed and Cancel keeps its incoming value.
@@ -521,7 +521,7 @@ Partial Public Class FrmIrsaliye
         End Try
     End Sub
 
-    Private Sub BarButtonItem5_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnListe.ItemClick
+    Private Sub btnListe_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnListe.ItemClick
         Try
 
 

@@ -870,7 +870,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
     ''' Closing goes through FormClosing, so the unsaved-edits prompt still applies. The Escape key
     ''' triggers the same action.
     ''' </summary>
-    Private Sub BarButtonItem2_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
+    Private Sub btnKapat_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
         Try
             Me.Close()
         Catch ex As Exception

@@ -86,7 +86,7 @@ Partial Public Class FrmListIrsaliye
 
         End Try
     End Sub
-    Private Sub frm_fatura_fis_liste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmListIrsaliye_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim Convert As New Obredex.Convert
             Convert.EnumToDatatable(GetType(Obredex.Enums.Moduller))

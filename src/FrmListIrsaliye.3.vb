@@ -78,9 +78,9 @@ Partial Public Class FrmListIrsaliye
 			' In dialog mode the note is not opened; the chosen row is added to IResult for the
 			' caller, so IResult must already exist.
 			If FormDialog = False Then
-				Dim Fatura As New FrmIrsaliye
-				Fatura.eski_irsaliye(RefNo)
-				Fatura.Show()
+				Dim FormIrsaliye As New FrmIrsaliye
+				FormIrsaliye.eski_irsaliye(RefNo)
+				FormIrsaliye.Show()
 			Else
 				IResult.Add(New Result With {.CarKod = CarKod, .FatRefNo = FatRefNo, .StkRefNo = StkRefNo, .RefNo = RefNo})
 				' Setting DialogResult closes a modally shown form and returns OK to the caller.
@@ -134,9 +134,9 @@ Partial Public Class FrmListIrsaliye
 
 	Private Sub BarButtonItem6_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
 		Try
-			Dim Fatura As New ObredexStokForms.FrmStkKart
-			Fatura.Eski_stok(GridViewIrsaliyeKalemListesi.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim)
-			Fatura.ShowDialog()
+			Dim StokKarti As New ObredexStokForms.FrmStkKart
+			StokKarti.Eski_stok(GridViewIrsaliyeKalemListesi.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim)
+			StokKarti.ShowDialog()
 		Catch ex As Exception
 			Exit Sub
 		End Try
@@ -144,8 +144,8 @@ Partial Public Class FrmListIrsaliye
 
 	Private Sub BarButtonItem7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem7.ItemClick
 		Try
-			Dim Fatura As New ObredexStokForms.FrmDetayStk(GridViewIrsaliyeKalemListesi.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim)
-			Fatura.ShowDialog()
+			Dim StokDetay As New ObredexStokForms.FrmDetayStk(GridViewIrsaliyeKalemListesi.GetFocusedRowCellValue("IRSHARSTKKOD").ToString.Trim)
+			StokDetay.ShowDialog()
 		Catch ex As Exception
 			Exit Sub
 		End Try
@@ -194,7 +194,7 @@ Partial Public Class FrmListIrsaliye
 	End Sub
 
 
-	Private Sub GridView2_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles GridViewIrsaliyeKalemListesi.PopupMenuShowing
+	Private Sub GridViewIrsaliyeKalemListesi_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs) Handles GridViewIrsaliyeKalemListesi.PopupMenuShowing
 		Try
 			If e.HitInfo.InRow Then
 				' Suppressing the grid's own menu lets PopupMenu1 show in its place, and only over
@@ -264,12 +264,12 @@ Partial Public Class FrmListIrsaliye
 			End If
 			Dim FisTipListesi As New FrmIrsFisTipList
 			If FisTipListesi.ShowDialog = DialogResult.OK Then
-				Dim Fatura As New FrmIrsaliye
-				Fatura.yeni_irsaliye(FisTipListesi.Result.Item(0).FisTipNo)
+				Dim FormIrsaliye As New FrmIrsaliye
+				FormIrsaliye.yeni_irsaliye(FisTipListesi.Result.Item(0).FisTipNo)
 				' The type list is closed before the note opens modally, so it does not stay open
 				' behind the note.
 				FisTipListesi.Close()
-				Fatura.ShowDialog()
+				FormIrsaliye.ShowDialog()
 			End If
 		Catch ex As Exception
 			Msg.Hata(ex)
@@ -284,7 +284,7 @@ Partial Public Class FrmListIrsaliye
 		End Try
 	End Sub
 
-	Private Sub BtnFaturalandir_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BtnFaturalandir.ItemClick
+	Private Sub BtnFaturalandir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BtnFaturalandir.ItemClick
 		Try
 			If Yetki.Irsaliye(ObredexCommon.Obredex.Yetki.Irsaliye.Faturaya, True) Then
 			Else

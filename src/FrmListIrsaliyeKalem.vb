@@ -163,13 +163,13 @@ Public Class FrmListIrsaliyeKalem
 
     Private Sub BarButtonItem3_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarButtonItem3.ItemClick
         Try
-            GridControl2_DoubleClick(sender, e)
+            GridViewKalemListesi_DoubleClick(sender, e)
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
     End Sub
 
-    Private Sub GridControl2_DoubleClick(sender As Object, e As EventArgs) Handles GridViewKalemListesi.DoubleClick
+    Private Sub GridViewKalemListesi_DoubleClick(sender As Object, e As EventArgs) Handles GridViewKalemListesi.DoubleClick
         Try
             ' A negative handle, such as a group row, is filtered below before dr is used.
             Dim dr As DataRow = GridViewKalemListesi.GetDataRow(GridViewKalemListesi.FocusedRowHandle)
@@ -203,13 +203,13 @@ Public Class FrmListIrsaliyeKalem
         End Try
     End Sub
 
-    Private Sub GridView2_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewKalemListesi.KeyDown
+    Private Sub GridViewKalemListesi_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewKalemListesi.KeyDown
         Try
 
             ' In dialog mode the toolbar is hidden, so Enter (pick) and Escape (leave) are the
             ' keyboard route.
             If e.KeyCode = Keys.Enter Then
-                GridControl2_DoubleClick(sender, e)
+                GridViewKalemListesi_DoubleClick(sender, e)
             End If
 
             If e.KeyCode = Keys.Escape Then
@@ -265,7 +265,7 @@ Public Class FrmListIrsaliyeKalem
         End Try
     End Sub
 
-    Private Sub GridView2_RowStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles GridViewKalemListesi.RowStyle
+    Private Sub GridViewKalemListesi_RowStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles GridViewKalemListesi.RowStyle
         Try
             If e.RowHandle >= 0 Then
                 ' This reads the raw IRSHARIPTALFLAG, not the BIT alias, so only a trimmed value
@@ -282,7 +282,7 @@ Public Class FrmListIrsaliyeKalem
         End Try
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles GridViewKalemListesi.CustomColumnDisplayText
+    Private Sub GridViewKalemListesi_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles GridViewKalemListesi.CustomColumnDisplayText
         Try
             If e.Column.FieldName = "IRSFISVADETAR" Or e.Column.FieldName = "IRSHARTAR" Then
                 ' A date in year 1900 is treated as empty, so such dates and nulls both show
