@@ -64,4 +64,67 @@ Partial Class FrmListIrsaliye
     Friend WithEvents colIRSFISISYKOD As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents colIRSFISMASMER As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents colIRSFISKDVDAHILFLAG2 As DevExpress.XtraGrid.Columns.GridColumn
+
+    Friend WithEvents colIRSFISVADETAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSFISFATREFNO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BarButtonItem6 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem7 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem8 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem9 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnTopluFaturalandir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BtnFaturalandir As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents lkIrsTip As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnKalemListesiDisaVer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents grpKalemBilgi As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents colIRSFISSATKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents secPlasiyer As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Public WithEvents GridViewIrsaliyeListesi As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colIRSFISFATURANO As DevExpress.XtraGrid.Columns.GridColumn
+    Public WithEvents GridControl2 As DevExpress.XtraGrid.GridControl
+    Public WithEvents GridViewIrsaliyeKalemListesi As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colIRSHARBARKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARKODTIP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARSTKKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARSTKCINS As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMIKTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMIKTAR2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMIKTAR3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMIKTAR4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMIKTAR5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARNETFIYAT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARFIYTIP As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARKDVYUZ As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARNETTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARISKYUZ1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARISKYUZ2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARISKYUZ3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARISKYUZ4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARISKYUZ5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARDEPOKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARPARTINO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARBENZERKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHAROZDESKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMASMER As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARACIKLAMA As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARACIKLAMA1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARACIKLAMA2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARACIKLAMA3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHAREKCHAR1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARKDVTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARKDVMATRAH As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARGCFLAG As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARIADE2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents colIRSHARTIPI As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARMUHKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARDOVKOD As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARDOVKUR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARDOVTUTAR As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIRSHARDOVFIYAT As DevExpress.XtraGrid.Columns.GridColumn
+
 End Class
