@@ -113,14 +113,10 @@ Partial Public Class FrmIrsaliye
                 If Isk_Yuz_1 <> 0 Then
 
                     Isk_Tut_1 = Math.Round((Tutar * Isk_Yuz_1) / 100, 2, MidpointRounding.AwayFromZero)
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT1", Isk_Tut_1)
-                    YanBekle = False
-                Else
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT1", Isk_Tut_1)
-                    YanBekle = False
                 End If
+                YanBekle = True
+                GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT1", Isk_Tut_1)
+                YanBekle = False
 
                 ' Each discount is taken on what is left after all earlier ones, using their
                 ' rounded amounts. Example: Tutar 200, 10% gives 20.00, then 5% of 180 gives 9.00,
@@ -128,50 +124,34 @@ Partial Public Class FrmIrsaliye
                 If Isk_Yuz_2 <> 0 Then
                     'Diğer İskonto yüzdeleri 1. iskonto hariç kalan tutar üzerinden yapılmakta.
                     Isk_Tut_2 = Math.Round(((Tutar - Isk_Tut_1) * Isk_Yuz_2) / 100, 2, MidpointRounding.AwayFromZero)
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT2", Isk_Tut_2)
-                    YanBekle = False
-                Else
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT2", Isk_Tut_2)
-                    YanBekle = False
                 End If
+                YanBekle = True
+                GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT2", Isk_Tut_2)
+                YanBekle = False
 
                 If Isk_Yuz_3 <> 0 Then
 
                     Isk_Tut_3 = Math.Round(((Tutar - (Isk_Tut_1 + Isk_Tut_2)) * Isk_Yuz_3) / 100, 2, MidpointRounding.AwayFromZero)
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT3", Isk_Tut_3)
-                    YanBekle = False
-                Else
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT3", Isk_Tut_3)
-                    YanBekle = False
                 End If
+                YanBekle = True
+                GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT3", Isk_Tut_3)
+                YanBekle = False
 
                 If Isk_Yuz_4 <> 0 Then
 
                     Isk_Tut_4 = Math.Round(((Tutar - (Isk_Tut_1 + Isk_Tut_2 + Isk_Tut_3)) * Isk_Yuz_4) / 100, 2, MidpointRounding.AwayFromZero)
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT4", Isk_Tut_4)
-                    YanBekle = False
-                Else
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT4", Isk_Tut_4)
-                    YanBekle = False
                 End If
+                YanBekle = True
+                GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT4", Isk_Tut_4)
+                YanBekle = False
 
                 If Isk_Yuz_5 <> 0 Then
 
                     Isk_Tut_5 = Math.Round(((Tutar - (Isk_Tut_1 + Isk_Tut_2 + Isk_Tut_3 + Isk_Tut_4)) * Isk_Yuz_5) / 100, 2, MidpointRounding.AwayFromZero)
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT5", Isk_Tut_5)
-                    YanBekle = False
-                Else
-                    YanBekle = True
-                    GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT5", Isk_Tut_5)
-                    YanBekle = False
                 End If
+                YanBekle = True
+                GridViewIrsaliyeKalem.SetRowCellValue(Satir, "IRSHARISKYTUT5", Isk_Tut_5)
+                YanBekle = False
 
                 ' Altoplam is the total discount of the row, not a subtotal, and is stored in
                 ' IRSHARTOPLAMIND.
