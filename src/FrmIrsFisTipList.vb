@@ -50,7 +50,6 @@ and IRSGENFTIADE=case when @Iade=0 then IRSGENFTIADE ELSE @Iade END"
             Dim Dt As New DataTable()
             Da.Fill(Dt)
             GridControl1.DataSource = Dt
-            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             Msg.Hata(ex)
         Finally

@@ -36,7 +36,6 @@ Partial Public Class FrmIrsaliye
     ''' refreshes the stock balance display.
     ''' </summary>
     Public Sub irsaliye_stokgetir(stkkod As String)
-        Dim dr As SqlDataReader = Nothing
         Try
             'stok bilgilerini getir.
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
@@ -46,7 +45,7 @@ Partial Public Class FrmIrsaliye
             cmd.CommandText = "select top 1 STKKOD,STKCINSI,STKBIRIM,STKCALFLAG,STKGENKDVNO,STKBRM2CAR,STKBRM2BOL from STKKART WITH(NOLOCK) WHERE STKKOD=@STKKOD"
             ' A null code is sent as an empty string, which matches no card.
             cmd.Parameters.AddWithValue("@STKKOD", If(stkkod, ""))
-            dr = cmd.ExecuteReader
+            Dim dr As SqlDataReader = cmd.ExecuteReader
             If dr.Read Then
 
 
@@ -123,7 +122,7 @@ Partial Public Class FrmIrsaliye
             UserStokBakiye1.Getir(stkkod)
 
         Catch ex As Exception
-            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            ' Closing the connection also closes a reader left open on it.
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
             YanBekle = True
