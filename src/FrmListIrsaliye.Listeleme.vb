@@ -260,13 +260,15 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Baglan.Open()
                 cmds2.Connection = Baglan
-                ' Unlike the opening query, this one has no join to IRSFISTIP and no BIT copies,
-                ' so grid columns bound to IRSFTACIKLAMA or the 2-suffixed flags have no source
-                ' field after filtering. Rows are also limited to IRSFISFATKONT=1 and
-                ' IRSFISFATREFNO=0, which the opening list does not require. Only the date part of
-                ' each picker is sent, and BETWEEN includes both ends.
+                ' Like the opening query, this one joins IRSFISTIP and adds the BIT copies of the
+                ' flags. Rows are also limited to IRSFISFATKONT=1 and IRSFISFATREFNO=0, which the
+                ' opening list does not require. Only the date part of each picker is sent, and
+                ' BETWEEN includes both ends.
                 cmds2.CommandText =
-                "select * from " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK)
+                "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
+CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
+CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
+FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI
                 WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 " & If(lkIrsTip.EditValue Is Nothing, "", "AND IRSFISTIPI=" & lkIrsTip.EditValue & "") & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
@@ -302,6 +304,7 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
     Sub Toplulistele()
         Try
             If Yetki.Irsaliye(Obredex.Yetki.Irsaliye.Listeleme, True) = False Then Return
+            Dim TsSql As String = Kisit.ModulKontrol(Obredex.Enums.Moduller.Irsaliye, 1).ToString
             ' Checkbox selection is switched on before the type check, so it stays on even when
             ' the method exits because no type is chosen.
             GridViewIrsaliyeListesi.OptionsSelection.MultiSelect = True
@@ -318,11 +321,13 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 cmds.Connection = Baglan
                 ' In Normal mode no command text is set here.
                 If FaturalastirmaTipi <> IrsFatura.Normal Then 'Faturalaştırıldı seçili değilse 
-                    ' This list applies no Kisit module restriction, and the note type is required
-                    ' here rather than optional.
+                    ' The note type is required here rather than optional.
                     cmds.CommandText =
-                    "select * from " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK)
-                WHERE " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
+                    "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
+CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
+CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
+FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI
+                WHERE " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & TsSql & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 AND IRSFISTIPI=" & lkIrsTip.EditValue & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
                 " & If(txtcarkod1.Text.Trim.Length = 0, "", "And IRSFISCARKOD=@CarKod") & CariKisit.ExistsSorgu("IRSFISCARKOD") & " /*Cari Kısıtı*/

@@ -73,7 +73,7 @@ Public Class FrmListIrsaliyeTests
         End Using
     End Sub
 
-    ' The module restriction (KISIT) of the user narrows the opening list.
+    ' The module restriction (KISIT) of the user narrows the opening list and the bulk invoicing list.
     <Fact>
     Public Sub OpeningListFollowsTheUsersModuleRestriction()
         Hazirla()
@@ -85,13 +85,18 @@ Public Class FrmListIrsaliyeTests
                 Assert.Equal(-1, Satir(f, Satis))
                 Assert.True(Satir(f, Alis) >= 0)
             End Using
+            Using f = Liste(FrmListIrsaliye.Gc.Tumu, FrmListIrsaliye.IrsFatura.TopluFatura)
+                f.lkIrsTip.EditValue = 2
+                Listele(f, k)
+                Assert.Equal(-1, Satir(f, Satis))
+            End Using
         Finally
             Deger("DELETE FROM MASTERDB..KISIT WHERE KISITKOD='ADMIN' AND KISITMODUL=6")
         End Try
     End Sub
 
     ' L2: Listele filters by date range, customer (picked with FrmListCarKart), document number
-    ' range, special code and note type.
+    ' range, special code and note type; the rows keep the type's name and the flag columns.
     <Fact>
     Public Sub L2_ListeleFiltersByCustomerNumbersSpecialCodeAndType()
         Hazirla()
@@ -110,6 +115,8 @@ Public Class FrmListIrsaliyeTests
             f.SimpleButton1.PerformClick() : Pompala()
             Assert.Equal(1, f.GridViewIrsaliyeListesi.DataRowCount)
             Assert.Equal(A, CInt(f.GridViewIrsaliyeListesi.GetRowCellValue(0, "IRSFISREFNO")))
+            Assert.Equal(Deger("SELECT IRSFTACIKLAMA FROM IRSFISTIP WHERE IRSFTNO=2"), f.GridViewIrsaliyeListesi.GetRowCellValue(0, "IRSFTACIKLAMA"))
+            Assert.Equal(False, f.GridViewIrsaliyeListesi.GetRowCellValue(0, "IRSFISIPTALFLAG2"))
             f.txtozkod1.Text = ""
             Dim No = Deger("SELECT IRSFISEVRAKNO1 FROM IRSFIS WHERE IRSFISREFNO=@p0", B).ToString
             f.txtirsaliyeno1.Text = No : f.txtirsaliyeno2.Text = No
