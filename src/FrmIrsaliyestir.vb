@@ -686,7 +686,7 @@ group by SIPHARREFNO,SIPHARTAKIPNO,SIPHARKODTIP,SIPHARSTKKOD,SIPHARSTKCINS,SIPHA
                 _IrsFis.IRSFISMASMER = _IrsMasrafMer
                 _IrsFis.IRSFISODEMEKOD = ""
                 _IrsFis.IRSFISSATKOD = _IrsSatinAlma
-                _IrsFis.IRSFISHAZKOD = _IrsHazirlayanNot
+                _IrsFis.IRSFISHAZKOD = _IrsHazirlayanKodu
                 _IrsFis.IRSFISKONTKOD = _IrsKontrolEden
                 _IrsFis.IRSFISHAZNOT = _IrsHazirlayanNot
                 _IrsFis.IRSFISHAZTAR = _IrsHazirlayanTarih

@@ -77,6 +77,7 @@ Public Class FrmIrsaliyestirTests
         Dim Kod = YeniKod("R-")
         Dim A = Siparis(Kod, 2, "aciklama " & Kod), B = Siparis(Kod, 2, "ikinci " & Kod), C = Siparis(Kod, 2, "c")
         Deger("UPDATE SIPFIS SET SIPFISIRSREFNO=99 WHERE SIPFISREFNO=@p0", C)
+        Deger("UPDATE SIPFIS SET SIPFISHAZKOD='HZ1' WHERE SIPFISREFNO=@p0", A)
         Using f = Ac(A, B, C)
             f.Show() : Pompala()
             f.txtIrsFisTip.Text = "2"
@@ -94,6 +95,7 @@ Public Class FrmIrsaliyestirTests
             Assert.Equal(DialogResult.OK, f.DialogResult)
             Dim Ref = CInt(Deger("SELECT IRSFISREFNO FROM IRSFIS WHERE IRSFISEVRAKNO1=@p0 AND IRSFISCARKOD=@p0 AND IRSFISTIPI=2 AND IRSFISGCFLAG=2 AND IRSFISKAYNAK=17", Kod))
             Assert.Contains("İrs.Ref.No:" & Ref, Mesajlar.Single())
+            Assert.Equal("HZ1", Deger("SELECT IRSFISHAZKOD FROM IRSFIS WHERE IRSFISREFNO=@p0", Ref).ToString.Trim)
             Assert.Equal(2, CInt(Deger("SELECT COUNT(*) FROM IRSHAR WHERE IRSHARREFNO=@p0 AND IRSHARMIKTAR=4 AND IRSHARTUTAR=100", Ref)))
             Assert.Equal(2, CInt(Deger("SELECT COUNT(*) FROM SIPFIS WHERE SIPFISREFNO IN (@p0, @p1) AND SIPFISIRSREFNO=@p2 AND SIPFISIRSFLAG=1 AND SIPFISIRSTAR=@p3", A, B, Ref, Now.ToString("yyyyMMdd"))))
             Assert.Equal(99, CInt(Deger("SELECT SIPFISIRSREFNO FROM SIPFIS WHERE SIPFISREFNO=@p0", C)))
