@@ -189,9 +189,9 @@ Partial Public Class FrmIrsaliye
                         irsaliye_stokgetir(KalemStok)
                     Else
                         Rdr.Close()
-                        Dim frm As New FrmListStkDet(Eta.StokDetayTip.BenzerUrunlerDetayi, True)
+                        Dim frm As New FrmListParti(True)
                         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, e.Column, frm.Result(0).DetayKod)
+                            GridViewIrsaliyeKalem.SetRowCellValue(e.RowHandle, e.Column, frm.Result(0).PartiKod)
                         End If
                     End If
                 End If

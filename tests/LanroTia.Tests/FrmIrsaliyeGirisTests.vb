@@ -276,7 +276,7 @@ Public Class FrmIrsaliyeGirisTests
     End Sub
 
     ' I7 rules: the VAT, lot, barcode and special code pickers; a picked lot or barcode loads
-    ' its item.
+    ' its item, and a lot number not found opens the lot list.
     <Fact>
     Public Sub I7_VatLotBarcodeSpecialCodePickers()
         Hazirla()
@@ -298,6 +298,9 @@ Public Class FrmIrsaliyeGirisTests
             Secerek(Sub() Tikla(f.barkod), b)
             Assert.Equal(b, Hucre(f, "IRSHARBARKOD", 1))
             Assert.Equal(s, Hucre(f, "IRSHARSTKKOD", 1))
+            Assert.Equal("FrmListParti", Secerek(Sub() Yaz(f, "IRSHARPARTINO", YeniKod("YOK"), 2), p))
+            Assert.Equal(p, Hucre(f, "IRSHARPARTINO", 2))
+            Assert.Equal(s, Hucre(f, "IRSHARSTKKOD", 2))
         End Using
     End Sub
 
