@@ -214,6 +214,17 @@ Partial Public Class FrmListIrsaliye
             Msg.Hata(ex)
         End Try
     End Sub
+    ''' <summary>
+    ''' The SELECT and FROM of the three note lists: IRSFIS with its type from IRSFISTIP. The
+    ''' flag columns are repeated as BIT casts, which SqlClient returns as Boolean, so the
+    ''' grid gets checkbox-ready copies with a 2 suffix while the raw columns stay as stored.
+    ''' </summary>
+    Function IrsFisSecimi() As String
+        Return "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
+CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
+CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
+FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI "
+    End Function
     Sub Acilislistele()
         Try
             ' Without listing permission the method returns before the connection is touched, and
@@ -227,16 +238,10 @@ Partial Public Class FrmListIrsaliye
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Baglan.Open()
                 cmds2.Connection = Baglan
-                ' The flag columns are repeated as BIT casts, which SqlClient returns as Boolean,
-                ' so the grid gets checkbox-ready copies with a 2 suffix while the raw columns
-                ' stay as stored. WHERE 1=1 lets every appended condition start with AND. Flag
-                ' Tumu applies no direction filter, Alis keeps IRSFISGCFLAG=1 and any other
-                ' value keeps IRSFISGCFLAG=2.
-                cmds2.CommandText =
-"SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
-CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
-CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
-FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI 
+                ' WHERE 1=1 lets every appended condition start with AND. Flag Tumu applies no
+                ' direction filter, Alis keeps IRSFISGCFLAG=1 and any other value keeps
+                ' IRSFISGCFLAG=2.
+                cmds2.CommandText = IrsFisSecimi() & "
  WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
 ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 Dim adps As New SqlDataAdapter(cmds2)
@@ -260,15 +265,10 @@ ORDER BY IRSFISTAR DESC,IRSFISEVRAKNO1"
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Baglan.Open()
                 cmds2.Connection = Baglan
-                ' Like the opening query, this one joins IRSFISTIP and adds the BIT copies of the
-                ' flags. Rows are also limited to IRSFISFATKONT=1 and IRSFISFATREFNO=0, which the
+                ' Rows are also limited to IRSFISFATKONT=1 and IRSFISFATREFNO=0, which the
                 ' opening list does not require. Only the date part of each picker is sent, and
                 ' BETWEEN includes both ends.
-                cmds2.CommandText =
-                "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
-CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
-CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
-FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI
+                cmds2.CommandText = IrsFisSecimi() & "
                 WHERE 1=1 " & TsSql & " AND " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 " & If(lkIrsTip.EditValue Is Nothing, "", "AND IRSFISTIPI=" & lkIrsTip.EditValue & "") & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
@@ -322,11 +322,7 @@ FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.S
                 ' In Normal mode no command text is set here.
                 If FaturalastirmaTipi <> IrsFatura.Normal Then 'Faturalaştırıldı seçili değilse 
                     ' The note type is required here rather than optional.
-                    cmds.CommandText =
-                    "SELECT *,CAST(IRSFISIPTALFLAG AS BIT) AS IRSFISIPTALFLAG2,
-CAST(IRSFISIADEFLAG AS BIT) AS  IRSFISIADEFLAG2, CAST(IRSFISTEVKIFATFLAG AS BIT) AS  IRSFISTEVKIFATFLAG2,
-CAST(IRSFISKDVDAHILFLAG AS BIT) AS  IRSFISKDVDAHILFLAG2
-FROM " & Islemler.SirketName & "..IRSFIS WITH (NOLOCK) INNER JOIN " & Islemler.SirketName & "..IRSFISTIP ON IRSFTNO=IRSFISTIPI
+                    cmds.CommandText = IrsFisSecimi() & "
                 WHERE " & If(Flag = Gc.Tumu, "1=1", If(Flag = Gc.Alis, "IRSFISGCFLAG=1", "IRSFISGCFLAG=2")) & TsSql & "
                 and IRSFISFATKONT=1 AND IRSFISFATREFNO=0 AND IRSFISTIPI=" & lkIrsTip.EditValue & "
                 and IRSFISTAR between '" & CDate(txttarih1.EditValue).ToString("yyyy-MM-dd") & "' and '" & CDate(txttarih2.EditValue).ToString("yyyy-MM-dd") & "'
